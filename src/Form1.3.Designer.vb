@@ -1,0 +1,54 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LinkLabel5 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLabel4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLabel3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLabel2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents Option11CheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents Option10CheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents OptionCheckBox9 As System.Windows.Forms.CheckBox
+    Friend WithEvents OptionCheckBox8 As System.Windows.Forms.CheckBox
+    Friend WithEvents OptionCheckBox7 As System.Windows.Forms.CheckBox
+    Friend WithEvents OptionCheckBox6 As System.Windows.Forms.CheckBox
+    Friend WithEvents OptionCheckBox5 As System.Windows.Forms.CheckBox
+    Friend WithEvents OptionCheckBox4 As System.Windows.Forms.CheckBox
+    Friend WithEvents OptionCheckBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents OptionCheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents OptionCheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents FileLinkLabel11 As System.Windows.Forms.LinkLabel
+    Friend WithEvents BecsomagolásToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZipMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SevenZipMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GzipMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Bzip2MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TarMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents BecsomagolásToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProgramHozzáadásaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SzűrőHozzáadásaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents KicsomagolásToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents KicsomagolásToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents showftp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FrissítésekKereséseAzInternetenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents ProgressBar2 As System.Windows.Forms.ProgressBar
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents folyamat As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
+    Friend WithEvents KilépésToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AubejMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ÚjFelhasználóToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BejelentkezésMásFelhasználóvalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,52 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ForwardModeItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RareMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FelülírásMegerősítéseToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HcuMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HcrMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OlvassElToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NévjegyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents C1 As System.Windows.Forms.CheckBox
+    Friend WithEvents C5 As System.Windows.Forms.CheckBox
+    Friend WithEvents C4 As System.Windows.Forms.CheckBox
+    Friend WithEvents C3 As System.Windows.Forms.CheckBox
+    Friend WithEvents C2 As System.Windows.Forms.CheckBox
+    Friend WithEvents ScrollBar1 As System.Windows.Forms.VScrollBar
+    Friend WithEvents D1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents C10 As System.Windows.Forms.CheckBox
+    Friend WithEvents C9 As System.Windows.Forms.CheckBox
+    Friend WithEvents C8 As System.Windows.Forms.CheckBox
+    Friend WithEvents C7 As System.Windows.Forms.CheckBox
+    Friend WithEvents C6 As System.Windows.Forms.CheckBox
+    Friend WithEvents C14 As System.Windows.Forms.CheckBox
+    Friend WithEvents C13 As System.Windows.Forms.CheckBox
+    Friend WithEvents C12 As System.Windows.Forms.CheckBox
+    Friend WithEvents C11 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents D14 As System.Windows.Forms.LinkLabel
+    Friend WithEvents D13 As System.Windows.Forms.LinkLabel
+    Friend WithEvents D12 As System.Windows.Forms.LinkLabel
+    Friend WithEvents D11 As System.Windows.Forms.LinkLabel
+    Friend WithEvents D10 As System.Windows.Forms.LinkLabel
+    Friend WithEvents D9 As System.Windows.Forms.LinkLabel
+    Friend WithEvents D8 As System.Windows.Forms.LinkLabel
+    Friend WithEvents D7 As System.Windows.Forms.LinkLabel
+    Friend WithEvents D6 As System.Windows.Forms.LinkLabel
+    Friend WithEvents D5 As System.Windows.Forms.LinkLabel
+    Friend WithEvents D4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents D3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents D2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents F10 As System.Windows.Forms.CheckBox
+    Friend WithEvents F9 As System.Windows.Forms.CheckBox
+    Friend WithEvents F8 As System.Windows.Forms.CheckBox
+    Friend WithEvents F7 As System.Windows.Forms.CheckBox
+    Friend WithEvents F6 As System.Windows.Forms.CheckBox
+    Friend WithEvents F5 As System.Windows.Forms.CheckBox
+    Friend WithEvents F4 As System.Windows.Forms.CheckBox
+    Friend WithEvents F3 As System.Windows.Forms.CheckBox
+    Friend WithEvents F2 As System.Windows.Forms.CheckBox
+End Class

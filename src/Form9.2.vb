@@ -1,0 +1,317 @@
+Partial Public Class Form9
+    Inherits System.Windows.Forms.Form
+
+    Private Sub VScrollBar2_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles VScrollBar2.MouseWheel
+
+    End Sub
+    Private Sub VScrollBar2_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles VScrollBar2.Scroll
+        ' Keeps the left bar at the same position as the right so both lists scroll together.
+        val = VScrollBar2.Value
+        VScrollBar1.Value = CInt(val)
+        RefreshBoard()
+    End Sub
+
+    Private Sub PictureBox2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+        val = 0
+        VScrollBar1.Value = CInt(val)
+        VScrollBar2.Value = CInt(val)
+        ResetPictureImages()
+
+
+        If PictureBox2.BorderStyle = BorderStyle.Fixed3D Then PictureBox2.BorderStyle = BorderStyle.FixedSingle Else PictureBox2.BorderStyle = BorderStyle.Fixed3D
+
+
+        ' Selection flags are cleared for indices 1 to 100000; index 0 is not touched.
+        For _currentIndex = 1 To 100000
+            SelectedLeft(_currentIndex) = False
+            SelectedRight(_currentIndex) = False
+        Next
+
+        hollenyom = 0
+        befekete()
+        RefreshBoard()
+        VScrollBar1.Enabled = True
+        VScrollBar2.Enabled = True
+
+
+        _currentIndex = 1
+        ' Rows are counted by walking Rows(2, i) until the first empty entry, so a gap ends the
+        ' count.
+        Do Until Rows(2, _currentIndex) = ""
+            _currentIndex = _currentIndex + 1
+        Loop
+        _currentIndex = _currentIndex - 1
+
+        ' Maximum is the row count minus 16, so 40 rows give 24. With 16 rows or fewer there is
+        ' nothing to scroll, and both bars are disabled.
+        If (_currentIndex + 9 - 25) > 0 Then
+            VScrollBar1.Maximum = _currentIndex + 9 - 25
+            VScrollBar2.Maximum = _currentIndex + 9 - 25
+        Else
+            VScrollBar1.Maximum = 0
+            VScrollBar2.Maximum = 0
+            VScrollBar1.Enabled = False
+            VScrollBar2.Enabled = False
+        End If
+
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        ' Or evaluates both checks, and the sync starts only if both selected folders exist.
+        If (My.Computer.FileSystem.DirectoryExists(ListBox1.SelectedItem) = False Or My.Computer.FileSystem.DirectoryExists(ListBox2.SelectedItem) = False) Then
+            MsgBox("Az egyik kiválasztott mappa nem létezik!", MsgBoxStyle.Critical)
+        Else
+
+            PictureBox2.BorderStyle = BorderStyle.Fixed3D
+            PictureBox3.BorderStyle = BorderStyle.Fixed3D
+            PictureBox1.BorderStyle = BorderStyle.Fixed3D
+
+            StartSync()
+        End If
+    End Sub
+    Private Sub StartSync()
+        For _currentIndex = 1 To 100000
+            SelectedRight(_currentIndex) = False
+            SelectedLeft(_currentIndex) = False
+        Next
+
+        hollenyom = 0
+        befekete()
+
+        Label1.Visible = True
+        ProgressBar1.Visible = False
+        folyamat.Text = ""
+        Panel4.Visible = True
+
+        Me.Icon = My.Resources.PD50
+        Form1.NotifyIcon1.Icon = My.Resources.PD50
+        Me.Update()
+        Me.Update()
+        ResetPictureImages()
+
+
+        ListBox5.Items.Clear()
+        ListBox3.Items.Clear()
+        ' masol2 and masol3 are consumed character by character in osszhas, so masol22 and masol33
+        ' keep the untouched paths passed to mappa and mappa1.
+        masol2 = ListBox1.Items(ListBox1.SelectedIndex)
+        masol22 = ListBox1.Items(ListBox1.SelectedIndex)
+        masol3 = ListBox2.Items(ListBox2.SelectedIndex)
+        masol33 = ListBox2.Items(ListBox2.SelectedIndex)
+
+
+        ' The group boxes, panels and buttons are disabled while the sync runs and are not
+        ' re-enabled here.
+        PollTimer.Enabled = True
+        GroupBox1.Enabled = False
+        GroupBox2.Enabled = False
+        GroupBox3.Enabled = False
+        Panel1.Enabled = False
+        Panel2.Enabled = False
+        Panel3.Enabled = False
+        Button3.Enabled = False
+        Button4.Enabled = False
+
+
+        SyncWorker.RunWorkerAsync()
+    End Sub
+
+    Private Sub osszhas()
+        Dim y, c As Double
+        Dim talalt As Boolean
+
+
+        ' Clears the extension list from the previous run, stopping at the first empty slot.
+        _currentIndex = 0
+        Do Until vege(_currentIndex) = ""
+            vege(_currentIndex) = ""
+            _currentIndex = _currentIndex + 1
+        Loop
+
+
+        If Form1.CheckBox2.Checked = True Then
+            mindene = False
+            _lineLength = 1
+            _numValue = 0
+            c = 0
+
+
+            ' Runs for indices 1 to sza - 1, and only checked entries contribute.
+            Do Until _lineLength = Form1.sza
+                If Form1.elemekch(_lineLength) = True Then
+
+
+                    If InStr(Form1.elemek(_lineLength), ";") <> 0 Then
+                        _remainingText = Form1.elemek(_lineLength)
+                        Do Until _remainingText = ""
+                            ' Write position is c + _numValue, where c counts entries and
+                            ' _numValue counts extra tokens. For example, an entry yielding three
+                            ' tokens fills slots 0, 1 and 2. _numValue then ends at 2 and c at 1,
+                            ' so the next entry writes slot 3.
+                            vege(c + _numValue) = ReadNextToken()
+                            _numValue = _numValue + 1
+                        Loop
+                        _numValue = _numValue - 1
+                        c = c + 1
+                    Else
+                        ' Entries without a semicolon lose their first two characters.
+                        vege(c + _numValue) = Form1.elemek(_lineLength).Substring(2)
+                        c = c + 1
+                    End If
+                End If
+                _lineLength = _lineLength + 1
+            Loop
+            ' _tempName holds the number of extensions written.
+            _tempName = c + _numValue
+        Else
+            ' With no type filter, vege stays empty, so the duplicate pass below does nothing.
+            mindene = True
+        End If
+
+
+        _currentIndex = 0
+        ' A later repeat of an earlier extension is removed by shifting the rest one slot left,
+        ' and _tempName is reduced to match.
+        Do Until vege(_currentIndex) = ""
+
+            talalt = False
+            For y = 0 To CDbl(_currentIndex - 1)
+                If vege(_currentIndex) = vege(y) Then
+                    talalt = True
+                    Exit For
+                End If
+            Next
+            If talalt = True Then
+                _tempName = CDbl(_tempName) - 1
+                y = _currentIndex
+                Do Until vege(y) = ""
+                    vege(y) = vege(y + 1)
+                    y = y + 1
+                Loop
+                vege(y) = ""
+            End If
+
+            _currentIndex = _currentIndex + 1
+        Loop
+
+
+        talalte = False
+        ' A path containing a dot anywhere skips the folder scan for that side.
+        Do Until Len(masol2) = 0
+            If masol2.Substring(0, 1) = "." Then talalte = True
+            masol2 = masol2.Substring(1)
+        Loop
+        If talalte = False Then mappa(masol22)
+
+        talalte = False
+        Do Until Len(masol3) = 0
+            If masol3.Substring(0, 1) = "." Then talalte = True
+            masol3 = masol3.Substring(1)
+        Loop
+        If talalte = False Then mappa1(masol33)
+
+        ' Set last, after both sides have been scanned.
+        Status(0) = "VEG"
+    End Sub
+
+    Private Sub ellenkellorizni()
+        Dim ee, e1, y As String
+
+        For _currentIndex = 0 To ListBox5.Items.Count - 1
+            ' The last two characters of each item are left out of the comparison.
+            ee = ListBox5.Items.Item(_currentIndex).ToString.ToLower.Substring(0, Len(ListBox5.Items.Item(_currentIndex)) - 2)
+            e1 = ee
+            y = ""
+            Do Until ee.Substring(Len(ee) - 1) = "."
+                y = ee.Substring(Len(ee) - 1) & y
+                ee = ee.Substring(0, Len(ee) - 1)
+
+            Loop
+
+            Dim zz As Double = 0
+            Dim talalt As Boolean = False
+            Do Until vege(zz) = ""
+                ' An item stays only if its lowercased name ends with one of the vege entries,
+                ' which are lowercased at compare time.
+                If vege(zz).ToLower = e1.Substring(Len(e1) - Len(vege(zz))) Then
+                    talalt = True
+                    Exit Do
+                End If
+                zz = zz + 1
+            Loop
+
+
+            If talalt = False Then
+                ' RemoveAt shifts later items while the For bound stays fixed, so the scan
+                ' restarts from the top after each removal.
+                ListBox5.Items.RemoveAt(_currentIndex)
+                ellenkellorizni()
+                Exit Sub
+            End If
+
+        Next
+
+    End Sub
+    Private Sub ellenkellorizni1()
+        Dim ee, e1, y As String
+
+        ' Same filter as ellenkellorizni, applied to ListBox3.
+        For _currentIndex = 0 To ListBox3.Items.Count - 1
+            ee = ListBox3.Items.Item(_currentIndex).ToString.ToLower.Substring(0, Len(ListBox3.Items.Item(_currentIndex)) - 2)
+            e1 = ee
+            y = ""
+            Do Until ee.Substring(Len(ee) - 1) = "."
+                y = ee.Substring(Len(ee) - 1) & y
+                ee = ee.Substring(0, Len(ee) - 1)
+            Loop
+
+            Dim zz As Double = 0
+            Dim talalt As Boolean = False
+            Do Until vege(zz) = ""
+                If vege(zz).ToLower = e1.Substring(Len(e1) - Len(vege(zz))) Then
+                    talalt = True
+                    Exit Do
+                End If
+                zz = zz + 1
+            Loop
+
+
+            If talalt = False Then
+                ListBox3.Items.RemoveAt(_currentIndex)
+                ellenkellorizni1()
+
+                Exit Sub
+            End If
+
+        Next
+
+    End Sub
+    Private Sub kitorol1()
+        ' Only neighbouring items are compared, case-insensitively, so a repeat is removed only
+        ' where it sits next to its twin. Each removal restarts the scan.
+        For _currentIndex = 1 To ListBox3.Items.Count - 1
+
+            If ListBox3.Items(_currentIndex).ToString.ToLower = ListBox3.Items(_currentIndex - 1).ToString.ToLower Then
+                ListBox3.Items.RemoveAt(_currentIndex)
+                kitorol1()
+                Exit Sub
+            End If
+
+        Next
+
+    End Sub
+    Private Sub kitorol()
+        ' Same as kitorol1, applied to ListBox5.
+        For _currentIndex = 1 To ListBox5.Items.Count - 1
+
+            If ListBox5.Items(_currentIndex).ToString.ToLower = ListBox5.Items(_currentIndex - 1).ToString.ToLower Then
+                ListBox5.Items.RemoveAt(_currentIndex)
+                kitorol()
+                Exit Sub
+            End If
+
+        Next
+
+    End Sub
+
+End Class

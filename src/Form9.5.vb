@@ -1,0 +1,292 @@
+Partial Public Class Form9
+    Inherits System.Windows.Forms.Form
+
+
+    ''' <summary>
+    ''' Reads up to the next ";", consumes the ";" and drops the first two characters. For
+    ''' "x:abc;y:d;" it returns "abc" and leaves "y:d;". The text must contain a ";", and the token
+    ''' must be at least two characters long, or Substring throws.
+    ''' </summary>
+    Private Function ReadNextToken()
+        _currentToken = ""
+        'szöveg.
+        While Not _remainingText.Substring(0, 1) = ";"
+            _currentToken = _currentToken & _remainingText.Substring(0, 1)
+            _remainingText = _remainingText.Substring(1)
+        End While
+        _remainingText = _remainingText.Substring(1)
+
+        _currentToken = _currentToken.Substring(2)
+
+        Return _currentToken
+    End Function
+
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim jelentes As String = ""
+        On Error GoTo hiba
+        FolderBrowserDialog1.Description = "Válassza ki a hozzáadandó mappát!"
+
+        FolderBrowserDialog1.ShowDialog()
+        jelentes = FolderBrowserDialog1.SelectedPath
+        ' SelectedPath is reset to "D:\" after every pick, so a cancelled dialog leaves "D:\" and
+        ' is treated as no choice. D:\ itself can therefore never be added.
+        If FolderBrowserDialog1.SelectedPath = "D:\" Then
+            jelentes = ""
+        End If
+
+        If Not jelentes = "" Then
+            If Not ListBox1.Items.Contains(jelentes) Then
+                ListBox1.Items.Add(jelentes)
+            End If
+            ' Selecting the entry raises SelectedIndexChanged, which moves it to the top of the
+            ' list.
+            ListBox1.SelectedItem = jelentes
+        End If
+        FolderBrowserDialog1.SelectedPath = "D:\"
+        FolderBrowserDialog1.Description = ""
+        ResetState()
+        Exit Sub
+hiba:
+        MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
+        FolderBrowserDialog1.Description = ""
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Dim jelentes As String = ""
+        On Error GoTo hiba
+        FolderBrowserDialog1.ShowDialog()
+        jelentes = FolderBrowserDialog1.SelectedPath
+        If FolderBrowserDialog1.SelectedPath = "D:\" Then
+            jelentes = ""
+        End If
+        If Not jelentes = "" Then
+            If Not ListBox2.Items.Contains(jelentes) Then
+                ListBox2.Items.Add(jelentes)
+            End If
+            ListBox2.SelectedItem = jelentes
+        End If
+        FolderBrowserDialog1.SelectedPath = "D:\"
+        ResetState()
+        Exit Sub
+hiba:
+        MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
+    End Sub
+
+    Private Sub ListBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListBox1.KeyDown
+        ' The flag stays set until Shift is released in either list.
+        If e.KeyValue = Keys.ShiftKey Then
+            lenyom = True
+        End If
+    End Sub
+
+    Private Sub ListBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListBox1.KeyUp
+        If e.KeyValue = Keys.ShiftKey Then
+            lenyom = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Moving the picked folder to the top: with items A, B, C and C picked, balot(1)=C,
+    ''' balot(2)=A, balot(3)=B, so the list is rebuilt as C, A, B. Index 0 or no selection skips the
+    ''' reordering.
+    ''' </summary>
+    Private Sub ListBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
+
+
+        If Not ListBox1.SelectedIndex <= 0 Then
+            For _currentIndex = 1 To 100
+                If Not Form1.balot(_currentIndex) = "" Then
+                    Form1.balot(_currentIndex) = ""
+                End If
+            Next _currentIndex
+            If Not ListBox1.SelectedItem = "" Then
+                Form1.balot(1) = ListBox1.SelectedItem
+                ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
+                For _currentIndex = 0 To ListBox1.Items.Count - 1
+                    Form1.balot(_currentIndex + 2) = ListBox1.Items(_currentIndex)
+                Next _currentIndex
+            Else
+                For _currentIndex = 0 To ListBox1.Items.Count - 1
+                    Form1.balot(_currentIndex + 1) = ListBox1.Items(_currentIndex)
+                Next _currentIndex
+            End If
+            ListBox1.Items.Clear()
+
+
+            ' Only slots 1 to 99 are read back, and blank slots are skipped.
+            For _currentIndex = 1 To 99
+                If Not Form1.balot(_currentIndex) = "" Then ListBox1.Items.Add(Form1.balot(_currentIndex))
+            Next _currentIndex
+
+            ' This raises the event again, but index 0 fails the test above, so the reordering
+            ' runs only once per pick.
+            ListBox1.SelectedIndex = 0
+        End If
+        'vezérlő
+        If Not ListBox1.SelectedItem = "" And Not ListBox2.SelectedItem = "" Then
+            Button3.Enabled = True
+        Else
+            Button3.Enabled = False
+        End If
+        ResetState()
+        ' Read after ResetState, because that call can change the label texts.
+        If Not BSlotLabel1.Text = "" Or Not HoverLabel1.Text = "" Then
+            Button4.Enabled = True
+        Else
+            Button4.Enabled = False
+        End If
+    End Sub
+
+    Private Sub ListBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListBox2.KeyDown
+        If e.KeyValue = Keys.ShiftKey Then
+            lenyom = True
+        End If
+    End Sub
+
+    Private Sub ListBox2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListBox2.KeyUp
+        If e.KeyValue = Keys.ShiftKey Then
+            lenyom = False
+        End If
+    End Sub
+
+    Private Sub ListBox2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox2.SelectedIndexChanged
+        If Not ListBox2.SelectedIndex <= 0 Then
+            For _currentIndex = 1 To 100
+                If Not Form1.jobbot(_currentIndex) = "" Then
+                    Form1.jobbot(_currentIndex) = ""
+                End If
+            Next _currentIndex
+            If Not ListBox2.SelectedItem = "" Then
+                Form1.jobbot(1) = ListBox2.SelectedItem
+                ListBox2.Items.RemoveAt(ListBox2.SelectedIndex)
+                For _currentIndex = 0 To ListBox2.Items.Count - 1
+                    Form1.jobbot(_currentIndex + 2) = ListBox2.Items(_currentIndex)
+                Next _currentIndex
+            Else
+                For _currentIndex = 0 To ListBox2.Items.Count - 1
+                    Form1.jobbot(_currentIndex + 1) = ListBox2.Items(_currentIndex)
+                Next _currentIndex
+            End If
+            ListBox2.Items.Clear()
+
+
+            For _currentIndex = 1 To 99
+                If Not Form1.jobbot(_currentIndex) = "" Then ListBox2.Items.Add(Form1.jobbot(_currentIndex))
+            Next _currentIndex
+
+            ListBox2.SelectedIndex = 0
+        End If
+        'vezérlő
+        If Not ListBox1.SelectedItem = "" And Not ListBox2.SelectedItem = "" Then
+            Button3.Enabled = True
+        Else
+            Button3.Enabled = False
+        End If
+        ResetState()
+        If Not BSlotLabel1.Text = "" Or Not HoverLabel1.Text = "" Then
+            Button4.Enabled = True
+        Else
+            Button4.Enabled = False
+        End If
+
+    End Sub
+
+    Private Sub VScrollBar1_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles VScrollBar1.MouseWheel
+
+    End Sub
+
+
+    Private Sub VScrollBar1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScrollBar1.Scroll
+        val = VScrollBar1.Value
+        ' The right bar always follows the left one, so both sides show the same rows.
+        VScrollBar2.Value = val
+        RefreshBoard()
+    End Sub
+
+    Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+        ' The value goes to 0 before Maximum is lowered, so the value stays in range.
+        val = 0
+        VScrollBar1.Value = val
+        VScrollBar2.Value = val
+        ResetPictureImages()
+        If PictureBox1.BorderStyle = BorderStyle.Fixed3D Then
+            PictureBox1.BorderStyle = BorderStyle.FixedSingle
+        Else
+            PictureBox1.BorderStyle = BorderStyle.Fixed3D
+        End If
+
+        ' SelectedLeft and SelectedRight must have an upper bound of at least 100000.
+        For _currentIndex = 1 To 100000
+            SelectedLeft(_currentIndex) = False
+            SelectedRight(_currentIndex) = False
+        Next _currentIndex
+        hollenyom = 0
+        befekete()
+        RefreshBoard()
+
+        VScrollBar1.Enabled = True
+        VScrollBar2.Enabled = True
+
+        _currentIndex = 1
+        ' Counts the filled rows from index 1. Rows needs an empty cell in column 2 after the last
+        ' row.
+        While Not Rows(2, _currentIndex) = ""
+            _currentIndex = _currentIndex + 1
+        End While
+        _currentIndex = _currentIndex - 1
+
+
+        ' With 40 rows, Maximum = 40 + 9 - 25 = 24. With 16 rows or fewer, scrolling is turned
+        ' off.
+        If (_currentIndex + 9 - 25) > 0 Then
+            VScrollBar1.Maximum = (_currentIndex + 9 - 25)
+            VScrollBar2.Maximum = (_currentIndex + 9 - 25)
+        Else
+            VScrollBar1.Maximum = 0
+            VScrollBar2.Maximum = 0
+            VScrollBar1.Enabled = False
+            VScrollBar2.Enabled = False
+        End If
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button5.Click
+        ' With no selection or an empty list, RemoveAt and the reselect throw, and the error is
+        ' skipped.
+        On Error Resume Next
+        ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
+        ' Here Button3 depends on the two lists having equal counts, not on both selections.
+        If ListBox1.Items.Count = ListBox2.Items.Count Then Button3.Enabled = True Else Button3.Enabled = False
+
+        ListBox1.SelectedIndex = 0
+    End Sub
+
+    Private Sub Button6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button6.Click
+        On Error Resume Next
+        ListBox2.Items.RemoveAt(ListBox2.SelectedIndex)
+        If ListBox1.Items.Count = ListBox2.Items.Count Then Button3.Enabled = True Else Button3.Enabled = False
+        ListBox2.SelectedIndex = 0
+    End Sub
+
+    Private Sub Form9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
+
+        For _currentIndex = 1 To 100000
+            SelectedLeft(_currentIndex) = False
+            SelectedRight(_currentIndex) = False
+        Next _currentIndex
+        hollenyom = 0
+        RefreshBoard()
+        befekete()
+
+    End Sub
+
+    Private Sub Form9_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyValue = Keys.ShiftKey Then
+            lenyom = True
+        End If
+    End Sub
+
+    Private Sub B1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel1.Click
+        lny(1, "b")
+    End Sub
+
+End Class
