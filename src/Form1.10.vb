@@ -12,10 +12,10 @@ Partial Public Class Form1
         Dim newfile As String = honnan
         ' InStr is 1-based, so Substring(InStr) drops everything up to and including the first
         ' backslash. "C:\a\b.txt" becomes "a\b.txt", then "b.txt".
-        While InStr(newfile, "\") <> 0
-            newfile = newfile.Substring(InStr(newfile, "\"))
+        While InStr(newfile, Elvalaszto) <> 0
+            newfile = newfile.Substring(InStr(newfile, Elvalaszto))
         End While
-        MirrorPath = hova & "\" & newfile
+        MirrorPath = hova & Elvalaszto & newfile
         If My.Computer.FileSystem.FileExists(honnan) Then
             ' Longer paths show only their last 90 characters, so the status text stays readable.
             If Len(honnan) > 90 Then
@@ -230,10 +230,10 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub masolasq(ByVal honnan As String, ByVal hova As String)
         Dim newfile As String = honnan
-        While InStr(newfile, "\") <> 0
-            newfile = newfile.Substring(InStr(newfile, "\"))
+        While InStr(newfile, Elvalaszto) <> 0
+            newfile = newfile.Substring(InStr(newfile, Elvalaszto))
         End While
-        MirrorPath = hova & "\" & newfile
+        MirrorPath = hova & Elvalaszto & newfile
         If My.Computer.FileSystem.FileExists(honnan) Then
             If Len(honnan) > 90 Then
                 folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
@@ -379,8 +379,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub masolasf(ByVal honnan As String)
         Dim newfile As String = honnan
-        While InStr(newfile, "\") <> 0
-            newfile = newfile.Substring(InStr(newfile, "\"))
+        While InStr(newfile, Elvalaszto) <> 0
+            newfile = newfile.Substring(InStr(newfile, Elvalaszto))
         End While
         MirrorPath = "/" & newfile
         If My.Computer.FileSystem.FileExists(honnan) Then
@@ -417,8 +417,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub smasolasf(ByVal honnan As String, ByRef sftp As Sftp)
         Dim newfile As String = honnan
-        While InStr(newfile, "\") <> 0
-            newfile = newfile.Substring(InStr(newfile, "\"))
+        While InStr(newfile, Elvalaszto) <> 0
+            newfile = newfile.Substring(InStr(newfile, Elvalaszto))
         End While
         MirrorPath = "/" & newfile
         If My.Computer.FileSystem.FileExists(honnan) Then
@@ -470,19 +470,19 @@ Partial Public Class Form1
         mithajt(3) = "PM|" & _fileList.Count
         mithajt(6) = "UPD"
         Dim newfile As String = mit
-        While InStr(newfile, "\") <> 0
-            newfile = newfile.Substring(InStr(newfile, "\"))
+        While InStr(newfile, Elvalaszto) <> 0
+            newfile = newfile.Substring(InStr(newfile, Elvalaszto))
         End While
-        If My.Computer.FileSystem.DirectoryExists(hova & "\" & newfile) = False Then
+        If My.Computer.FileSystem.DirectoryExists(hova & Elvalaszto & newfile) = False Then
             ' Creates only the top folder. Per-file subfolders are left to mappa in the loop.
-            MkDir(hova & "\" & newfile)
+            MkDir(hova & Elvalaszto & newfile)
         End If
         Dim i As Integer
         For i = 1 To _fileList.Count
             RetryText = _fileList(i)
             ' The relative part keeps its leading backslash. mit "C:\src\docs" with file
             ' "C:\src\docs\a\b.txt" and hova "D:\bak" gives "D:\bak\docs\a\b.txt".
-            TempText = hova & "\" & newfile & _fileList(i).ToString.Substring(Len(mit))
+            TempText = hova & Elvalaszto & newfile & _fileList(i).ToString.Substring(Len(mit))
             mappa(TempText)
             ' The target is passed first and the source second.
             SyncFileTwoWay(TempText, RetryText)
@@ -498,16 +498,16 @@ Partial Public Class Form1
         mithajt(3) = "PM|" & _fileList.Count
         mithajt(6) = "UPD"
         Dim newfile As String = mit
-        While InStr(newfile, "\") <> 0
-            newfile = newfile.Substring(InStr(newfile, "\"))
+        While InStr(newfile, Elvalaszto) <> 0
+            newfile = newfile.Substring(InStr(newfile, Elvalaszto))
         End While
-        If My.Computer.FileSystem.DirectoryExists(hova & "\" & newfile) = False Then
-            MkDir(hova & "\" & newfile)
+        If My.Computer.FileSystem.DirectoryExists(hova & Elvalaszto & newfile) = False Then
+            MkDir(hova & Elvalaszto & newfile)
         End If
         Dim i As Integer
         For i = 1 To _fileList.Count
             RetryText = _fileList(i)
-            TempText = hova & "\" & newfile & _fileList(i).ToString.Substring(Len(mit))
+            TempText = hova & Elvalaszto & newfile & _fileList(i).ToString.Substring(Len(mit))
             mappa(TempText)
             SyncFileOneWay(TempText, RetryText)
         Next i
@@ -521,16 +521,16 @@ Partial Public Class Form1
         CollectFiles(mit)
         mithajt(3) = "PM|" & _fileList.Count
         Dim newfile As String = mit
-        While InStr(newfile, "\") <> 0
-            newfile = newfile.Substring(InStr(newfile, "\"))
+        While InStr(newfile, Elvalaszto) <> 0
+            newfile = newfile.Substring(InStr(newfile, Elvalaszto))
         End While
-        If My.Computer.FileSystem.DirectoryExists(hova & "\" & newfile) = False Then
-            MkDir(hova & "\" & newfile)
+        If My.Computer.FileSystem.DirectoryExists(hova & Elvalaszto & newfile) = False Then
+            MkDir(hova & Elvalaszto & newfile)
         End If
         Dim i As Integer
         For i = 1 To _fileList.Count
             RetryText = _fileList(i)
-            TempText = hova & "\" & newfile & _fileList(i).ToString.Substring(Len(mit))
+            TempText = hova & Elvalaszto & newfile & _fileList(i).ToString.Substring(Len(mit))
             mappa(TempText)
             SyncFileOneWay(TempText, RetryText)
         Next i
@@ -545,16 +545,16 @@ Partial Public Class Form1
         mithajt(3) = "PM|" & _fileList.Count
         mithajt(6) = "UPD"
         Dim newfile As String = mit
-        While InStr(newfile, "\") <> 0
-            newfile = newfile.Substring(InStr(newfile, "\"))
+        While InStr(newfile, Elvalaszto) <> 0
+            newfile = newfile.Substring(InStr(newfile, Elvalaszto))
         End While
-        If My.Computer.FileSystem.DirectoryExists(hova & "\" & newfile) = False Then
-            MkDir(hova & "\" & newfile)
+        If My.Computer.FileSystem.DirectoryExists(hova & Elvalaszto & newfile) = False Then
+            MkDir(hova & Elvalaszto & newfile)
         End If
         Dim i As Integer
         For i = 1 To _fileList.Count
             RetryText = _fileList(i)
-            TempText = hova & "\" & newfile & _fileList(i).ToString.Substring(Len(mit))
+            TempText = hova & Elvalaszto & newfile & _fileList(i).ToString.Substring(Len(mit))
             mappa(TempText)
             SyncFilePair(TempText, RetryText)
         Next i

@@ -16,17 +16,17 @@ Partial Public Class Form1
         Dim mymag As String = mit
         ' Keeps only the text after the last backslash, e.g. C:\data\photos gives photos. A
         ' trailing backslash leaves it empty.
-        Do While InStr(mymag, "\") <> 0
-            mymag = mymag.Substring(InStr(mymag, "\"))
+        Do While InStr(mymag, Elvalaszto) <> 0
+            mymag = mymag.Substring(InStr(mymag, Elvalaszto))
         Loop
-        If My.Computer.FileSystem.DirectoryExists(hova & "\" & mymag) = False Then
-            MkDir(hova & "\" & mymag)
+        If My.Computer.FileSystem.DirectoryExists(hova & Elvalaszto & mymag) = False Then
+            MkDir(hova & Elvalaszto & mymag)
         End If
         For sd1 As Integer = 1 To _fileList.Count
             RetryText = _fileList(sd1)
             ' With mit = C:\data\photos and hova = D:\backup, C:\data\photos\2\a.jpg maps to
             ' D:\backup\photos\2\a.jpg. Substring(Len(mit)) keeps the leading backslash.
-            TempText = hova & "\" & mymag & _fileList(sd1).ToString.Substring(Len(mit))
+            TempText = hova & Elvalaszto & mymag & _fileList(sd1).ToString.Substring(Len(mit))
             mappa(TempText)
             SyncFilePairReversed(TempText, RetryText)
         Next
@@ -38,8 +38,8 @@ Partial Public Class Form1
         mithajt(3) = "PM|" & _fileList.Count
         mithajt(6) = "UPD"
         Dim mymag As String = mit
-        Do While InStr(mymag, "\") <> 0
-            mymag = mymag.Substring(InStr(mymag, "\"))
+        Do While InStr(mymag, Elvalaszto) <> 0
+            mymag = mymag.Substring(InStr(mymag, Elvalaszto))
         Loop
         For sd1 As Integer = 1 To _fileList.Count
             RetryText = _fileList(sd1)
@@ -59,8 +59,8 @@ Partial Public Class Form1
         mithajt(3) = "PM|" & _fileList.Count
         mithajt(6) = "UPD"
         Dim mymag As String = mit
-        Do While InStr(mymag, "\") <> 0
-            mymag = mymag.Substring(InStr(mymag, "\"))
+        Do While InStr(mymag, Elvalaszto) <> 0
+            mymag = mymag.Substring(InStr(mymag, Elvalaszto))
         Loop
         ' The remote folder almappa/mymag is made before any upload, since every file is written
         ' beneath it.

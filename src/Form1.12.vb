@@ -231,7 +231,7 @@ vvvvvvvvv1:
         ExtraText = wa
         ' This trims back to the last backslash and then drops it, leaving the parent folder. For
         ' example, "C:\a\b\c.txt" gives "C:\a\b".
-        While ExtraText.Substring(Len(ExtraText) - 1) <> "\"
+        While ExtraText.Substring(Len(ExtraText) - 1) <> Elvalaszto
             ExtraText = ExtraText.Substring(0, Len(ExtraText) - 1)
         End While
         ExtraText = ExtraText.Substring(0, Len(ExtraText) - 1)
@@ -272,22 +272,22 @@ vvvvvvvvv1:
             ' drained with Dir() before the next Dir(pattern) call, because a new pattern restarts
             ' Dir's enumeration.
             For j = 0 To CopiedBytes - 1
-                otherthing = Dir(directory & "\*." & vege(j))
+                otherthing = Dir(directory & Elvalaszto & "*." & vege(j))
 vv:
                 If otherthing <> "" Then
                     ' Collection.Add without a key keeps duplicates. An extension listed twice in
                     ' vege adds its files twice.
-                    _fileList.Add(directory & "\" & otherthing)
+                    _fileList.Add(directory & Elvalaszto & otherthing)
                     otherthing = Dir()
                     GoTo vv
                 End If
             Next
 
         Else
-            otherthing = Dir(directory & "\")
+            otherthing = Dir(directory & Elvalaszto)
 vvvv:
             If otherthing <> "" Then
-                _fileList.Add(directory & "\" & otherthing)
+                _fileList.Add(directory & Elvalaszto & otherthing)
                 otherthing = Dir()
                 GoTo vvvv
             End If
@@ -307,14 +307,14 @@ vvvv:
             If IsPaused = False Then
                 For j = 0 To CopiedBytes - 1
                     storage1 = d.Item(i)
-                    otherthing = Dir(storage1 & "\*." & vege(j))
+                    otherthing = Dir(storage1 & Elvalaszto & "*." & vege(j))
                     While otherthing <> ""
-                        _fileList.Add(storage1 & "\" & otherthing)
+                        _fileList.Add(storage1 & Elvalaszto & otherthing)
                         otherthing = Dir()
                     End While
                 Next
             Else
-                storage1 = d.Item(i) & "\"
+                storage1 = d.Item(i) & Elvalaszto
                 otherthing = Dir(storage1)
 
                 While otherthing <> ""

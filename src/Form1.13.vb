@@ -270,10 +270,10 @@ hibs:
         Form7.ritkment = hovamentritka
         Form7.gyakment = hovamentgyakori
         If hovamentritka = "" Then
-            hovamentritka = "C:\"
+            hovamentritka = "C:/"
         End If
         If hovamentgyakori = "" Then
-            hovamentgyakori = "C:\"
+            hovamentgyakori = "C:/"
         End If
         Form7.Label5.Text = "Mentés helye: " & hovamentritka
         Form7.Label1.Text = "Mentés helye: " & hovamentgyakori

@@ -227,13 +227,13 @@ Partial Public Class Form1
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         On Error Resume Next
         If CheckBox1.Checked = False Then
-            Kill("C:\Documents and Settings\All Users\Start Menu\Programs\Indítópult\Szinkronizalas.lnk")
+            Kill("C:/Documents and Settings/All Users/Start Menu/Programs/Indítópult/Szinkronizalas.lnk")
         Else
-            If My.Computer.FileSystem.FileExists("C:\Program Files\zenmevex\Szinkronizalas\Szinkronizalas.lnk") Then
-                My.Computer.FileSystem.CopyFile("C:\Program Files\zenmevex\Szinkronizalas\Szinkronizalas.lnk", "C:\Documents and Settings\All Users\Start Menu\Programs\Indítópult\Szinkronizalas.lnk")
+            If My.Computer.FileSystem.FileExists("C:/Program Files/zenmevex/Szinkronizalas/Szinkronizalas.lnk") Then
+                My.Computer.FileSystem.CopyFile("C:/Program Files/zenmevex/Szinkronizalas/Szinkronizalas.lnk", "C:/Documents and Settings/All Users/Start Menu/Programs/Indítópult/Szinkronizalas.lnk")
             Else
                 If My.Computer.Network.IsAvailable Then
-                    letolt("http://downloads.example/Szinkronizalas/Szinkronizalas.lnk", "C:\Documents and Settings\All Users\Start Menu\Programs\Indítópult\Szinkronizalas.lnk")
+                    letolt("http://downloads.example/Szinkronizalas/Szinkronizalas.lnk", "C:/Documents and Settings/All Users/Start Menu/Programs/Indítópult/Szinkronizalas.lnk")
                 Else
                     MsgBox("Ehhez a művelethez internet kapcsolatra van szüksége!", MsgBoxStyle.Critical)
                     CheckBox1.Checked = False
@@ -318,7 +318,7 @@ Partial Public Class Form1
 
     Private Sub KilépésToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KilépésToolStripMenuItem.Click
         NotifyIcon1.Visible = False
-        SaveState("C:\Program Files\zenmevex\Szinkronizalas\szinkronizal.skr")
+        SaveState("C:/Program Files/zenmevex/Szinkronizalas/szinkronizal.skr")
         End
 
 
@@ -394,11 +394,11 @@ Partial Public Class Form1
                 hovanevju = hovanevju.Substring(1)
             Loop
             hovanevju = hovanevju.Substring(1)
-            If PathItems(1) = "Outlook Express" Then szinkprogram(1) = "C:\Documents and Settings\" & hovanevju & "\Local Settings\Application Data\Identities¤"
-            If PathItems(2) = "Outlook" Then szinkprogram(2) = "C:\Documents and Settings\" & hovanevju & "\Local Settings\Application Data\Microsoft\Outlook¤"
-            If PathItems(3) = "Mozilla Firefox" Then szinkprogram(3) = "C:\Documents and Settings\" & hovanevju & "\Application Data\Mozilla¤"
-            If PathItems(4) = "Internet Explorer" Then szinkprogram(4) = "C:\Documents and Settings\" & hovanevju & "\Favorites¤"
-            SaveState("C:\Program Files\zenmevex\Szinkronizalas\szinkronizal.skr")
+            If PathItems(1) = "Outlook Express" Then szinkprogram(1) = "C:/Documents and Settings/" & hovanevju & "/Local Settings/Application Data/Identities¤"
+            If PathItems(2) = "Outlook" Then szinkprogram(2) = "C:/Documents and Settings/" & hovanevju & "/Local Settings/Application Data/Microsoft/Outlook¤"
+            If PathItems(3) = "Mozilla Firefox" Then szinkprogram(3) = "C:/Documents and Settings/" & hovanevju & "/Application Data/Mozilla¤"
+            If PathItems(4) = "Internet Explorer" Then szinkprogram(4) = "C:/Documents and Settings/" & hovanevju & "/Favorites¤"
+            SaveState("C:/Program Files/zenmevex/Szinkronizalas/szinkronizal.skr")
             irog2()
         End If
     End Sub
@@ -412,7 +412,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MódosításokMentéseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MódosításokMentéseToolStripMenuItem.Click
-        SaveState("C:\Program Files\zenmevex\Szinkronizalas\szinkronizal.skr")
+        SaveState("C:/Program Files/zenmevex/Szinkronizalas/szinkronizal.skr")
 
     End Sub
 
@@ -442,11 +442,11 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub modm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles modm.Click
-        SaveState("C:\Program Files\zenmevex\Szinkronizalas\szinkronizal.skr")
+    Private Sub modm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModifyToolStripMenuItem.Click
+        SaveState("C:/Program Files/zenmevex/Szinkronizalas/szinkronizal.skr")
     End Sub
 
-    Private Sub val_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles val.Click
+    Private Sub val_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ValidateToolStripMenuItem.Click
         If MsgBox("Biztos benne, hogy visszaállítja mentéseit?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
             Dim hol As Integer
@@ -469,11 +469,11 @@ Partial Public Class Form1
                 hovanevju = hovanevju.Substring(1)
             Loop
             hovanevju = hovanevju.Substring(1)
-            If PathItems(1) = "Outlook Express" Then szinkprogram(1) = "C:\Documents and Settings\" & hovanevju & "\Local Settings\Application Data\Identities¤"
-            If PathItems(2) = "Outlook" Then szinkprogram(2) = "C:\Documents and Settings\" & hovanevju & "\Local Settings\Application Data\Microsoft\Outlook¤"
-            If PathItems(3) = "Mozilla Firefox" Then szinkprogram(3) = "C:\Documents and Settings\" & hovanevju & "\Application Data\Mozilla¤"
-            If PathItems(4) = "Internet Explorer" Then szinkprogram(4) = "C:\Documents and Settings\" & hovanevju & "\Favorites¤"
-            SaveState("C:\Program Files\zenmevex\Szinkronizalas\szinkronizal.skr")
+            If PathItems(1) = "Outlook Express" Then szinkprogram(1) = "C:/Documents and Settings/" & hovanevju & "/Local Settings/Application Data/Identities¤"
+            If PathItems(2) = "Outlook" Then szinkprogram(2) = "C:/Documents and Settings/" & hovanevju & "/Local Settings/Application Data/Microsoft/Outlook¤"
+            If PathItems(3) = "Mozilla Firefox" Then szinkprogram(3) = "C:/Documents and Settings/" & hovanevju & "/Application Data/Mozilla¤"
+            If PathItems(4) = "Internet Explorer" Then szinkprogram(4) = "C:/Documents and Settings/" & hovanevju & "/Favorites¤"
+            SaveState("C:/Program Files/zenmevex/Szinkronizalas/szinkronizal.skr")
             irog2()
         End If
 

@@ -6,7 +6,7 @@ Partial Public Class Form1
     End Sub
     Private Sub BiztonságiMásolóIndításaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BiztonságiMásolóIndításaToolStripMenuItem.Click
         On Error GoTo HIBA
-        Shell("C:\Program Files\zenmevex\Backup Maker\Backup Maker.exe", AppWinStyle.NormalFocus, False, -1)
+        Shell("C:/Program Files/zenmevex/Backup Maker/Backup Maker.exe", AppWinStyle.NormalFocus, False, -1)
         Exit Sub
 HIBA:
         MsgBox("A Biztonsági Másoló indítása során hiba lépett fel.", MsgBoxStyle.Critical)
@@ -56,11 +56,11 @@ HIBA:
         On Error GoTo HIBA
         ElapsedFourth = 0
         If My.Computer.Network.IsAvailable = True Then
-            letolt("http://updates.example/Szinkronizalas/version.txt", "C:\Program Files\zenmevex\Szinkronizalas\version1.txt")
+            letolt("http://updates.example/Szinkronizalas/version.txt", "C:/Program Files/zenmevex/Szinkronizalas/version1.txt")
             buffer1 = ""
             buffer2 = ""
             filenum = FreeFile()
-            FileOpen(filenum, "C:\Program Files\zenmevex\Szinkronizalas\version1.txt", OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
+            FileOpen(filenum, "C:/Program Files/zenmevex/Szinkronizalas/version1.txt", OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
             Do While Not EOF(filenum) ' Check for end of file.
                 buffer1 = LineInput(filenum) ' Read line into variable.
                 buffer2 = buffer2 & buffer1 & vbCrLf ' Add to text variable.
@@ -69,7 +69,7 @@ HIBA:
             Dim UjVerziodouble As Double
             UjVerziodouble = buffer1
             filenum = FreeFile()
-            FileOpen(filenum, "C:\Program Files\zenmevex\Szinkronizalas\version.txt", OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
+            FileOpen(filenum, "C:/Program Files/zenmevex/Szinkronizalas/version.txt", OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
             Do While Not EOF(filenum) ' Check for end of file.
                 buffer1 = LineInput(filenum) ' Read line into variable.
                 buffer2 = buffer2 & buffer1 & vbCrLf ' Add to text variable.
@@ -81,13 +81,13 @@ HIBA:
                 IsMs = False
                 If MsgBox("A Szinkronizálás nevű programnak megjelent egy új verziója. Le kívánja tölteni?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     IsMs = True
-                    If My.Computer.FileSystem.FileExists("C:\Program Files\zenmevex\Szinkronizalas\Szinkronizalas.lnk") = True Then
-                        letolt("http://updates.example/Szinkronizalas/Szinkronizalas.lnk", "C:\Program Files\zenmevex\Szinkronizalas\Szinkronizalas.lnk")
+                    If My.Computer.FileSystem.FileExists("C:/Program Files/zenmevex/Szinkronizalas/Szinkronizalas.lnk") = True Then
+                        letolt("http://updates.example/Szinkronizalas/Szinkronizalas.lnk", "C:/Program Files/zenmevex/Szinkronizalas/Szinkronizalas.lnk")
                     End If
-                    SaveState("C:\Program Files\zenmevex\Szinkronizalas\szinkronizal.skr")
-                    letolt("http://updates.example/Szinkronizalas/version.txt", "C:\Program Files\zenmevex\Szinkronizalas\version.txt")
-                    letolt("http://updates.example/Szinkronizalas/Update.exe", "C:\Program Files\zenmevex\Szinkronizalas\Update.exe")
-                    Shell(Convert.ToChar(34) & "C:\Program Files\zenmevex\Szinkronizalas\Update.exe" & Convert.ToChar(34), AppWinStyle.NormalFocus, False, -1)
+                    SaveState("C:/Program Files/zenmevex/Szinkronizalas/szinkronizal.skr")
+                    letolt("http://updates.example/Szinkronizalas/version.txt", "C:/Program Files/zenmevex/Szinkronizalas/version.txt")
+                    letolt("http://updates.example/Szinkronizalas/Update.exe", "C:/Program Files/zenmevex/Szinkronizalas/Update.exe")
+                    Shell(Convert.ToChar(34) & "C:/Program Files/zenmevex/Szinkronizalas/Update.exe" & Convert.ToChar(34), AppWinStyle.NormalFocus, False, -1)
                     End
                 Else
                     IsMs = True

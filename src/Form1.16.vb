@@ -419,47 +419,47 @@ Partial Public Class Form1
     ''' Passes an absolute list index: the screen row plus FirstScrollBar.Value. ShowSyncEntry
     ''' therefore receives a slot, not a row.
     ''' </summary>
-    Private Sub Sz1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz1.LinkClicked
+    Private Sub Sz1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkOne.LinkClicked
         ShowSyncEntry(1 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub Sz2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz2.LinkClicked
+    Private Sub Sz2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkTwo.LinkClicked
         ShowSyncEntry(2 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub Sz3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz3.LinkClicked
+    Private Sub Sz3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkThree.LinkClicked
         ShowSyncEntry(3 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub Sz4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz4.LinkClicked
+    Private Sub Sz4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkFour.LinkClicked
         ShowSyncEntry(4 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub Sz5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz5.LinkClicked
+    Private Sub Sz5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkFive.LinkClicked
         ShowSyncEntry(5 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub Sz6_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz6.LinkClicked
+    Private Sub Sz6_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkSix.LinkClicked
         ShowSyncEntry(6 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub Sz7_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz7.LinkClicked
+    Private Sub Sz7_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkSeven.LinkClicked
         ShowSyncEntry(7 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub Sz8_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz8.LinkClicked
+    Private Sub Sz8_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkEight.LinkClicked
         ShowSyncEntry(8 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub Sz9_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz9.LinkClicked
+    Private Sub Sz9_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkNine.LinkClicked
         ShowSyncEntry(9 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub Sz10_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz10.LinkClicked
+    Private Sub Sz10_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkTen.LinkClicked
         ShowSyncEntry(10 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub Sz11_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz11.LinkClicked
+    Private Sub Sz11_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkEleven.LinkClicked
         ShowSyncEntry(11 + FirstScrollBar.Value)
     End Sub
 
@@ -467,47 +467,47 @@ Partial Public Class Form1
     ''' Same mapping as Sz, so the FT link on a row always acts on the entry that row currently
     ''' shows.
     ''' </summary>
-    Private Sub FT1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT1.LinkClicked
+    Private Sub FT1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkOne.LinkClicked
         DeleteSyncItem(1 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub FT2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT2.LinkClicked
+    Private Sub FT2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkTwo.LinkClicked
         DeleteSyncItem(2 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub FT3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT3.LinkClicked
+    Private Sub FT3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkThree.LinkClicked
         DeleteSyncItem(3 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub FT4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT4.LinkClicked
+    Private Sub FT4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkFour.LinkClicked
         DeleteSyncItem(4 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub FT5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT5.LinkClicked
+    Private Sub FT5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkFive.LinkClicked
         DeleteSyncItem(5 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub FT6_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT6.LinkClicked
+    Private Sub FT6_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkSix.LinkClicked
         DeleteSyncItem(6 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub FT7_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT7.LinkClicked
+    Private Sub FT7_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkSeven.LinkClicked
         DeleteSyncItem(7 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub FT8_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT8.LinkClicked
+    Private Sub FT8_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkEight.LinkClicked
         DeleteSyncItem(8 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub FT9_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT9.LinkClicked
+    Private Sub FT9_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkNine.LinkClicked
         DeleteSyncItem(9 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub FT10_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT10.LinkClicked
+    Private Sub FT10_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkTen.LinkClicked
         DeleteSyncItem(10 + FirstScrollBar.Value)
     End Sub
 
-    Private Sub FT11_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT11.LinkClicked
+    Private Sub FT11_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkEleven.LinkClicked
         DeleteSyncItem(11 + FirstScrollBar.Value)
     End Sub
 
@@ -539,94 +539,94 @@ Partial Public Class Form1
     ''' Passes the screen row plus ScrollBarThree.Value, so DeleteProgramItem receives an absolute
     ''' slot.
     ''' </summary>
-    Private Sub FD1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FD1.LinkClicked
+    Private Sub FD1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FdLinkOne.LinkClicked
         DeleteProgramItem(1 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub FD2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FD2.LinkClicked
+    Private Sub FD2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FdLinkTwo.LinkClicked
         DeleteProgramItem(2 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub FD3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FD3.LinkClicked
+    Private Sub FD3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FdLinkThree.LinkClicked
         DeleteProgramItem(3 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub FD4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FD4.LinkClicked
+    Private Sub FD4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FdLinkFour.LinkClicked
         DeleteProgramItem(4 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub FD5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FD5.LinkClicked
+    Private Sub FD5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FdLinkFive.LinkClicked
         DeleteProgramItem(5 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub FD6_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FD6.LinkClicked
+    Private Sub FD6_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FdLinkSix.LinkClicked
         DeleteProgramItem(6 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub FD7_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FD7.LinkClicked
+    Private Sub FD7_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FdLinkSeven.LinkClicked
         DeleteProgramItem(7 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub FD8_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FD8.LinkClicked
+    Private Sub FD8_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FdLinkEight.LinkClicked
         DeleteProgramItem(8 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub FD9_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FD9.LinkClicked
+    Private Sub FD9_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FdLinkNine.LinkClicked
         DeleteProgramItem(9 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub FD10_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FD10.LinkClicked
+    Private Sub FD10_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FdLinkTen.LinkClicked
         DeleteProgramItem(10 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub FD11_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FD11.LinkClicked
+    Private Sub FD11_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FileLinkLabel11.LinkClicked
         DeleteProgramItem(11 + ScrollBarThree.Value)
     End Sub
 
     ''' <summary>
     ''' Same row-to-slot mapping as the FD handlers; szer1 receives the absolute index.
     ''' </summary>
-    Private Sub E1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E1.LinkClicked
+    Private Sub E1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         szer1(1 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub E2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E2.LinkClicked
+    Private Sub E2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         szer1(2 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub E3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E3.LinkClicked
+    Private Sub E3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
         szer1(3 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub E4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E4.LinkClicked
+    Private Sub E4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel4.LinkClicked
         szer1(4 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub E5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E5.LinkClicked
+    Private Sub E5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel5.LinkClicked
         szer1(5 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub E6_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E6.LinkClicked
+    Private Sub E6_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkSix.LinkClicked
         szer1(6 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub E7_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E7.LinkClicked
+    Private Sub E7_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkSeven.LinkClicked
         szer1(7 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub E8_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E8.LinkClicked
+    Private Sub E8_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkEight.LinkClicked
         szer1(8 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub E9_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E9.LinkClicked
+    Private Sub E9_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkNine.LinkClicked
         szer1(9 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub E10_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E10.LinkClicked
+    Private Sub E10_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkTen.LinkClicked
         szer1(10 + ScrollBarThree.Value)
     End Sub
 
-    Private Sub E11_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E11.LinkClicked
+    Private Sub E11_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkEleven.LinkClicked
         szer1(11 + ScrollBarThree.Value)
     End Sub
 

@@ -62,7 +62,7 @@ Partial Public Class Form1
 
         ' Extraction only starts when 7za.exe exists at this fixed path. Otherwise the message
         ' asks the user to go online so the program can update itself.
-        If My.Computer.FileSystem.FileExists("C:\Program Files\zenmevex\7za.exe") Then
+        If My.Computer.FileSystem.FileExists("C:/Program Files/zenmevex/7za.exe") Then
             FolderBrowserDialog1.Description = "Válassza ki a célmappát, ahova a program a kicsomagolást végezze!"
             betolt1()
             ' An empty filename after betolt1 skips the whole run, and the UI stays unlocked.
@@ -94,7 +94,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub BecsomagolásToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles BecsomagolásToolStripMenuItem1.Click
-        If My.Computer.FileSystem.FileExists("C:\Program Files\zenmevex\7za.exe") Then
+        If My.Computer.FileSystem.FileExists("C:/Program Files/zenmevex/7za.exe") Then
             becsomagol()
         Else
             MsgBox("Csatlakozzon az internethez, hogy a program frissíthesse magát!", MsgBoxStyle.Critical)
@@ -367,7 +367,7 @@ futofasz0:
         NotifyIcon1.Visible = False
         ' End on the next line stops the process at once without running closing events. The state
         ' has to be written here first.
-        SaveState("C:\Program Files\zenmevex\Szinkronizalas\szinkronizal.skr")
+        SaveState("C:/Program Files/zenmevex/Szinkronizalas/szinkronizal.skr")
         End
     End Sub
 
@@ -467,22 +467,22 @@ futofasz0:
     ''' "VEG" is written only after the sync call returns, so it marks completion. An exception in
     ''' the call skips it. mithajt must already hold at least one element.
     ''' </summary>
-    Private Sub BW1_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles BW1.DoWork
+    Private Sub BW1_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles ForwardWorker.DoWork
         SyncAllFiles()
         mithajt(0) = "VEG"
     End Sub
 
-    Private Sub Bw2_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles BW2.DoWork
+    Private Sub Bw2_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles ReverseWorker.DoWork
         snkq()
         mithajt(0) = "VEG"
     End Sub
 
-    Private Sub BW3_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles BW3.DoWork
+    Private Sub BW3_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles CombinedWorker.DoWork
         snkw()
         mithajt(0) = "VEG"
     End Sub
 
-    Private Sub BW4_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles BW4.DoWork
+    Private Sub BW4_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles DefaultWorker.DoWork
         SyncAllFilesEx()
         mithajt(0) = "VEG"
     End Sub

@@ -196,51 +196,51 @@ End Sub
 
                 For i = 1 To fajlkuld.ListBox1.SelectedItems.Count
                     'LETÖLTÉS
-                    My.Computer.Network.DownloadFile("ftp://zenmevex:<PASSWORD>@ftp.example/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "C:\Program Files\zenmevex\Szinkronizalas\kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "", "", False, 100000, True)
+                    My.Computer.Network.DownloadFile("ftp://zenmevex:<PASSWORD>@ftp.example/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "", "", False, 100000, True)
 
                     'KIÍRÁS
-                    filename = "C:\Program Files\zenmevex\Szinkronizalas\kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr"
+                    filename = "C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr"
                     filenum = FreeFile()
                     FileOpen(filenum, filename, OpenMode.Input)
                     bb = LineInput(filenum)
                     FileClose(filenum)
 
-                    filename = "C:\Program Files\zenmevex\Szinkronizalas\kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr"
+                    filename = "C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr"
                     filenum = FreeFile()
                     FileOpen(filenum, filename, OpenMode.Output)
                     PrintLine(filenum, bb & DateTime.Now & "|" & mittoltfel & "<>")
                     FileClose(filenum)
 
                     'FEL
-                    My.Computer.Network.UploadFile("C:\Program Files\zenmevex\Szinkronizalas\kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "ftp://zenmevex:<PASSWORD>@ftp.example/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "", "", False, 100000)
+                    My.Computer.Network.UploadFile("C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "ftp://zenmevex:<PASSWORD>@ftp.example/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "", "", False, 100000)
 
                     'TÖRLÉS
-                    My.Computer.FileSystem.DeleteFile("C:\Program Files\zenmevex\Szinkronizalas\kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr")
+                    My.Computer.FileSystem.DeleteFile("C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr")
                 Next
             Else
                 If Message = "FTP" Then
                     For i = 1 To fajlkuld.ListBox1.SelectedItems.Count
                         'LETÖLTÉS
-                        My.Computer.Network.DownloadFile("ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & alma & "/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "C:\Program Files\zenmevex\Szinkronizalas\kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "", "", False, 100000, True)
+                        My.Computer.Network.DownloadFile("ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & alma & "/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "", "", False, 100000, True)
 
                         'KIÍRÁS
-                        filename = "C:\Program Files\zenmevex\Szinkronizalas\kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr"
+                        filename = "C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr"
                         filenum = FreeFile()
                         FileOpen(filenum, filename, OpenMode.Input)
                         bb2 = LineInput(filenum)
                         FileClose(filenum)
 
-                        filename = "C:\Program Files\zenmevex\Szinkronizalas\kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr"
+                        filename = "C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr"
                         filenum = FreeFile()
                         FileOpen(filenum, filename, OpenMode.Output)
                         PrintLine(filenum, bb2 & DateTime.Now & "|" & mittoltfel & "<>")
                         FileClose(filenum)
 On Error GoTo L0
                         'FEL
-                        My.Computer.Network.UploadFile("C:\Program Files\zenmevex\Szinkronizalas\kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & alma & "/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "", "", False, 100000)
+                        My.Computer.Network.UploadFile("C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & alma & "/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "", "", False, 100000)
 
                         'TÖRLÉS
-                        My.Computer.FileSystem.DeleteFile("C:\Program Files\zenmevex\Szinkronizalas\kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr")
+                        My.Computer.FileSystem.DeleteFile("C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr")
                     Next
                 Else
                     Dim connParams As New Jscape.Ssh.SshParameters(FirstToken, FtpUser, FtpPassword)
@@ -251,11 +251,11 @@ On Error GoTo L0
                     For i = 1 To fajlkuld.ListBox1.SelectedItems.Count
 
                         'LETÖLTÉS, fileok letoltese a megfelelo konyvtarakba
-                        sftpClient.Download("C:\Program Files\zenmevex\Szinkronizalas\kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", alma & "/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr")
+                        sftpClient.Download("C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", alma & "/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr")
 
 
                         'KIÍRÁS
-                        filename = "C:\Program Files\zenmevex\Szinkronizalas\kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr"
+                        filename = "C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr"
                         filenum = FreeFile()
                         FileOpen(filenum, filename, OpenMode.Input)
 
@@ -263,18 +263,18 @@ On Error GoTo L0
                         FileClose(filenum)
 
 
-                        filename = "C:\Program Files\zenmevex\Szinkronizalas\kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr"
+                        filename = "C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr"
                         filenum = FreeFile()
                         FileOpen(filenum, filename, OpenMode.Output)
                         PrintLine(filenum, bb2 & DateTime.Now & "|" & mittoltfel & "<>")
                         FileClose(filenum)
 On Error GoTo L0
                         'FEL
-                        sftpClient.Upload("C:\Program Files\zenmevex\Szinkronizalas\kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", alma & "/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr")
+                        sftpClient.Upload("C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", alma & "/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr")
 
 
                         'TÖRLÉS
-                        My.Computer.FileSystem.DeleteFile("C:\Program Files\zenmevex\Szinkronizalas\kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr")
+                        My.Computer.FileSystem.DeleteFile("C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr")
 
                     Next i
                     sftpClient.Disconnect()
@@ -290,10 +290,10 @@ L0:
 
 
     End Sub
-    Private Sub BW5_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW5.DoWork
+    Private Sub BW5_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Worker5.DoWork
         Call CopyTaskAndProgramFiles()
     End Sub
-    Private Sub BW6_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW6.DoWork
+    Private Sub BW6_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles UpdateWorker.DoWork
         Call becsomagol()
     End Sub
 

@@ -78,7 +78,7 @@ Partial Public Class Form1
             If felhasznalonev <> "" Then
                 Dim m As String
                 Dim c As Double
-                m = "C:\Program Files\zenmevex\Szinkronizalas\sajatfelhasznalo.skr"
+                m = "C:/Program Files/zenmevex/Szinkronizalas/sajatfelhasznalo.skr"
                 c = FreeFile()
                 FileOpen(c, m, OpenMode.Output)
                 If FirstToken = "" Then
@@ -91,12 +91,12 @@ Partial Public Class Form1
                 MsgBox("Nincs bejelentkezve!", MsgBoxStyle.Critical)
             End If
         Else
-            If My.Computer.FileSystem.FileExists("C:\Program Files\zenmevex\Szinkronizalas\sajatfelhasznalo.skr") Then
-                My.Computer.FileSystem.DeleteFile("C:\Program Files\zenmevex\Szinkronizalas\sajatfelhasznalo.skr")
+            If My.Computer.FileSystem.FileExists("C:/Program Files/zenmevex/Szinkronizalas/sajatfelhasznalo.skr") Then
+                My.Computer.FileSystem.DeleteFile("C:/Program Files/zenmevex/Szinkronizalas/sajatfelhasznalo.skr")
             End If
             Dim m As String
             Dim c As Double
-            m = "C:\Program Files\zenmevex\Szinkronizalas\sajatfelhasznalo.skr"
+            m = "C:/Program Files/zenmevex/Szinkronizalas/sajatfelhasznalo.skr"
             c = FreeFile()
             FileOpen(c, m, OpenMode.Output)
             PrintLine(c, "")
@@ -179,9 +179,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub STARTING_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles STARTING.DoWork
-        If My.Computer.FileSystem.FileExists("C:\Program Files\zenmevex\7za.exe") = False Then
+        If My.Computer.FileSystem.FileExists("C:/Program Files/zenmevex/7za.exe") = False Then
             If My.Computer.Network.IsAvailable = True Then
-                letolt("http://downloads.example/Szinkronizalas/7za.exe", "C:\Program Files\zenmevex\7za.exe")
+                letolt("http://downloads.example/Szinkronizalas/7za.exe", "C:/Program Files/zenmevex/7za.exe")
             End If
         End If
         If RareSyncEnabled = True Then
@@ -189,10 +189,10 @@ Partial Public Class Form1
                 ellenoriz()
             End If
         End If
-        If My.Computer.FileSystem.FileExists("C:\Program Files\zenmevex\Szinkronizalas\sajatfelhasznalo.skr") Then
+        If My.Computer.FileSystem.FileExists("C:/Program Files/zenmevex/Szinkronizalas/sajatfelhasznalo.skr") Then
             Dim m As String, cssss As String
             Dim c As Double
-            m = "C:\Program Files\zenmevex\Szinkronizalas\sajatfelhasznalo.skr"
+            m = "C:/Program Files/zenmevex/Szinkronizalas/sajatfelhasznalo.skr"
             c = FreeFile()
             FileOpen(c, m, OpenMode.Input)
             cssss = LineInput(c)

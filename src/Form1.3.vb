@@ -6,7 +6,7 @@ Partial Public Class Form1
     ''' window out.
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        SaveState("C:\Program Files\zenmevex\Szinkronizalas\szinkronizal.skr")
+        SaveState("C:/Program Files/zenmevex/Szinkronizalas/szinkronizal.skr")
         If DeleteToolStripMenuItem.Checked = True Then
             If Me.Visible = True Then
                 ' Cancelling keeps the process alive; the eltuntet timer fades the window from

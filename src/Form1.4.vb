@@ -15,7 +15,7 @@ Partial Public Class Form1
         Me.Bzip2MenuItem.Checked = False
         Me.TarMenuItem.Checked = False
 
-        buffer = "0<>0<>1<>2<>0<>1<>" + "True<>False<>False<>False<>False<>1<><><><><><><><><><><><><><><><>True<>True<>True<><><><>9<>*.exe<>False<>*.doc;*.docx;*.xls;*.xlsx;<>False<>*.pdf<>True<>*.tex;*.bib;*.dvi;<>False<>*.bib<>False<>*.tex<>False<>*.jpg<>False<>*.dvi<>False<>*.txt<>False<>False<>1<>1. feladat<>True<>4<>Outlook Express<>False<>Outlook<>False<>Mozilla Firefox<>False<>Internet Explorer<>False<><>_<>1. kicsomagolás<>_C:\Documents and Settings\Sample User\Local Settings\Application Data\Identities¤<>C:\Documents and Settings\Sample User\Local Settings\Application Data\Microsoft\Outlook¤<>C:\Documents and Settings\Sample User\Application Data\Mozilla¤<>C:\Documents and Settings\Sample User\Favorites¤<>_Naponta<>False<>12<>0<><><>*.*;<>True<><>;<><><><>1<>Óránként<>False<>False<>"
+        buffer = "0<>0<>1<>2<>0<>1<>" + "True<>False<>False<>False<>False<>1<><><><><><><><><><><><><><><><>True<>True<>True<><><><>9<>*.exe<>False<>*.doc;*.docx;*.xls;*.xlsx;<>False<>*.pdf<>True<>*.tex;*.bib;*.dvi;<>False<>*.bib<>False<>*.tex<>False<>*.jpg<>False<>*.dvi<>False<>*.txt<>False<>False<>1<>1. feladat<>True<>4<>Outlook Express<>False<>Outlook<>False<>Mozilla Firefox<>False<>Internet Explorer<>False<><>_<>1. kicsomagolás<>_C:/Documents and Settings/Sample User/Local Settings/Application Data/Identities¤<>C:/Documents and Settings/Sample User/Local Settings/Application Data/Microsoft/Outlook¤<>C:/Documents and Settings/Sample User/Application Data/Mozilla¤<>C:/Documents and Settings/Sample User/Favorites¤<>_Naponta<>False<>12<>0<><><>*.*;<>True<><>;<><><><>1<>Óránként<>False<>False<>"
         filename = hova
         filenum = FreeFile()
         FileOpen(filenum, filename, OpenMode.Output)
@@ -29,23 +29,23 @@ Partial Public Class Form1
             na = na.Substring(1)
         End While
         na = na.Substring(1)
-        Me.betolt("C:\Program Files\zenmevex\Szinkronizalas\szinkronizal.skr")
+        Me.betolt("C:/Program Files/zenmevex/Szinkronizalas/szinkronizal.skr")
         If PathItems(1) = "Outlook Express" Then
-            Me.szinkprogram(1) = "C:\Documents and Settings\" & na & "\Local Settings\Application Data\Identities¤"
+            Me.szinkprogram(1) = "C:/Documents and Settings/" & na & "/Local Settings/Application Data/Identities¤"
         End If
         If PathItems(2) = "Outlook" Then
-            Me.szinkprogram(2) = "C:\Documents and Settings\" & na & "\Local Settings\Application Data\Microsoft\Outlook¤"
+            Me.szinkprogram(2) = "C:/Documents and Settings/" & na & "/Local Settings/Application Data/Microsoft/Outlook¤"
         End If
         If PathItems(3) = "Mozilla Firefox" Then
-            Me.szinkprogram(3) = "C:\Documents and Settings\" & na & "\Application Data\Mozilla¤"
+            Me.szinkprogram(3) = "C:/Documents and Settings/" & na & "/Application Data/Mozilla¤"
         End If
         If PathItems(4) = "Internet Explorer" Then
-            szinkprogram(4) = "C:\Documents and Settings\" & na & "\Favorites¤"
+            szinkprogram(4) = "C:/Documents and Settings/" & na & "/Favorites¤"
         End If
-        Me.SaveState("C:\Program Files\zenmevex\Szinkronizalas\szinkronizal.skr")
+        Me.SaveState("C:/Program Files/zenmevex/Szinkronizalas/szinkronizal.skr")
 
 
-        If My.Computer.FileSystem.FileExists("C:\Program Files\zenmevex\Szinkronizalas\sajatfelhasznalo.skr") = False Then
+        If My.Computer.FileSystem.FileExists("C:/Program Files/zenmevex/Szinkronizalas/sajatfelhasznalo.skr") = False Then
 
 
             ujfelhasznalo.TextBox1.Text = ""
@@ -339,7 +339,7 @@ Partial Public Class Form1
         Me.NotifyIcon1.ContextMenuStrip = Me.ContextMenuStrip1
 
         On Error GoTo aaa
-        betolt("C:\Program Files\zenmevex\Szinkronizalas\szinkronizal.skr")
+        betolt("C:/Program Files/zenmevex/Szinkronizalas/szinkronizal.skr")
         Me.mindigeeee = False
         Me.STARTING.RunWorkerAsync()
         Exit Sub
@@ -347,24 +347,24 @@ Partial Public Class Form1
 aaa:
 
 
-        If My.Computer.FileSystem.DirectoryExists("C:\Program Files\zenmevex\Szinkronizalas") = False Then
-            MkDir("C:\Program Files\zenmevex\Szinkronizalas")
+        If My.Computer.FileSystem.DirectoryExists("C:/Program Files/zenmevex/Szinkronizalas") = False Then
+            MkDir("C:/Program Files/zenmevex/Szinkronizalas")
         End If
 
-        ment1("C:\Program Files\zenmevex\Szinkronizalas\szinkronizal.skr")
+        ment1("C:/Program Files/zenmevex/Szinkronizalas/szinkronizal.skr")
 
         If My.Computer.Network.IsAvailable = True Then
 
 
 
-            letolt("http://zenmevex.example/Szinkronizalas/version.txt", "C:\Program Files\zenmevex\Szinkronizalas\version.txt")
-            letolt("http://zenmevex.example/Szinkronizalas/Update.exe", "C:\Program Files\zenmevex\Szinkronizalas\Update.exe")
-            letolt("http://zenmevex.example/Szinkronizalas/Szinkronizalas.lnk", "C:\Program Files\zenmevex\Szinkronizalas\Szinkronizalas.lnk")
-            Shell("C:\Program Files\zenmevex\Szinkronizalas\Update.exe")
+            letolt("http://zenmevex.example/Szinkronizalas/version.txt", "C:/Program Files/zenmevex/Szinkronizalas/version.txt")
+            letolt("http://zenmevex.example/Szinkronizalas/Update.exe", "C:/Program Files/zenmevex/Szinkronizalas/Update.exe")
+            letolt("http://zenmevex.example/Szinkronizalas/Szinkronizalas.lnk", "C:/Program Files/zenmevex/Szinkronizalas/Szinkronizalas.lnk")
+            Shell("C:/Program Files/zenmevex/Szinkronizalas/Update.exe")
             End
 
         End If
-        betolt("C:\Program Files\zenmevex\Szinkronizalas\szinkronizal.skr")
+        betolt("C:/Program Files/zenmevex/Szinkronizalas/szinkronizal.skr")
         Me.mindigeeee = False
         If felhasznalonev <> "" Then
             Me.Text = "Szinkronizálás  -  " & "Bejelentkezve: " & felhasznalonev
@@ -380,10 +380,10 @@ aaa:
         Me.FtpPathPart = NextToken()
         On Error GoTo aaa
 
-        My.Computer.Network.DownloadFile("ftp://" + FtpUser + ":" + FtpPassword + "@" + FirstToken + FtpPathPart + "/" + EnteredUserName + ".skr", "C:\Program Files\zenmevex\Szinkronizalas\" + EnteredUserName + ".skr", "", "", False, 100000, True)
+        My.Computer.Network.DownloadFile("ftp://" + FtpUser + ":" + FtpPassword + "@" + FirstToken + FtpPathPart + "/" + EnteredUserName + ".skr", "C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr", "", "", False, 100000, True)
 
         Dim filename As String
-        filename = "C:\Program Files\zenmevex\Szinkronizalas\" + EnteredUserName + ".skr"
+        filename = "C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr"
         Dim s As String
         Dim filenum As String
         filenum = FreeFile()
@@ -391,8 +391,8 @@ aaa:
         s = LineInput(filenum)
         FileClose(filenum)
 
-        If My.Computer.FileSystem.FileExists("C:\Program Files\zenmevex\Szinkronizalas\" + EnteredUserName + ".skr") Then
-            My.Computer.FileSystem.DeleteFile("C:\Program Files\zenmevex\Szinkronizalas\" + EnteredUserName + ".skr")
+        If My.Computer.FileSystem.FileExists("C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr") Then
+            My.Computer.FileSystem.DeleteFile("C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr")
         End If
         If s = Password Then
 
@@ -404,7 +404,7 @@ aaa:
             Me.star(1) = "kettes"
             Dim filenum1 As Double
             Dim filename1 As String
-            filename1 = "C:\Program Files\zenmevex\Szinkronizalas\sajatfelhasznalo.skr"
+            filename1 = "C:/Program Files/zenmevex/Szinkronizalas/sajatfelhasznalo.skr"
             filenum1 = FreeFile()
             FileOpen(filenum1, filename1, OpenMode.Output)
             PrintLine(filenum1, "")
@@ -421,7 +421,7 @@ aaa:
             Me.star(1) = "kettes"
             Dim filenum1 As Double
             Dim filename1 As String
-            filename1 = "C:\Program Files\zenmevex\Szinkronizalas\sajatfelhasznalo.skr"
+            filename1 = "C:/Program Files/zenmevex/Szinkronizalas/sajatfelhasznalo.skr"
             filenum1 = FreeFile()
             FileOpen(filenum1, filename1, OpenMode.Output)
             PrintLine(filenum1, "")
@@ -432,7 +432,7 @@ aaa:
             Me.star(1) = "kettes"
             Dim filenum1 As Double
             Dim filename1 As String
-            filename1 = "C:\Program Files\zenmevex\Szinkronizalas\sajatfelhasznalo.skr"
+            filename1 = "C:/Program Files/zenmevex/Szinkronizalas/sajatfelhasznalo.skr"
             filenum1 = FreeFile()
             FileOpen(filenum1, filename1, OpenMode.Output)
             PrintLine(filenum1, "")

@@ -151,10 +151,10 @@ Partial Public Class Form1
                                 ' InStr is 1-based and Substring 0-based, so each pass drops
                                 ' everything up to and including the first backslash. Example:
                                 ' "C:\a\b.txt" becomes "a\b.txt", then "b.txt".
-                                Do While InStr(masolnev, "\") <> 0
-                                    masolnev = masolnev.Substring(InStr(masolnev, "\"))
+                                Do While InStr(masolnev, Elvalaszto) <> 0
+                                    masolnev = masolnev.Substring(InStr(masolnev, Elvalaszto))
                                 Loop
-                                tomamasol = filename & "\" & masolnev
+                                tomamasol = filename & Elvalaszto & masolnev
                                 ' Cuts back to the last dot, and the line below removes the dot,
                                 ' so only the final extension is replaced: "b.tar.gz" gives
                                 ' filename\b.tar.zip when zip is chosen.
@@ -193,16 +193,16 @@ Partial Public Class Form1
                                 ' the next entry and the end of this method can run while the
                                 ' archive is still being written. Character 34 is the double
                                 ' quote, which keeps paths with spaces as one argument.
-                                Shell(Convert.ToChar(34) & "C:\Program Files\zenmevex\7za" & Convert.ToChar(34) & " a -t" & FinishText & " " & Convert.ToChar(34) & tomamasol & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide)
+                                Shell(Convert.ToChar(34) & "C:/Program Files/zenmevex/7za" & Convert.ToChar(34) & " a -t" & FinishText & " " & Convert.ToChar(34) & tomamasol & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide)
 
                             Else
                                 ' Folder branch: the archive takes the folder's last name, so
                                 ' "D:\docs" gives filename\docs plus the extension.
                                 masolnev = masol1
-                                Do While InStr(masolnev, "\") <> 0
-                                    masolnev = masolnev.Substring(InStr(masolnev, "\"))
+                                Do While InStr(masolnev, Elvalaszto) <> 0
+                                    masolnev = masolnev.Substring(InStr(masolnev, Elvalaszto))
                                 Loop
-                                tomamasol = filename & "\" & masolnev
+                                tomamasol = filename & Elvalaszto & masolnev
 
                                 If ZipMenuItem.Checked = True Then
                                     FinishText = "zip"
@@ -223,7 +223,7 @@ Partial Public Class Form1
                                 If My.Computer.FileSystem.FileExists(tomamasol) Then
                                     My.Computer.FileSystem.DeleteFile(tomamasol)
                                 End If
-                                Shell(Convert.ToChar(34) & "C:\Program Files\zenmevex\7za" & Convert.ToChar(34) & " a -t" & FinishText & " " & Convert.ToChar(34) & tomamasol & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide)
+                                Shell(Convert.ToChar(34) & "C:/Program Files/zenmevex/7za" & Convert.ToChar(34) & " a -t" & FinishText & " " & Convert.ToChar(34) & tomamasol & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide)
 
                             End If
                         Loop
@@ -268,10 +268,10 @@ Partial Public Class Form1
                             Loop
                             If talalte = True Then
                                 masolnev = masol1
-                                Do While InStr(masolnev, "\") <> 0
-                                    masolnev = masolnev.Substring(InStr(masolnev, "\"))
+                                Do While InStr(masolnev, Elvalaszto) <> 0
+                                    masolnev = masolnev.Substring(InStr(masolnev, Elvalaszto))
                                 Loop
-                                tomamasol = filename & "\" & masolnev
+                                tomamasol = filename & Elvalaszto & masolnev
                                 Do While tomamasol.Substring(Len(tomamasol) - 1) <> "."
                                     tomamasol = tomamasol.Substring(0, Len(tomamasol) - 1)
                                 Loop
@@ -296,14 +296,14 @@ Partial Public Class Form1
                                 If My.Computer.FileSystem.FileExists(tomamasol) Then
                                     My.Computer.FileSystem.DeleteFile(tomamasol)
                                 End If
-                                Shell(Convert.ToChar(34) & "C:\Program Files\zenmevex\7za" & Convert.ToChar(34) & " a -t" & FinishText & " " & Convert.ToChar(34) & tomamasol & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide)
+                                Shell(Convert.ToChar(34) & "C:/Program Files/zenmevex/7za" & Convert.ToChar(34) & " a -t" & FinishText & " " & Convert.ToChar(34) & tomamasol & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide)
 
                             Else
                                 masolnev = masol1
-                                Do While InStr(masolnev, "\") <> 0
-                                    masolnev = masolnev.Substring(InStr(masolnev, "\"))
+                                Do While InStr(masolnev, Elvalaszto) <> 0
+                                    masolnev = masolnev.Substring(InStr(masolnev, Elvalaszto))
                                 Loop
-                                tomamasol = filename & "\" & masolnev
+                                tomamasol = filename & Elvalaszto & masolnev
 
                                 If ZipMenuItem.Checked = True Then
                                     FinishText = "zip"
@@ -324,7 +324,7 @@ Partial Public Class Form1
                                 If My.Computer.FileSystem.FileExists(tomamasol) Then
                                     My.Computer.FileSystem.DeleteFile(tomamasol)
                                 End If
-                                Shell(Convert.ToChar(34) & "C:\Program Files\zenmevex\7za" & Convert.ToChar(34) & " a -t" & FinishText & " " & Convert.ToChar(34) & tomamasol & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide)
+                                Shell(Convert.ToChar(34) & "C:/Program Files/zenmevex/7za" & Convert.ToChar(34) & " a -t" & FinishText & " " & Convert.ToChar(34) & tomamasol & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide)
 
                             End If
 
@@ -369,10 +369,10 @@ Partial Public Class Form1
                             Loop
                             If talalte = True Then
                                 masolnev = masol1
-                                Do While InStr(masolnev, "\") <> 0
-                                    masolnev = masolnev.Substring(InStr(masolnev, "\"))
+                                Do While InStr(masolnev, Elvalaszto) <> 0
+                                    masolnev = masolnev.Substring(InStr(masolnev, Elvalaszto))
                                 Loop
-                                tomamasol = filename & "\" & masolnev
+                                tomamasol = filename & Elvalaszto & masolnev
                                 Do While tomamasol.Substring(Len(tomamasol) - 1) <> "."
                                     tomamasol = tomamasol.Substring(0, Len(tomamasol) - 1)
                                 Loop
@@ -402,15 +402,15 @@ Partial Public Class Form1
                                     If My.Computer.FileSystem.FileExists(tomamasol) Then
                                         My.Computer.FileSystem.DeleteFile(tomamasol)
                                     End If
-                                    Shell(Convert.ToChar(34) & "C:\Program Files\zenmevex\7za" & Convert.ToChar(34) & " a -t" & FinishText & " " & Convert.ToChar(34) & tomamasol & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide)
+                                    Shell(Convert.ToChar(34) & "C:/Program Files/zenmevex/7za" & Convert.ToChar(34) & " a -t" & FinishText & " " & Convert.ToChar(34) & tomamasol & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide)
                                 End If
                             Else
 
                                 masolnev = masol1
-                                Do While InStr(masolnev, "\") <> 0
-                                    masolnev = masolnev.Substring(InStr(masolnev, "\"))
+                                Do While InStr(masolnev, Elvalaszto) <> 0
+                                    masolnev = masolnev.Substring(InStr(masolnev, Elvalaszto))
                                 Loop
-                                tomamasol = filename & "\" & masolnev
+                                tomamasol = filename & Elvalaszto & masolnev
 
                                 If ZipMenuItem.Checked = True Then
                                     FinishText = "zip"
@@ -446,7 +446,7 @@ Partial Public Class Form1
                                     ' Example: masol1 "D:\docs" and vege(i3) "txt" add
                                     ' "D:\docs\*.txt" with -r, so matching files in subfolders are
                                     ' included.
-                                    Shell(Convert.ToChar(34) & "C:\Program Files\zenmevex\7za" & Convert.ToChar(34) & " a -t" & FinishText & " " & Convert.ToChar(34) & tomamasol & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & "\*." & Replace(vege(i3), Convert.ToChar(34), "") & Convert.ToChar(34) & " -r", AppWinStyle.Hide, True)
+                                    Shell(Convert.ToChar(34) & "C:/Program Files/zenmevex/7za" & Convert.ToChar(34) & " a -t" & FinishText & " " & Convert.ToChar(34) & tomamasol & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & "/*." & Replace(vege(i3), Convert.ToChar(34), "") & Convert.ToChar(34) & " -r", AppWinStyle.Hide, True)
                                     i3 = i3 + 1
                                 Loop
                             End If
@@ -487,10 +487,10 @@ Partial Public Class Form1
                             Loop
                             If talalte = True Then
                                 masolnev = masol1
-                                Do While InStr(masolnev, "\") <> 0
-                                    masolnev = masolnev.Substring(InStr(masolnev, "\"))
+                                Do While InStr(masolnev, Elvalaszto) <> 0
+                                    masolnev = masolnev.Substring(InStr(masolnev, Elvalaszto))
                                 Loop
-                                tomamasol = filename & "\" & masolnev
+                                tomamasol = filename & Elvalaszto & masolnev
                                 Do While tomamasol.Substring(Len(tomamasol) - 1) <> "."
                                     tomamasol = tomamasol.Substring(0, Len(tomamasol) - 1)
                                 Loop
@@ -518,15 +518,15 @@ Partial Public Class Form1
                                     If My.Computer.FileSystem.FileExists(tomamasol) Then
                                         My.Computer.FileSystem.DeleteFile(tomamasol)
                                     End If
-                                    Shell(Convert.ToChar(34) & "C:\Program Files\zenmevex\7za" & Convert.ToChar(34) & " a -t" & FinishText & " " & Convert.ToChar(34) & tomamasol & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide)
+                                    Shell(Convert.ToChar(34) & "C:/Program Files/zenmevex/7za" & Convert.ToChar(34) & " a -t" & FinishText & " " & Convert.ToChar(34) & tomamasol & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide)
                                 End If
                             Else
 
                                 masolnev = masol1
-                                Do While InStr(masolnev, "\") <> 0
-                                    masolnev = masolnev.Substring(InStr(masolnev, "\"))
+                                Do While InStr(masolnev, Elvalaszto) <> 0
+                                    masolnev = masolnev.Substring(InStr(masolnev, Elvalaszto))
                                 Loop
-                                tomamasol = filename & "\" & masolnev
+                                tomamasol = filename & Elvalaszto & masolnev
 
                                 If ZipMenuItem.Checked = True Then
                                     FinishText = "zip"
@@ -551,7 +551,7 @@ Partial Public Class Form1
                                 Dim i3 As Double
                                 i3 = 0
                                 Do While vege(i3) <> ""
-                                    Shell(Convert.ToChar(34) & "C:\Program Files\zenmevex\7za" & Convert.ToChar(34) & " a -t" & FinishText & " " & Convert.ToChar(34) & tomamasol & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & "\*." & Replace(vege(i3), Convert.ToChar(34), "") & Convert.ToChar(34) & " -r", AppWinStyle.Hide, True)
+                                    Shell(Convert.ToChar(34) & "C:/Program Files/zenmevex/7za" & Convert.ToChar(34) & " a -t" & FinishText & " " & Convert.ToChar(34) & tomamasol & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & "/*." & Replace(vege(i3), Convert.ToChar(34), "") & Convert.ToChar(34) & " -r", AppWinStyle.Hide, True)
                                     i3 = i3 + 1
                                 Loop
                             End If

@@ -154,10 +154,10 @@ Partial Public Class Form1
                                     ' up to and including the backslash; this repeats until no
                                     ' backslash is left. Example: "C:\Data\report.xlsx" becomes
                                     ' "Data\report.xlsx", then "report.xlsx".
-                                    Do Until InStr(filen, "\") = 0
-                                        filen = filen.Substring(InStr(filen, "\"))
+                                    Do Until InStr(filen, Elvalaszto) = 0
+                                        filen = filen.Substring(InStr(filen, Elvalaszto))
                                     Loop
-                                    filename2 = filename & "\" & filen
+                                    filename2 = filename & Elvalaszto & filen
                                     ' Trims from the end back to the last dot, then removes the
                                     ' dot itself, before ".zip" is added. Example: with filename
                                     ' "D:\tmp", "D:\tmp\report.xlsx" becomes "D:\tmp\report" and
@@ -179,7 +179,7 @@ Partial Public Class Form1
                                     ' complete before it is uploaded. Example command: "C:\Program
                                     ' Files\zenmevex\7za" a -tzip "D:\tmp\report.zip"
                                     ' "C:\Data\report.xlsx".
-                                    Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                    Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                     ' Source paths are collected with a "|" after each one. The
                                     ' path is added before the upload call, so when an upload
                                     ' fails the handler is reached with that path already listed.
@@ -192,17 +192,17 @@ Partial Public Class Form1
                                     ' takes the folder name plus ".zip". Example: "D:\Docs" gives
                                     ' filename & "\Docs.zip".
                                     filen = masol1
-                                    Do Until InStr(filen, "\") = 0
-                                        filen = filen.Substring(InStr(filen, "\"))
+                                    Do Until InStr(filen, Elvalaszto) = 0
+                                        filen = filen.Substring(InStr(filen, Elvalaszto))
                                     Loop
-                                    filename2 = filename & "\" & filen
+                                    filename2 = filename & Elvalaszto & filen
                                     FinishText = "zip"
                                     filename2 = filename2 & "." & FinishText
                                     If My.Computer.FileSystem.FileExists(filename2) Then
                                         My.Computer.FileSystem.DeleteFile(filename2)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                    Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                     mittoltfel = mittoltfel & masol1 & "|"
                                     feltoltfiles(filename2, sftp)
                                 End If
@@ -240,10 +240,10 @@ Partial Public Class Form1
                                 Loop
                                 If talalte = True Then
                                     filen = masol1
-                                    Do Until InStr(filen, "\") = 0
-                                        filen = filen.Substring(InStr(filen, "\"))
+                                    Do Until InStr(filen, Elvalaszto) = 0
+                                        filen = filen.Substring(InStr(filen, Elvalaszto))
                                     Loop
-                                    filename2 = filename & "\" & filen
+                                    filename2 = filename & Elvalaszto & filen
                                     Do Until filename2.Substring(Len(filename2) - 1) = "."
                                         filename2 = filename2.Substring(0, Len(filename2) - 1)
                                     Loop
@@ -254,22 +254,22 @@ Partial Public Class Form1
                                         My.Computer.FileSystem.DeleteFile(filename2)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                    Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                     mittoltfel = mittoltfel & masol1 & "|"
                                     feltoltfiles(filename2, sftp)
                                 Else
                                     filen = masol1
-                                    Do Until InStr(filen, "\") = 0
-                                        filen = filen.Substring(InStr(filen, "\"))
+                                    Do Until InStr(filen, Elvalaszto) = 0
+                                        filen = filen.Substring(InStr(filen, Elvalaszto))
                                     Loop
-                                    filename2 = filename & "\" & filen
+                                    filename2 = filename & Elvalaszto & filen
                                     FinishText = "zip"
                                     filename2 = filename2 & "." & FinishText
                                     If My.Computer.FileSystem.FileExists(filename2) Then
                                         My.Computer.FileSystem.DeleteFile(filename2)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                    Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                     mittoltfel = mittoltfel & masol1 & "|"
                                     feltoltfiles(filename2, sftp)
                                 End If
@@ -306,10 +306,10 @@ Partial Public Class Form1
                                 Loop
                                 If talalte = True Then
                                     filen = masol1
-                                    Do Until InStr(filen, "\") = 0
-                                        filen = filen.Substring(InStr(filen, "\"))
+                                    Do Until InStr(filen, Elvalaszto) = 0
+                                        filen = filen.Substring(InStr(filen, Elvalaszto))
                                     Loop
-                                    filename2 = filename & "\" & filen
+                                    filename2 = filename & Elvalaszto & filen
                                     Do Until filename2.Substring(Len(filename2) - 1) = "."
                                         filename2 = filename2.Substring(0, Len(filename2) - 1)
                                     Loop
@@ -326,16 +326,16 @@ Partial Public Class Form1
                                             My.Computer.FileSystem.DeleteFile(filename2)
                                         End If
                                         mithajt(21) = "FP"
-                                        Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                        Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                         mittoltfel = mittoltfel & masol1 & "|"
                                         feltoltfiles(filename2, sftp)
                                     End If
                                 Else
                                     filen = masol1
-                                    Do Until InStr(filen, "\") = 0
-                                        filen = filen.Substring(InStr(filen, "\"))
+                                    Do Until InStr(filen, Elvalaszto) = 0
+                                        filen = filen.Substring(InStr(filen, Elvalaszto))
                                     Loop
-                                    filename2 = filename & "\" & filen
+                                    filename2 = filename & Elvalaszto & filen
                                     FinishText = "zip"
                                     filename2 = filename2 & "." & FinishText
                                     If My.Computer.FileSystem.FileExists(filename2) Then
@@ -351,7 +351,7 @@ Partial Public Class Form1
                                         ' holding "pdf" and "doc" gives two calls, for
                                         ' "D:\Docs\*.pdf" and "D:\Docs\*.doc", and one archive
                                         ' holding both types.
-                                        Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & "\*." & vege(l) & Chr(34) & " -r", vbHide, True)
+                                        Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & "/*." & vege(l) & Chr(34) & " -r", vbHide, True)
                                         l = l + 1
                                     Loop
                                     mittoltfel = mittoltfel & masol1 & "|"
@@ -389,10 +389,10 @@ Partial Public Class Form1
                                 Loop
                                 If talalte = True Then
                                     filen = masol1
-                                    Do Until InStr(filen, "\") = 0
-                                        filen = filen.Substring(InStr(filen, "\"))
+                                    Do Until InStr(filen, Elvalaszto) = 0
+                                        filen = filen.Substring(InStr(filen, Elvalaszto))
                                     Loop
-                                    filename2 = filename & "\" & filen
+                                    filename2 = filename & Elvalaszto & filen
                                     Do Until filename2.Substring(Len(filename2) - 1) = "."
                                         filename2 = filename2.Substring(0, Len(filename2) - 1)
                                     Loop
@@ -406,16 +406,16 @@ Partial Public Class Form1
                                         If My.Computer.FileSystem.FileExists(filename2) Then
                                             My.Computer.FileSystem.DeleteFile(filename2)
                                         End If
-                                        Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                        Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                         mittoltfel = mittoltfel & masol1 & "|"
                                         feltoltfiles(filename2, sftp)
                                     End If
                                 Else
                                     filen = masol1
-                                    Do Until InStr(filen, "\") = 0
-                                        filen = filen.Substring(InStr(filen, "\"))
+                                    Do Until InStr(filen, Elvalaszto) = 0
+                                        filen = filen.Substring(InStr(filen, Elvalaszto))
                                     Loop
-                                    filename2 = filename & "\" & filen
+                                    filename2 = filename & Elvalaszto & filen
                                     FinishText = "zip"
                                     filename2 = filename2 & "." & FinishText
                                     If My.Computer.FileSystem.FileExists(filename2) Then
@@ -424,7 +424,7 @@ Partial Public Class Form1
                                     l = 0
                                     mithajt(21) = "FP"
                                     Do Until vege(l) = ""
-                                        Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & "\*." & vege(l) & Chr(34) & " -r", vbHide, True)
+                                        Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & "/*." & vege(l) & Chr(34) & " -r", vbHide, True)
                                         l = l + 1
                                     Loop
                                     mittoltfel = mittoltfel & masol1 & "|"
@@ -528,10 +528,10 @@ Partial Public Class Form1
                             Loop
                             If talalte = True Then
                                 filen = masol1
-                                Do Until InStr(filen, "\") = 0
-                                    filen = filen.Substring(InStr(filen, "\"))
+                                Do Until InStr(filen, Elvalaszto) = 0
+                                    filen = filen.Substring(InStr(filen, Elvalaszto))
                                 Loop
-                                filename2 = filename & "\" & filen
+                                filename2 = filename & Elvalaszto & filen
                                 Do Until filename2.Substring(Len(filename2) - 1) = "."
                                     filename2 = filename2.Substring(0, Len(filename2) - 1)
                                 Loop
@@ -542,22 +542,22 @@ Partial Public Class Form1
                                     My.Computer.FileSystem.DeleteFile(filename2)
                                 End If
                                 mithajt(21) = "FP"
-                                Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                 mittoltfel = mittoltfel & masol1 & "|"
                                 feltoltfiles(filename2, sftp)
                             Else
                                 filen = masol1
-                                Do Until InStr(filen, "\") = 0
-                                    filen = filen.Substring(InStr(filen, "\"))
+                                Do Until InStr(filen, Elvalaszto) = 0
+                                    filen = filen.Substring(InStr(filen, Elvalaszto))
                                 Loop
-                                filename2 = filename & "\" & filen
+                                filename2 = filename & Elvalaszto & filen
                                 FinishText = "zip"
                                 filename2 = filename2 & "." & FinishText
                                 If My.Computer.FileSystem.FileExists(filename2) Then
                                     My.Computer.FileSystem.DeleteFile(filename2)
                                 End If
                                 mithajt(21) = "FP"
-                                Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                 mittoltfel = mittoltfel & masol1 & "|"
                                 feltoltfiles(filename2, sftp)
                             End If
@@ -588,10 +588,10 @@ Partial Public Class Form1
                             Loop
                             If talalte = True Then
                                 filen = masol1
-                                Do Until InStr(filen, "\") = 0
-                                    filen = filen.Substring(InStr(filen, "\"))
+                                Do Until InStr(filen, Elvalaszto) = 0
+                                    filen = filen.Substring(InStr(filen, Elvalaszto))
                                 Loop
-                                filename2 = filename & "\" & filen
+                                filename2 = filename & Elvalaszto & filen
                                 Do Until filename2.Substring(Len(filename2) - 1) = "."
                                     filename2 = filename2.Substring(0, Len(filename2) - 1)
                                 Loop
@@ -607,16 +607,16 @@ Partial Public Class Form1
                                     If My.Computer.FileSystem.FileExists(filename2) Then
                                         My.Computer.FileSystem.DeleteFile(filename2)
                                     End If
-                                    Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                    Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                     mittoltfel = mittoltfel & masol1 & "|"
                                     feltoltfiles(filename2, sftp)
                                 End If
                             Else
                                 filen = masol1
-                                Do Until InStr(filen, "\") = 0
-                                    filen = filen.Substring(InStr(filen, "\"))
+                                Do Until InStr(filen, Elvalaszto) = 0
+                                    filen = filen.Substring(InStr(filen, Elvalaszto))
                                 Loop
-                                filename2 = filename & "\" & filen
+                                filename2 = filename & Elvalaszto & filen
                                 FinishText = "zip"
                                 filename2 = filename2 & "." & FinishText
                                 If My.Computer.FileSystem.FileExists(filename2) Then
@@ -627,7 +627,7 @@ Partial Public Class Form1
                                 Do Until vege(l) = ""
                                     ' One call per extension in vege, all adding to the one
                                     ' archive that was deleted just before.
-                                    Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & "\*." & vege(l) & Chr(34) & " -r", vbHide, True)
+                                    Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & "/*." & vege(l) & Chr(34) & " -r", vbHide, True)
                                     l = l + 1
                                 Loop
                                 mittoltfel = mittoltfel & masol1 & "|"
@@ -749,10 +749,10 @@ vege:       MsgBox(Err.Description)
                                 Loop
                                 If talalte = True Then
                                     filen = masol1
-                                    Do Until InStr(filen, "\") = 0
-                                        filen = filen.Substring(InStr(filen, "\"))
+                                    Do Until InStr(filen, Elvalaszto) = 0
+                                        filen = filen.Substring(InStr(filen, Elvalaszto))
                                     Loop
-                                    filename2 = filename & "\" & filen
+                                    filename2 = filename & Elvalaszto & filen
                                     Do Until filename2.Substring(Len(filename2) - 1) = "."
                                         filename2 = filename2.Substring(0, Len(filename2) - 1)
                                     Loop
@@ -763,24 +763,24 @@ vege:       MsgBox(Err.Description)
                                         My.Computer.FileSystem.DeleteFile(filename2)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                    Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                     mittoltfel = mittoltfel & masol1 & "|"
                                     ' No session argument here; feltoltfile is called once for
                                     ' each archive.
                                     feltoltfile(filename2)
                                 Else
                                     filen = masol1
-                                    Do Until InStr(filen, "\") = 0
-                                        filen = filen.Substring(InStr(filen, "\"))
+                                    Do Until InStr(filen, Elvalaszto) = 0
+                                        filen = filen.Substring(InStr(filen, Elvalaszto))
                                     Loop
-                                    filename2 = filename & "\" & filen
+                                    filename2 = filename & Elvalaszto & filen
                                     FinishText = "zip"
                                     filename2 = filename2 & "." & FinishText
                                     If My.Computer.FileSystem.FileExists(filename2) Then
                                         My.Computer.FileSystem.DeleteFile(filename2)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                    Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                     mittoltfel = mittoltfel & masol1 & "|"
                                     feltoltfile(filename2)
                                 End If
@@ -816,10 +816,10 @@ vege:       MsgBox(Err.Description)
                                 Loop
                                 If talalte = True Then
                                     filen = masol1
-                                    Do Until InStr(filen, "\") = 0
-                                        filen = filen.Substring(InStr(filen, "\"))
+                                    Do Until InStr(filen, Elvalaszto) = 0
+                                        filen = filen.Substring(InStr(filen, Elvalaszto))
                                     Loop
-                                    filename2 = filename & "\" & filen
+                                    filename2 = filename & Elvalaszto & filen
                                     Do Until filename2.Substring(Len(filename2) - 1) = "."
                                         filename2 = filename2.Substring(0, Len(filename2) - 1)
                                     Loop
@@ -830,22 +830,22 @@ vege:       MsgBox(Err.Description)
                                         My.Computer.FileSystem.DeleteFile(filename2)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                    Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                     mittoltfel = mittoltfel & masol1 & "|"
                                     feltoltfile(filename2)
                                 Else
                                     filen = masol1
-                                    Do Until InStr(filen, "\") = 0
-                                        filen = filen.Substring(InStr(filen, "\"))
+                                    Do Until InStr(filen, Elvalaszto) = 0
+                                        filen = filen.Substring(InStr(filen, Elvalaszto))
                                     Loop
-                                    filename2 = filename & "\" & filen
+                                    filename2 = filename & Elvalaszto & filen
                                     FinishText = "zip"
                                     filename2 = filename2 & "." & FinishText
                                     If My.Computer.FileSystem.FileExists(filename2) Then
                                         My.Computer.FileSystem.DeleteFile(filename2)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                    Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                     mittoltfel = mittoltfel & masol1 & "|"
                                     feltoltfile(filename2)
                                 End If
@@ -882,10 +882,10 @@ vege:       MsgBox(Err.Description)
                                 Loop
                                 If talalte = True Then
                                     filen = masol1
-                                    Do Until InStr(filen, "\") = 0
-                                        filen = filen.Substring(InStr(filen, "\"))
+                                    Do Until InStr(filen, Elvalaszto) = 0
+                                        filen = filen.Substring(InStr(filen, Elvalaszto))
                                     Loop
-                                    filename2 = filename & "\" & filen
+                                    filename2 = filename & Elvalaszto & filen
                                     Do Until filename2.Substring(Len(filename2) - 1) = "."
                                         filename2 = filename2.Substring(0, Len(filename2) - 1)
                                     Loop
@@ -901,16 +901,16 @@ vege:       MsgBox(Err.Description)
                                             My.Computer.FileSystem.DeleteFile(filename2)
                                         End If
                                         mithajt(21) = "FP"
-                                        Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                        Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                         mittoltfel = mittoltfel & masol1 & "|"
                                         feltoltfile(filename2)
                                     End If
                                 Else
                                     filen = masol1
-                                    Do Until InStr(filen, "\") = 0
-                                        filen = filen.Substring(InStr(filen, "\"))
+                                    Do Until InStr(filen, Elvalaszto) = 0
+                                        filen = filen.Substring(InStr(filen, Elvalaszto))
                                     Loop
-                                    filename2 = filename & "\" & filen
+                                    filename2 = filename & Elvalaszto & filen
                                     FinishText = "zip"
                                     filename2 = filename2 & "." & FinishText
                                     If My.Computer.FileSystem.FileExists(filename2) Then
@@ -921,7 +921,7 @@ vege:       MsgBox(Err.Description)
                                     Do Until vege(l) = ""
                                         ' Same per-extension calls as in the SFTP branch. With -r,
                                         ' each extension is searched in all subfolders of masol1.
-                                        Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & "\*." & vege(l) & Chr(34) & " -r", vbHide, True)
+                                        Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & "/*." & vege(l) & Chr(34) & " -r", vbHide, True)
                                         l = l + 1
                                     Loop
                                     mittoltfel = mittoltfel & masol1 & "|"
@@ -959,10 +959,10 @@ vege:       MsgBox(Err.Description)
                                 Loop
                                 If talalte = True Then
                                     filen = masol1
-                                    Do Until InStr(filen, "\") = 0
-                                        filen = filen.Substring(InStr(filen, "\"))
+                                    Do Until InStr(filen, Elvalaszto) = 0
+                                        filen = filen.Substring(InStr(filen, Elvalaszto))
                                     Loop
-                                    filename2 = filename & "\" & filen
+                                    filename2 = filename & Elvalaszto & filen
                                     Do Until filename2.Substring(Len(filename2) - 1) = "."
                                         filename2 = filename2.Substring(0, Len(filename2) - 1)
                                     Loop
@@ -976,16 +976,16 @@ vege:       MsgBox(Err.Description)
                                         If My.Computer.FileSystem.FileExists(filename2) Then
                                             My.Computer.FileSystem.DeleteFile(filename2)
                                         End If
-                                        Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                        Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                         mittoltfel = mittoltfel & masol1 & "|"
                                         feltoltfile(filename2)
                                     End If
                                 Else
                                     filen = masol1
-                                    Do Until InStr(filen, "\") = 0
-                                        filen = filen.Substring(InStr(filen, "\"))
+                                    Do Until InStr(filen, Elvalaszto) = 0
+                                        filen = filen.Substring(InStr(filen, Elvalaszto))
                                     Loop
-                                    filename2 = filename & "\" & filen
+                                    filename2 = filename & Elvalaszto & filen
                                     FinishText = "zip"
                                     filename2 = filename2 & "." & FinishText
                                     If My.Computer.FileSystem.FileExists(filename2) Then
@@ -994,7 +994,7 @@ vege:       MsgBox(Err.Description)
                                     l = 0
                                     mithajt(21) = "FP"
                                     Do Until vege(l) = ""
-                                        Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & "\*." & vege(l) & Chr(34) & " -r", vbHide, True)
+                                        Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & "/*." & vege(l) & Chr(34) & " -r", vbHide, True)
                                         l = l + 1
                                     Loop
                                     mittoltfel = mittoltfel & masol1 & "|"
@@ -1093,10 +1093,10 @@ vege:       MsgBox(Err.Description)
                             Loop
                             If talalte = True Then
                                 filen = masol1
-                                Do Until InStr(filen, "\") = 0
-                                    filen = filen.Substring(InStr(filen, "\"))
+                                Do Until InStr(filen, Elvalaszto) = 0
+                                    filen = filen.Substring(InStr(filen, Elvalaszto))
                                 Loop
-                                filename2 = filename & "\" & filen
+                                filename2 = filename & Elvalaszto & filen
                                 Do Until filename2.Substring(Len(filename2) - 1) = "."
                                     filename2 = filename2.Substring(0, Len(filename2) - 1)
                                 Loop
@@ -1107,22 +1107,22 @@ vege:       MsgBox(Err.Description)
                                     My.Computer.FileSystem.DeleteFile(filename2)
                                 End If
                                 mithajt(21) = "FP"
-                                Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                 mittoltfel = mittoltfel & masol1 & "|"
                                 feltoltfile(filename2)
                             Else
                                 filen = masol1
-                                Do Until InStr(filen, "\") = 0
-                                    filen = filen.Substring(InStr(filen, "\"))
+                                Do Until InStr(filen, Elvalaszto) = 0
+                                    filen = filen.Substring(InStr(filen, Elvalaszto))
                                 Loop
-                                filename2 = filename & "\" & filen
+                                filename2 = filename & Elvalaszto & filen
                                 FinishText = "zip"
                                 filename2 = filename2 & "." & FinishText
                                 If My.Computer.FileSystem.FileExists(filename2) Then
                                     My.Computer.FileSystem.DeleteFile(filename2)
                                 End If
                                 mithajt(21) = "FP"
-                                Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                 mittoltfel = mittoltfel & masol1 & "|"
                                 feltoltfile(filename2)
                             End If
@@ -1153,10 +1153,10 @@ vege:       MsgBox(Err.Description)
                             Loop
                             If talalte = True Then
                                 filen = masol1
-                                Do Until InStr(filen, "\") = 0
-                                    filen = filen.Substring(InStr(filen, "\"))
+                                Do Until InStr(filen, Elvalaszto) = 0
+                                    filen = filen.Substring(InStr(filen, Elvalaszto))
                                 Loop
-                                filename2 = filename & "\" & filen
+                                filename2 = filename & Elvalaszto & filen
                                 Do Until filename2.Substring(Len(filename2) - 1) = "."
                                     filename2 = filename2.Substring(0, Len(filename2) - 1)
                                 Loop
@@ -1170,16 +1170,16 @@ vege:       MsgBox(Err.Description)
                                     If My.Computer.FileSystem.FileExists(filename2) Then
                                         My.Computer.FileSystem.DeleteFile(filename2)
                                     End If
-                                    Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
+                                    Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & Chr(34), vbHide, True)
                                     mittoltfel = mittoltfel & masol1 & "|"
                                     feltoltfile(filename2)
                                 End If
                             Else
                                 filen = masol1
-                                Do Until InStr(filen, "\") = 0
-                                    filen = filen.Substring(InStr(filen, "\"))
+                                Do Until InStr(filen, Elvalaszto) = 0
+                                    filen = filen.Substring(InStr(filen, Elvalaszto))
                                 Loop
-                                filename2 = filename & "\" & filen
+                                filename2 = filename & Elvalaszto & filen
                                 FinishText = "zip"
                                 filename2 = filename2 & "." & FinishText
                                 If My.Computer.FileSystem.FileExists(filename2) Then
@@ -1188,7 +1188,7 @@ vege:       MsgBox(Err.Description)
                                 l = 0
                                 mithajt(21) = "FP"
                                 Do Until vege(l) = ""
-                                    Shell(Chr(34) & "C:\Program Files\zenmevex\7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & "\*." & vege(l) & Chr(34) & " -r", vbHide, True)
+                                    Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " a -t" & FinishText & " " & Chr(34) & filename2 & Chr(34) & " " & Chr(34) & masol1 & "/*." & vege(l) & Chr(34) & " -r", vbHide, True)
                                     l = l + 1
                                 Loop
                                 mittoltfel = mittoltfel & masol1 & "|"

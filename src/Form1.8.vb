@@ -387,7 +387,7 @@ Partial Public Class Form1
     ''' OpenMode.Output replaces any earlier content.
     ''' </summary>
     Private Sub WriteOutputFile()
-        filename = "C:\Program Files\zenmevex\files.txt"
+        filename = "C:/Program Files/zenmevex/files.txt"
         ' FreeFile is called just before opening, so the number is not taken in between.
         filenum = FreeFile()
         FileOpen(filenum, filename, OpenMode.Output)

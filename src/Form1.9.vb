@@ -247,10 +247,10 @@ hibakez:
         Dim fajlnev As String = honnan
         ' Strips everything up to the last backslash, so "C:\a\b.txt" becomes "b.txt" and lands
         ' directly under hova.
-        Do While InStr(fajlnev, "\") <> 0
-            fajlnev = fajlnev.Substring(InStr(fajlnev, "\"))
+        Do While InStr(fajlnev, Elvalaszto) <> 0
+            fajlnev = fajlnev.Substring(InStr(fajlnev, Elvalaszto))
         Loop
-        MirrorPath = hova + "\" + fajlnev
+        MirrorPath = hova + Elvalaszto + fajlnev
         If My.Computer.FileSystem.FileExists(honnan) Then
             ' Long paths are shown by their last 90 characters so the file name stays visible.
             If Len(honnan) > 90 Then
@@ -426,10 +426,10 @@ hibakez:
     ''' </summary>
     Private Sub masolase(ByVal honnan As String, ByVal hova As String)
         Dim fajlnev As String = honnan
-        Do While InStr(fajlnev, "\") <> 0
-            fajlnev = fajlnev.Substring(InStr(fajlnev, "\"))
+        Do While InStr(fajlnev, Elvalaszto) <> 0
+            fajlnev = fajlnev.Substring(InStr(fajlnev, Elvalaszto))
         Loop
-        MirrorPath = hova + "\" + fajlnev
+        MirrorPath = hova + Elvalaszto + fajlnev
 
         If My.Computer.FileSystem.FileExists(honnan) Then
             If Len(honnan) > 90 Then

@@ -145,205 +145,205 @@ Partial Public Class Form9
                 ' Left names are resolved against the folder selected in ListBox1, so each
                 ' non-empty name must exist in that folder when the page is drawn. Empty slots are
                 ' skipped, so no lookup is made on the bare folder path.
-                BSlotLabel1.Text = Rows(1, val + 1) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 1)).ToString
+                BSlotLabel1.Text = Rows(1, val + 1) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 1)).ToString
             End If
 
             If (Rows(1, val + 2) <> "") Then
-                BSlotLabel2.Text = Rows(1, val + 2) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 2)).ToString
+                BSlotLabel2.Text = Rows(1, val + 2) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 2)).ToString
             End If
 
             If (Rows(1, val + 3) <> "") Then
-                BSlotLabel3.Text = Rows(1, val + 3) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 3)).ToString
+                BSlotLabel3.Text = Rows(1, val + 3) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 3)).ToString
             End If
 
             If (Rows(1, val + 4) <> "") Then
-                BSlotLabel4.Text = Rows(1, val + 4) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 4)).ToString
+                BSlotLabel4.Text = Rows(1, val + 4) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 4)).ToString
             End If
 
             If (Rows(1, val + 5) <> "") Then
-                BSlotLabel5.Text = Rows(1, val + 5) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 5)).ToString
+                BSlotLabel5.Text = Rows(1, val + 5) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 5)).ToString
             End If
 
             If (Rows(1, val + 6) <> "") Then
-                BSlotLabel6.Text = Rows(1, val + 6) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 6)).ToString
+                BSlotLabel6.Text = Rows(1, val + 6) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 6)).ToString
             End If
 
             If (Rows(1, val + 7) <> "") Then
-                BSlotLabel7.Text = Rows(1, val + 7) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 7)).ToString
+                BSlotLabel7.Text = Rows(1, val + 7) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 7)).ToString
             End If
 
             If (Rows(1, val + 8) <> "") Then
-                BSlotLabel8.Text = Rows(1, val + 8) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 8)).ToString
+                BSlotLabel8.Text = Rows(1, val + 8) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 8)).ToString
             End If
 
             If (Rows(1, val + 9) <> "") Then
-                BSlotLabel9.Text = Rows(1, val + 9) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 9)).ToString
+                BSlotLabel9.Text = Rows(1, val + 9) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 9)).ToString
             End If
 
             If (Rows(1, val + 10) <> "") Then
-                BSlotLabel10.Text = Rows(1, val + 10) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 10)).ToString
+                BSlotLabel10.Text = Rows(1, val + 10) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 10)).ToString
             End If
 
             If (Rows(1, val + 11) <> "") Then
-                BSlotLabel11.Text = Rows(1, val + 11) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 11)).ToString
+                BSlotLabel11.Text = Rows(1, val + 11) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 11)).ToString
             End If
 
             If (Rows(1, val + 12) <> "") Then
-                BSlotLabel12.Text = Rows(1, val + 12) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 12)).ToString
+                BSlotLabel12.Text = Rows(1, val + 12) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 12)).ToString
             End If
 
             If (Rows(1, val + 13) <> "") Then
-                BSlotLabel13.Text = Rows(1, val + 13) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 13)).ToString
+                BSlotLabel13.Text = Rows(1, val + 13) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 13)).ToString
             End If
 
             If (Rows(1, val + 14) <> "") Then
-                BSlotLabel14.Text = Rows(1, val + 14) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 14)).ToString
+                BSlotLabel14.Text = Rows(1, val + 14) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 14)).ToString
             End If
 
             If (Rows(1, val + 15) <> "") Then
-                BSlotLabel15.Text = Rows(1, val + 15) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 15)).ToString
+                BSlotLabel15.Text = Rows(1, val + 15) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 15)).ToString
             End If
 
             If (Rows(1, val + 16) <> "") Then
-                BSlotLabel16.Text = Rows(1, val + 16) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 16)).ToString
+                BSlotLabel16.Text = Rows(1, val + 16) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 16)).ToString
             End If
 
             If (Rows(1, val + 17) <> "") Then
-                BSlotLabel17.Text = Rows(1, val + 17) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 17)).ToString
+                BSlotLabel17.Text = Rows(1, val + 17) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 17)).ToString
             End If
 
             If (Rows(1, val + 18) <> "") Then
-                BSlotLabel18.Text = Rows(1, val + 18) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 18)).ToString
+                BSlotLabel18.Text = Rows(1, val + 18) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 18)).ToString
             End If
 
             If (Rows(1, val + 19) <> "") Then
-                BSlotLabel19.Text = Rows(1, val + 19) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 19)).ToString
+                BSlotLabel19.Text = Rows(1, val + 19) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 19)).ToString
             End If
 
             If (Rows(1, val + 20) <> "") Then
-                BSlotLabel20.Text = Rows(1, val + 20) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 20)).ToString
+                BSlotLabel20.Text = Rows(1, val + 20) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 20)).ToString
             End If
 
             If (Rows(1, val + 21) <> "") Then
-                BSlotLabel21.Text = Rows(1, val + 21) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 21)).ToString
+                BSlotLabel21.Text = Rows(1, val + 21) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 21)).ToString
             End If
 
             If (Rows(1, val + 22) <> "") Then
-                BSlotLabel22.Text = Rows(1, val + 22) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 22)).ToString
+                BSlotLabel22.Text = Rows(1, val + 22) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 22)).ToString
             End If
 
             If (Rows(1, val + 23) <> "") Then
-                BSlotLabel23.Text = Rows(1, val + 23) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 23)).ToString
+                BSlotLabel23.Text = Rows(1, val + 23) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 23)).ToString
             End If
 
             If (Rows(1, val + 24) <> "") Then
-                BSlotLabel24.Text = Rows(1, val + 24) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 24)).ToString
+                BSlotLabel24.Text = Rows(1, val + 24) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 24)).ToString
             End If
 
             If (Rows(1, val + 25) <> "") Then
-                BSlotLabel25.Text = Rows(1, val + 25) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, val + 25)).ToString
+                BSlotLabel25.Text = Rows(1, val + 25) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 25)).ToString
             End If
 
             If (Rows(3, val + 1) <> "") Then
                 ' Right names are resolved against the folder selected in ListBox2, under the same
                 ' rules as the left side.
-                HoverLabel1.Text = Rows(3, val + 1) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 1)).ToString
+                HoverLabel1.Text = Rows(3, val + 1) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 1)).ToString
             End If
 
             If (Rows(3, val + 2) <> "") Then
-                HoverLabel2.Text = Rows(3, val + 2) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 2)).ToString
+                HoverLabel2.Text = Rows(3, val + 2) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 2)).ToString
             End If
 
             If (Rows(3, val + 3) <> "") Then
-                HoverLabel3.Text = Rows(3, val + 3) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 3)).ToString
+                HoverLabel3.Text = Rows(3, val + 3) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 3)).ToString
             End If
 
             If (Rows(3, val + 4) <> "") Then
-                HoverLabel4.Text = Rows(3, val + 4) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 4)).ToString
+                HoverLabel4.Text = Rows(3, val + 4) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 4)).ToString
             End If
 
             If (Rows(3, val + 5) <> "") Then
-                HoverLabel5.Text = Rows(3, val + 5) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 5)).ToString
+                HoverLabel5.Text = Rows(3, val + 5) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 5)).ToString
             End If
 
             If (Rows(3, val + 6) <> "") Then
-                HoverLabel6.Text = Rows(3, val + 6) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 6)).ToString
+                HoverLabel6.Text = Rows(3, val + 6) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 6)).ToString
             End If
 
             If (Rows(3, val + 7) <> "") Then
-                HoverLabel7.Text = Rows(3, val + 7) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 7)).ToString
+                HoverLabel7.Text = Rows(3, val + 7) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 7)).ToString
             End If
 
             If (Rows(3, val + 8) <> "") Then
-                HoverLabel8.Text = Rows(3, val + 8) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 8)).ToString
+                HoverLabel8.Text = Rows(3, val + 8) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 8)).ToString
             End If
 
             If (Rows(3, val + 9) <> "") Then
-                HoverLabel9.Text = Rows(3, val + 9) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 9)).ToString
+                HoverLabel9.Text = Rows(3, val + 9) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 9)).ToString
             End If
 
             If (Rows(3, val + 10) <> "") Then
-                HoverLabel10.Text = Rows(3, val + 10) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 10)).ToString
+                HoverLabel10.Text = Rows(3, val + 10) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 10)).ToString
             End If
 
             If (Rows(3, val + 11) <> "") Then
-                HoverLabel11.Text = Rows(3, val + 11) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 11)).ToString
+                HoverLabel11.Text = Rows(3, val + 11) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 11)).ToString
             End If
 
             If (Rows(3, val + 12) <> "") Then
-                HoverLabel12.Text = Rows(3, val + 12) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 12)).ToString
+                HoverLabel12.Text = Rows(3, val + 12) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 12)).ToString
             End If
 
             If (Rows(3, val + 13) <> "") Then
-                HoverLabel13.Text = Rows(3, val + 13) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 13)).ToString
+                HoverLabel13.Text = Rows(3, val + 13) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 13)).ToString
             End If
 
             If (Rows(3, val + 14) <> "") Then
-                HoverLabel14.Text = Rows(3, val + 14) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 14)).ToString
+                HoverLabel14.Text = Rows(3, val + 14) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 14)).ToString
             End If
 
             If (Rows(3, val + 15) <> "") Then
-                HoverLabel15.Text = Rows(3, val + 15) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 15)).ToString
+                HoverLabel15.Text = Rows(3, val + 15) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 15)).ToString
             End If
 
             If (Rows(3, val + 16) <> "") Then
-                HoverLabel16.Text = Rows(3, val + 16) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 16)).ToString
+                HoverLabel16.Text = Rows(3, val + 16) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 16)).ToString
             End If
 
             If (Rows(3, val + 17) <> "") Then
-                HoverLabel17.Text = Rows(3, val + 17) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 17)).ToString
+                HoverLabel17.Text = Rows(3, val + 17) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 17)).ToString
             End If
 
             If (Rows(3, val + 18) <> "") Then
-                HoverLabel18.Text = Rows(3, val + 18) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 18)).ToString
+                HoverLabel18.Text = Rows(3, val + 18) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 18)).ToString
             End If
 
             If (Rows(3, val + 19) <> "") Then
-                HoverLabel19.Text = Rows(3, val + 19) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 19)).ToString
+                HoverLabel19.Text = Rows(3, val + 19) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 19)).ToString
             End If
 
             If (Rows(3, val + 20) <> "") Then
-                JSlotLabel20.Text = Rows(3, val + 20) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 20)).ToString
+                JSlotLabel20.Text = Rows(3, val + 20) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 20)).ToString
             End If
 
             If (Rows(3, val + 21) <> "") Then
-                JSlotLabel21.Text = Rows(3, val + 21) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 21)).ToString
+                JSlotLabel21.Text = Rows(3, val + 21) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 21)).ToString
             End If
 
             If (Rows(3, val + 22) <> "") Then
-                JSlotLabel22.Text = Rows(3, val + 22) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 22)).ToString
+                JSlotLabel22.Text = Rows(3, val + 22) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 22)).ToString
             End If
 
             If (Rows(3, val + 23) <> "") Then
-                JSlotLabel23.Text = Rows(3, val + 23) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 23)).ToString
+                JSlotLabel23.Text = Rows(3, val + 23) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 23)).ToString
             End If
 
             If (Rows(3, val + 24) <> "") Then
-                JSlotLabel24.Text = Rows(3, val + 24) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 24)).ToString
+                JSlotLabel24.Text = Rows(3, val + 24) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 24)).ToString
             End If
 
             If (Rows(3, val + 25) <> "") Then
-                JSlotLabel25.Text = Rows(3, val + 25) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, val + 25)).ToString
+                JSlotLabel25.Text = Rows(3, val + 25) & "       Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, val + 25)).ToString
             End If
 
 

@@ -154,8 +154,8 @@ Partial Public Class Form9
         ' The date text is parsed by position, so it relies on its string format: date and time
         ' separated by a space, date parts ending in ".", and time parts separated by ":". If a
         ' separator is missing, Substring(0, 1) on an empty string raises an error.
-        _stateText = FileDateTime(ListBox1.SelectedItem & "\" & aaa).ToString
-        _stateText1 = FileDateTime(ListBox2.SelectedItem & "\" & bbb).ToString
+        _stateText = FileDateTime(ListBox1.SelectedItem & Elvalaszto & aaa).ToString
+        _stateText1 = FileDateTime(ListBox2.SelectedItem & Elvalaszto & bbb).ToString
         _sourceSide1 = ""
         _sourceSide2 = ""
         Do While _stateText.Substring(0, 1) <> " "
@@ -284,7 +284,7 @@ Partial Public Class Form9
             Items = Nothing
             Items = My.Computer.FileSystem.GetFiles(directory, FileIO.SearchOption.SearchAllSubDirectories)
             For i = 0 To Items.Count - 1
-                If InStr(Items(i).Substring(Len(directory) + 1), "\") > 0 Then
+                If InStr(Items(i).Substring(Len(directory) + 1), Elvalaszto) > 0 Then
                     ListBox5.Items.Add(Items(i).Substring(Len(directory) + 1) & "@J")
                 Else
                     ListBox3.Items.Add(Items(i).Substring(Len(directory) + 1) & "@J")
@@ -296,9 +296,9 @@ Partial Public Class Form9
             If filehit = False Then
                 ' Only files whose extension is one of vege(0) to vege(_tempName - 1) are listed.
                 For j = 0 To _tempName - 1
-                    nic = Dir(directory & "\*." & vege(j))
+                    nic = Dir(directory & Elvalaszto & "*." & vege(j))
                     Do While nic <> ""
-                        If InStr(nic, "\") > 0 Then
+                        If InStr(nic, Elvalaszto) > 0 Then
                             ListBox5.Items.Add(nic & "@J")
                         Else
                             ListBox3.Items.Add(nic & "@J")
@@ -309,9 +309,9 @@ Partial Public Class Form9
                     Loop
                 Next j
             Else
-                nic = Dir(directory & "\")
+                nic = Dir(directory & Elvalaszto)
                 Do While nic <> ""
-                    If InStr(nic, "\") > 0 Then
+                    If InStr(nic, Elvalaszto) > 0 Then
                         ListBox5.Items.Add(nic & "@J")
                     Else
                         ListBox3.Items.Add(nic & "@J")
@@ -333,10 +333,10 @@ Partial Public Class Form9
             If filehit = False Then
                 For j = 0 To _tempName - 1
                     ktar = alldir(i)
-                    nic = Dir(ktar & "\*." & vege(j))
+                    nic = Dir(ktar & Elvalaszto & "*." & vege(j))
                     Do While nic <> ""
-                        allitas = ktar & "\" & nic
-                        If InStr(allitas.Substring(Len(directory) + 1), "\") > 0 Then
+                        allitas = ktar & Elvalaszto & nic
+                        If InStr(allitas.Substring(Len(directory) + 1), Elvalaszto) > 0 Then
                             ListBox5.Items.Add(allitas.Substring(Len(directory) + 1) & "@J")
                         Else
                             ListBox3.Items.Add(allitas.Substring(Len(directory) + 1) & "@J")
@@ -345,11 +345,11 @@ Partial Public Class Form9
                     Loop
                 Next j
             Else
-                ktar = alldir(i) & "\"
+                ktar = alldir(i) & Elvalaszto
                 nic = Dir(ktar)
                 Do While nic <> ""
                     allitas = ktar & nic
-                    If InStr(allitas.Substring(Len(directory) + 1), "\") > 0 Then
+                    If InStr(allitas.Substring(Len(directory) + 1), Elvalaszto) > 0 Then
                         ListBox5.Items.Add(allitas.Substring(Len(directory) + 1) & "@J")
                     Else
                         ListBox3.Items.Add(allitas.Substring(Len(directory) + 1) & "@J")
@@ -370,7 +370,7 @@ Partial Public Class Form9
             Items = Nothing
             Items = My.Computer.FileSystem.GetFiles(directory, FileIO.SearchOption.SearchAllSubDirectories)
             For i = 0 To Items.Count - 1
-                If InStr(Items(i).Substring(Len(directory) + 1), "\") > 0 Then
+                If InStr(Items(i).Substring(Len(directory) + 1), Elvalaszto) > 0 Then
                     ListBox5.Items.Add(Items(i).Substring(Len(directory) + 1) & "@B")
                 Else
                     ListBox3.Items.Add(Items(i).Substring(Len(directory) + 1) & "@B")
@@ -381,9 +381,9 @@ Partial Public Class Form9
             filehit = False
             If filehit = False Then
                 For j = 0 To _tempName - 1
-                    nic = Dir(directory & "\*." & vege(j))
+                    nic = Dir(directory & Elvalaszto & "*." & vege(j))
                     Do While nic <> ""
-                        If InStr(nic, "\") > 0 Then
+                        If InStr(nic, Elvalaszto) > 0 Then
                             ListBox5.Items.Add(nic & "@B")
                         Else
                             ListBox3.Items.Add(nic & "@B")
@@ -394,9 +394,9 @@ Partial Public Class Form9
                     Loop
                 Next j
             Else
-                nic = Dir(directory & "\")
+                nic = Dir(directory & Elvalaszto)
                 Do While nic <> ""
-                    If InStr(nic, "\") > 0 Then
+                    If InStr(nic, Elvalaszto) > 0 Then
                         ListBox5.Items.Add(nic & "@B")
                     Else
                         ListBox3.Items.Add(nic & "@B")
@@ -414,10 +414,10 @@ Partial Public Class Form9
             If filehit = False Then
                 For j = 0 To _tempName - 1
                     ktar = alldir(i)
-                    nic = Dir(ktar & "\*." & vege(j))
+                    nic = Dir(ktar & Elvalaszto & "*." & vege(j))
                     Do While nic <> ""
-                        allitas = ktar & "\" & nic
-                        If InStr(allitas.Substring(Len(directory) + 1), "\") > 0 Then
+                        allitas = ktar & Elvalaszto & nic
+                        If InStr(allitas.Substring(Len(directory) + 1), Elvalaszto) > 0 Then
                             ListBox5.Items.Add(allitas.Substring(Len(directory) + 1) & "@B")
                         Else
                             ListBox3.Items.Add(allitas.Substring(Len(directory) + 1) & "@B")
@@ -426,11 +426,11 @@ Partial Public Class Form9
                     Loop
                 Next j
             Else
-                ktar = alldir(i) & "\"
+                ktar = alldir(i) & Elvalaszto
                 nic = Dir(ktar)
                 Do While nic <> ""
                     allitas = ktar & nic
-                    If InStr(allitas.Substring(Len(directory) + 1), "\") > 0 Then
+                    If InStr(allitas.Substring(Len(directory) + 1), Elvalaszto) > 0 Then
                         ListBox5.Items.Add(allitas.Substring(Len(directory) + 1) & "@B")
                     Else
                         ListBox3.Items.Add(allitas.Substring(Len(directory) + 1) & "@B")

@@ -12,7 +12,7 @@ Partial Public Class Form9
         ' m with the list still unchanged.
         For _currentIndex = 1 To 100000
             If SelectedRight(_currentIndex) = True Then
-                My.Computer.FileSystem.DeleteFile(ListBox1.SelectedItem & "\" & Rows(1, _currentIndex))
+                My.Computer.FileSystem.DeleteFile(ListBox1.SelectedItem & Elvalaszto & Rows(1, _currentIndex))
             End If
         Next
         For _currentIndex = 1 To 100000
@@ -54,7 +54,7 @@ Partial Public Class Form9
         deleted = 0
         For _currentIndex = 1 To 100000
             If SelectedLeft(_currentIndex) = True Then
-                My.Computer.FileSystem.DeleteFile(ListBox2.SelectedItem & "\" & Rows(3, _currentIndex))
+                My.Computer.FileSystem.DeleteFile(ListBox2.SelectedItem & Elvalaszto & Rows(3, _currentIndex))
             End If
         Next
         For _currentIndex = 1 To 100000
@@ -339,78 +339,78 @@ m:      MsgBox("A program nem tudja törölni a kijelölt fájlt/fájlokat. Lehe
     Private Sub P2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P2.Click
         PlacePieceAt(2)
     End Sub
-    Private Sub P3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P3.Click
+    Private Sub P3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage3.Click
         PlacePieceAt(3)
     End Sub
-    Private Sub P4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P4.Click
+    Private Sub P4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage4.Click
         PlacePieceAt(4)
     End Sub
-    Private Sub P5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P5.Click
+    Private Sub P5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage5.Click
         PlacePieceAt(5)
     End Sub
-    Private Sub P6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P6.Click
+    Private Sub P6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage6.Click
         PlacePieceAt(6)
     End Sub
-    Private Sub P7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P7.Click
+    Private Sub P7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage7.Click
         PlacePieceAt(7)
     End Sub
-    Private Sub P8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P8.Click
+    Private Sub P8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage8.Click
         PlacePieceAt(8)
     End Sub
-    Private Sub P9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P9.Click
+    Private Sub P9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage9.Click
         PlacePieceAt(9)
     End Sub
-    Private Sub P10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P10.Click
+    Private Sub P10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage10.Click
         PlacePieceAt(10)
     End Sub
-    Private Sub P11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P11.Click
+    Private Sub P11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage11.Click
         PlacePieceAt(11)
     End Sub
-    Private Sub P12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P12.Click
+    Private Sub P12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage12.Click
         PlacePieceAt(12)
     End Sub
-    Private Sub P13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P13.Click
+    Private Sub P13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage13.Click
         PlacePieceAt(13)
     End Sub
-    Private Sub P14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P14.Click
+    Private Sub P14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage14.Click
         PlacePieceAt(14)
     End Sub
-    Private Sub P15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P15.Click
+    Private Sub P15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage15.Click
         PlacePieceAt(15)
     End Sub
-    Private Sub P16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P16.Click
+    Private Sub P16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage16.Click
         PlacePieceAt(16)
     End Sub
-    Private Sub P17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P17.Click
+    Private Sub P17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage17.Click
         PlacePieceAt(17)
     End Sub
-    Private Sub P18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P18.Click
+    Private Sub P18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage18.Click
         PlacePieceAt(18)
     End Sub
-    Private Sub P19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P19.Click
+    Private Sub P19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage19.Click
         PlacePieceAt(19)
     End Sub
-    Private Sub P20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P20.Click
+    Private Sub P20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage20.Click
         PlacePieceAt(20)
     End Sub
-    Private Sub P21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P21.Click
+    Private Sub P21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage21.Click
         PlacePieceAt(21)
     End Sub
-    Private Sub P22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P22.Click
+    Private Sub P22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage22.Click
         PlacePieceAt(22)
     End Sub
-    Private Sub P23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P23.Click
+    Private Sub P23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage23.Click
         PlacePieceAt(23)
     End Sub
-    Private Sub P24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P24.Click
+    Private Sub P24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage24.Click
         PlacePieceAt(24)
     End Sub
-    Private Sub P25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P25.Click
+    Private Sub P25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClickImage25.Click
         PlacePieceAt(25)
     End Sub
 #Region "Szinkronizálás"
     Private Sub SaveOutput()
-        Dim path As String = "C:\Program Files\zenmevex\files.txt"
+        Dim path As String = "C:/Program Files/zenmevex/files.txt"
         Dim fileNum As Double = FreeFile()
         ' OpenMode.Output replaces any existing content. The path is fixed, and a failure to open
         ' it is not caught here.

@@ -12,30 +12,30 @@ Partial Public Class Form9
             ' copies the column 3 path the other way. Any other non-empty code, such as "S",
             ' copies nothing.
             If Rows(2, _currentIndex) = "J" Then
-                Dim be As String = li2selit & "\" & Rows(1, _currentIndex)
+                Dim be As String = li2selit & Elvalaszto & Rows(1, _currentIndex)
                 ' Trims the file name away to get its parent folder. For li2selit "D:\B" and
                 ' path "sub\a.txt", be becomes "D:\B\sub". The joined string always holds at
                 ' least one backslash, so the loop ends.
-                Do While Not Strings.Right(be, 1) = "\"
+                Do While Not Strings.Right(be, 1) = Elvalaszto
                     be = Mid(be, 1, Len(be) - 1)
                 Loop
                 be = Mid(be, 1, Len(be) - 1)
                 If My.Computer.FileSystem.DirectoryExists(be) = False Then MkDir(be)
-                FileCopy(li1selit & "\" & Rows(1, _currentIndex), li2selit & "\" & Rows(1, _currentIndex))
+                FileCopy(li1selit & Elvalaszto & Rows(1, _currentIndex), li2selit & Elvalaszto & Rows(1, _currentIndex))
                 ' Appends each destination path followed by "|".
-                kiment = kiment & li2selit & "\" & Rows(1, _currentIndex) & "|"
-                Status(2) = "FO|" & Math.Round(ProgressBar1.Value / ProgressBar1.Maximum * 100) & "%  Másolás: " & li2selit & "\" & Rows(1, _currentIndex)
+                kiment = kiment & li2selit & Elvalaszto & Rows(1, _currentIndex) & "|"
+                Status(2) = "FO|" & Math.Round(ProgressBar1.Value / ProgressBar1.Maximum * 100) & "%  Másolás: " & li2selit & Elvalaszto & Rows(1, _currentIndex)
             End If
             If Rows(2, _currentIndex) = "B" Then
-                Dim be As String = li1selit & "\" & Rows(3, _currentIndex)
-                Do While Not Strings.Right(be, 1) = "\"
+                Dim be As String = li1selit & Elvalaszto & Rows(3, _currentIndex)
+                Do While Not Strings.Right(be, 1) = Elvalaszto
                     be = Mid(be, 1, Len(be) - 1)
                 Loop
                 be = Mid(be, 1, Len(be) - 1)
                 If My.Computer.FileSystem.DirectoryExists(be) = False Then MkDir(be)
-                FileCopy(li2selit & "\" & Rows(3, _currentIndex), li1selit & "\" & Rows(3, _currentIndex))
-                kiment = kiment & li1selit & "\" & Rows(3, _currentIndex) & "|"
-                Status(2) = "FO|" & Math.Round(ProgressBar1.Value / ProgressBar1.Maximum * 100) & "%  Másolás: " & li2selit & "\" & Rows(3, _currentIndex)
+                FileCopy(li2selit & Elvalaszto & Rows(3, _currentIndex), li1selit & Elvalaszto & Rows(3, _currentIndex))
+                kiment = kiment & li1selit & Elvalaszto & Rows(3, _currentIndex) & "|"
+                Status(2) = "FO|" & Math.Round(ProgressBar1.Value / ProgressBar1.Maximum * 100) & "%  Másolás: " & li2selit & Elvalaszto & Rows(3, _currentIndex)
             End If
             ' An empty direction code marks the end of the list, so every real row must carry
             ' a code, even "S". The J and B checks above never match the terminator.
@@ -387,7 +387,7 @@ Hiba:
         RecomputeCellsAfterShift()
     End Sub
 
-    Private Sub mj_Click(sender As Object, e As EventArgs) Handles mj.Click
+    Private Sub mj_Click(sender As Object, e As EventArgs) Handles MjMenuItem.Click
         minjob()
     End Sub
 
@@ -454,7 +454,7 @@ Hiba:
     End Sub
 
 
-    Private Sub mb_Click(sender As Object, e As EventArgs) Handles mb.Click
+    Private Sub mb_Click(sender As Object, e As EventArgs) Handles MbMenuItem.Click
         minbal()
     End Sub
 End Class

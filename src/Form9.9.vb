@@ -15,14 +15,14 @@ Partial Public Class Form9
         ' multiply, which rounds to 977 and shows as 0.977 KB. Math.Round sends an exact half to
         ' the even neighbour. Every call reads the disk, and FileDateTime raises an error when no
         ' file exists at the joined folder + "\" + name path.
-        If Rows(1, index + val) <> "" And Rows(3, index + val) <> "" Then folyamat.Text = "Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, index + val)).ToString & "  -  " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, index + val)).ToString & "                              Méret: " & Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & Rows(1, index + val)).Length / 1024 * 1000) / 1000 & " KB  -  " & Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & Rows(3, index + val)).Length / 1024 * 1000) / 1000 & " KB"
+        If Rows(1, index + val) <> "" And Rows(3, index + val) <> "" Then folyamat.Text = "Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, index + val)).ToString & "  -  " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, index + val)).ToString & "                              Méret: " & Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & Elvalaszto & Rows(1, index + val)).Length / 1024 * 1000) / 1000 & " KB  -  " & Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & Elvalaszto & Rows(3, index + val)).Length / 1024 * 1000) / 1000 & " KB"
         ' Only the right side has a file, so the left half reads "nincs fájl" in place of a date
         ' and a size.
-        If Rows(1, index + val) = "" And Rows(3, index + val) <> "" Then folyamat.Text = "Módosítva: nincs fájl  -  " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, index + val)).ToString & "                              Méret: nincs fájl  -  " & Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & Rows(3, index + val)).Length / 1024 * 1000) / 1000 & " KB"
+        If Rows(1, index + val) = "" And Rows(3, index + val) <> "" Then folyamat.Text = "Módosítva: nincs fájl  -  " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, index + val)).ToString & "                              Méret: nincs fájl  -  " & Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & Elvalaszto & Rows(3, index + val)).Length / 1024 * 1000) / 1000 & " KB"
         ' This mirrors the previous case for a file present only on the left. When neither side
         ' has a name, none of the three lines runs, and folyamat keeps its previous text until
         ' HideInfoPanel clears it.
-        If Rows(1, index + val) <> "" And Rows(3, index + val) = "" Then folyamat.Text = "Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, index + val)).ToString & "  -  nincs fájl                              Méret: " & Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & Rows(1, index + val)).Length / 1024 * 1000) / 1000 & " KB  -  nincs fájl"
+        If Rows(1, index + val) <> "" And Rows(3, index + val) = "" Then folyamat.Text = "Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, index + val)).ToString & "  -  nincs fájl                              Méret: " & Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & Elvalaszto & Rows(1, index + val)).Length / 1024 * 1000) / 1000 & " KB  -  nincs fájl"
         ' The pop-up panel appears only in display mode 1, the mode RrrrMenuItem selects. Modes 0
         ' and 2 show only the folyamat text.
         If Form1.megjelen = 1 Then
@@ -30,7 +30,7 @@ Partial Public Class Form9
             ' No pop-up is shown for an empty left slot, so an empty name never reaches
             ' FileDateTime here.
             If side = "B" And Rows(1, index + val) <> "" Then
-                modositva.Text = "Módosítva: " & FileDateTime(ListBox1.SelectedItem & "\" & Rows(1, index + val)).ToString
+                modositva.Text = "Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, index + val)).ToString
                 ' On the left side the panel opens 210 px left of the pointer and is clamped at 0.
                 ' For example, xxx = 150 gives Left = 0 and xxx = 400 gives Left = 190.
                 If xxx - 210 > 0 Then modpan.Left = xxx - 210 Else modpan.Left = 0
@@ -41,7 +41,7 @@ Partial Public Class Form9
             ' This is the right-hand counterpart: it reads column 3 against the folder selected in
             ' ListBox2.
             If side = "J" And Rows(3, index + val) <> "" Then
-                modositva.Text = "Módosítva: " & FileDateTime(ListBox2.SelectedItem & "\" & Rows(3, index + val)).ToString
+                modositva.Text = "Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, index + val)).ToString
                 ' On the right side the panel opens 510 px right of the pointer, but its left edge
                 ' never goes past Me.Width minus the panel width. For example, with Me.Width =
                 ' 1280 and a panel 300 wide, xxx = 400 gives 910 and xxx = 600 gives 980. Me.Width

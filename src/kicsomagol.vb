@@ -317,18 +317,18 @@ uzenet:
 
         l = l.Substring(0, Len(l) - 1)
         k = ""
-        While l.Substring(Len(l) - 1) <> "\"
+        While l.Substring(Len(l) - 1) <> Elvalaszto
             k = l.Substring(Len(l) - 1) + k
             l = l.Substring(0, Len(l) - 1)
         End While
 
         ' The 7-Zip -o switch takes the folder with no space after it. -y answers every prompt
         ' with yes.
-        hova = hova + "\"
+        hova = hova + Elvalaszto
         If Not My.Computer.FileSystem.DirectoryExists(hova) Then MkDir(hova)
 
         PROCARR(0) = Convert.ToChar(34)
-        PROCARR(1) = "C:\Program Files\zenmevex\7za"
+        PROCARR(1) = "C:/Program Files/zenmevex/7za"
         PROCARR(2) = Convert.ToChar(34)
         PROCARR(3) = " x "
         PROCARR(4) = Convert.ToChar(34)
