@@ -294,7 +294,7 @@ hibs:
             timer2enabled = False
         End If
         If ForwardWorker.IsBusy = False And ReverseWorker.IsBusy = False And CombinedWorker.IsBusy = False And DefaultWorker.IsBusy = False And Worker5.IsBusy = False And UpdateWorker.IsBusy = False And Worker7.IsBusy = False Then
-            If BWale.IsBusy = False And Form9.BW1.IsBusy = False And Form9.BW2.IsBusy = False And kapfile.BW1.IsBusy = False And kapfile.BW2.IsBusy = False And kicsomagol.BW1.IsBusy = False Then
+            If BWale.IsBusy = False And Form9.SyncWorker.IsBusy = False And Form9.SecondWorker.IsBusy = False And kapfile.BW1.IsBusy = False And kapfile.BW2.IsBusy = False And kicsomagol.BW1.IsBusy = False Then
 
                 ' Counts only ticks where no worker is busy; after 200 such ticks timer1ellen runs
                 ' and the count restarts.
@@ -326,7 +326,7 @@ hibs:
             ' icon waits for the next period.
             WorkTicks = WorkTicks - 60000
             If ForwardWorker.IsBusy = False And ReverseWorker.IsBusy = False And CombinedWorker.IsBusy = False And DefaultWorker.IsBusy = False And Worker5.IsBusy = False And UpdateWorker.IsBusy = False And Worker7.IsBusy = False Then
-                If BWale.IsBusy = False And Form9.BW1.IsBusy = False And Form9.BW2.IsBusy = False And kapfile.BW1.IsBusy = False And kapfile.BW2.IsBusy = False And kicsomagol.BW1.IsBusy = False Then
+                If BWale.IsBusy = False And Form9.SyncWorker.IsBusy = False And Form9.SecondWorker.IsBusy = False And kapfile.BW1.IsBusy = False And kapfile.BW2.IsBusy = False And kicsomagol.BW1.IsBusy = False Then
 
                     Icon = My.Resources.PD50
                 End If
@@ -334,5 +334,12 @@ hibs:
         End If
     End Sub
 
+    ''' <summary>
+    ''' Runs the rare and the frequent schedule check, each only while its schedule is on.
+    ''' </summary>
+    Private Sub timer1ellen()
+        If RareSyncEnabled Then CheckScheduledTime()
+        If FrequentSyncEnabled Then UpdateCurrentHour()
+    End Sub
 
 End Class

@@ -574,4 +574,12 @@ HIBA:
     Private Sub D1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles D1.LinkClicked
         DeleteItem(1)
     End Sub
+
+    ''' <summary>
+    ''' Downloads url into file, overwriting it. Errors reach the caller.
+    ''' </summary>
+    Private Sub letolt(ByVal url As String, ByVal file As String)
+        My.Computer.Network.DownloadFile(url, file, "", "", False, 100000, True)
+    End Sub
+
 End Class

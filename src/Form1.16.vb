@@ -661,4 +661,27 @@ Partial Public Class Form1
     Private Sub P9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionCheckBox9.CheckedChanged
         chcang2(9, OptionCheckBox9.Checked)
     End Sub
+
+    ''' <summary>
+    ''' Edits the paths of task i in szerkeszt and redraws the task list.
+    ''' </summary>
+    Private Sub ShowSyncEntry(ByVal i As Integer)
+        szerkeszt.Text = FileItems(i)
+        szerkeszt.lista = szink(i)
+        If szerkeszt.ShowDialog() = DialogResult.OK Then szink(i) = szerkeszt.lista
+        irog1()
+        UpdateButtonStates()
+    End Sub
+
+    ''' <summary>
+    ''' Edits the paths of program entry i in szerkeszt and redraws the program list.
+    ''' </summary>
+    Private Sub szer1(ByVal i As Integer)
+        szerkeszt.Text = PathItems(i)
+        szerkeszt.lista = szinkprogram(i)
+        If szerkeszt.ShowDialog() = DialogResult.OK Then szinkprogram(i) = szerkeszt.lista
+        irog2()
+        UpdateButtonStates()
+    End Sub
+
 End Class

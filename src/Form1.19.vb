@@ -253,4 +253,29 @@ Partial Public Class Form1
         End If
     End Sub
 
+    ''' <summary>
+    ''' Ticks the notify setting that jelez holds, in the tray menu and in the main menu.
+    ''' </summary>
+    Private Sub jelezmutat()
+        ToolStripMenuItem12.Checked = (jelez = 1)
+        ToolStripMenuItem13.Checked = (jelez = 2)
+        ToolStripMenuItem14.Checked = (jelez = 3)
+        MindigJelezzeToolStripMenuItem.Checked = ToolStripMenuItem12.Checked
+        CsakAkkorJelezzeHaAutomatikusanTöltiLeToolStripMenuItem.Checked = ToolStripMenuItem13.Checked
+        SohaNeJelezzeToolStripMenuItem.Checked = ToolStripMenuItem14.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Ticks the overwrite setting that FirstIndex holds, in the tray menu and in the main menu.
+    ''' </summary>
+    Private Sub firesit()
+        ToolStripMenuItem16.Checked = (FirstIndex = 1)
+        ToolStripMenuItem19.Checked = (FirstIndex = 2)
+        ÍrjaFelülACélhelyenLévőtToolStripMenuItem.Checked = ToolStripMenuItem16.Checked
+        NeÍrjaFelülACélhelyenLévőtToolStripMenuItem.Checked = ToolStripMenuItem19.Checked
+    End Sub
+
+    Private Sub letoltfileellenoriz()
+    End Sub
+
 End Class

@@ -212,4 +212,142 @@ lepated:
         FileClose(filenum)
     End Sub
 
+    ''' <summary>
+    ''' Reads the settings back in exactly SaveState's order. FileOpen throws when the file is
+    ''' missing, which Form1_Load's On Error relies on.
+    ''' </summary>
+    Public Sub betolt(ByVal honnan As String)
+        Dim i As Integer
+        Dim db As Integer
+        Dim feladatdb As Integer
+
+        filenum = FreeFile()
+        FileOpen(filenum, honnan, OpenMode.Input)
+        ContentBuffer = LineInput(filenum)
+        FileClose(filenum)
+
+        db = NextToken()
+        fajlkuldment = db & "<>"
+        For i = 1 To db
+            fajlkuldment = fajlkuldment & NextToken() & "<>"
+        Next i
+        utora = NextToken()
+        jelez = NextToken()
+        FirstIndex = NextToken()
+
+        db = NextToken()
+        For i = 1 To db
+            autle(i) = NextToken()
+            autlehely(i) = NextToken()
+            autlech(i) = NextToken()
+        Next i
+        autle(db + 1) = ""
+        FrequencyValue = NextToken()
+
+        ZipMenuItem.Checked = NextToken()
+        SevenZipMenuItem.Checked = NextToken()
+        GzipMenuItem.Checked = NextToken()
+        Bzip2MenuItem.Checked = NextToken()
+        TarMenuItem.Checked = NextToken()
+        megjelen = NextToken()
+        TextBox1.Text = NextToken()
+        For i = 1 To 7
+            balot(i) = NextToken()
+        Next i
+        For i = 1 To 7
+            jobbot(i) = NextToken()
+        Next i
+
+        ForwardModeItem.Checked = NextToken()
+        RareMenuItem.Checked = NextToken()
+        DeleteToolStripMenuItem.Checked = NextToken()
+        TextBox2.Text = NextToken()
+        TextBox3.Text = NextToken()
+        TextBox4.Text = NextToken()
+
+        db = NextToken()
+        For i = 1 To db
+            elemek(i) = NextToken()
+            elemekch(i) = NextToken()
+        Next i
+        elemek(db + 1) = ""
+        CheckBox2.Checked = NextToken()
+
+        db = NextToken()
+        For i = 1 To db
+            FileItems(i) = NextToken()
+            fich(i) = NextToken()
+        Next i
+        FileItems(db + 1) = ""
+        feladatdb = db
+
+        db = NextToken()
+        For i = 1 To db
+            PathItems(i) = NextToken()
+            pich(i) = NextToken()
+        Next i
+        PathItems(db + 1) = ""
+
+        ' Each of the next three sections ends with a "_" glued to the first value after it.
+        For i = 1 To feladatdb
+            szink(i) = NextToken()
+        Next i
+        ContentBuffer = ContentBuffer.Substring(1)
+        i = 0
+        While Not ContentBuffer.StartsWith("_")
+            feladatok(i) = NextToken()
+            feladatoknev(i) = NextToken()
+            i = i + 1
+        End While
+        feladatoknev(i) = ""
+        ContentBuffer = ContentBuffer.Substring(1)
+        For i = 1 To db
+            szinkprogram(i) = NextToken()
+        Next i
+        ContentBuffer = ContentBuffer.Substring(1)
+
+        idozit = NextToken()
+        utana = NextToken()
+        Hours = NextToken()
+        perc = NextToken()
+        lastment = NextToken()
+        hovamentritka = NextToken()
+        Filter = NextToken()
+        CheckBox1.Checked = NextToken()
+        lastmentdate = NextToken()
+        feladat = NextToken()
+        program = NextToken()
+        TextBox6.Text = NextToken()
+        hovamentgyakori = NextToken()
+        FrequentCount = NextToken()
+        FrequentSchedule = NextToken()
+        RareSyncEnabled = NextToken()
+        FrequentSyncEnabled = NextToken()
+
+        irog1()
+        irog2()
+        ShowElementOptions()
+        UpdateButtonStates()
+    End Sub
+
+    ''' <summary>
+    ''' The next "&lt;&gt;"-closed value of ContentBuffer, taken off its front.
+    ''' </summary>
+    Private Function NextToken() As String
+        Return LevagToken(ContentBuffer)
+    End Function
+
+    ''' <summary>
+    ''' The next "&lt;&gt;"-closed value of PlkText, taken off its front.
+    ''' </summary>
+    Private Function ReadPlkToken() As String
+        Return LevagToken(PlkText)
+    End Function
+
+    Private Shared Function LevagToken(ByRef szoveg As String) As String
+        Dim hely As Integer = InStr(szoveg, "<>")
+        LevagToken = Strings.Left(szoveg, hely - 1)
+        szoveg = szoveg.Substring(hely + 1)
+    End Function
+
 End Class

@@ -440,4 +440,11 @@ aaa:
             MsgBox("Hibás FTP-adatok!", MsgBoxStyle.Critical, Nothing)
         End If
     End Sub
+
+    Private Sub VerifyRemoteLogin()
+    End Sub
+
+    Private Sub VerifyLocalLogin()
+    End Sub
+
 End Class

@@ -1202,4 +1202,11 @@ vege:       MsgBox(Err.Description)
             mithajt(20) = "VEG"
         End If
     End Sub
+
+    Private Sub feltoltfile(ByVal archiv As String)
+    End Sub
+
+    Private Sub feltoltfiles(ByVal archiv As String, ByRef sftp As Jscape.Sftp.Sftp)
+    End Sub
+
 End Class

@@ -383,6 +383,354 @@ Partial Public Class Form1
 
 
     ''' <summary>
+    ''' Same steps as SyncAllFiles, but items go to masolasq and mappamasolq.
+    ''' </summary>
+    Private Sub snkq()
+        kiment = ""
+        If filename <> "" Then
+            If Not CheckBox2.Checked Then
+                mindene = True
+            Else
+                mindene = False
+                ElementIndex = 1
+                ItemOffset = 0
+                Dim pos As Double
+                pos = 0
+                While ElementIndex <> CountElements()
+                    If elemekch(ElementIndex) = True Then
+                        If InStr(elemek(ElementIndex), ";") Then
+                            CurrentLine = elemek(ElementIndex)
+                            While CurrentLine <> ""
+                                vege(pos + ItemOffset) = ReadToken()
+                                ItemOffset = ItemOffset + 1
+                            End While
+                            ItemOffset = ItemOffset - 1
+                            pos = pos + 1
+                        Else
+                            vege(pos + ItemOffset) = elemek(ElementIndex).Substring(2)
+                            pos = pos + 1
+                        End If
+                    End If
+                    ElementIndex = ElementIndex + 1
+                End While
+                CopiedBytes = pos + ItemOffset
+            End If
+            Dim i, j As Double
+            i = 0
+            While vege(i) <> ""
+                Dim duplicate As Boolean
+                duplicate = False
+                For j = 0 To i - 1
+                    If vege(i) = vege(j) Then
+                        duplicate = True
+                        Exit For
+                    End If
+                Next
+                If duplicate = True Then
+                    CopiedBytes = CopiedBytes - 1
+                    j = i
+                    While vege(j) <> ""
+                        vege(j) = vege(j + 1)
+                        j = j + 1
+                    End While
+                    vege(j) = ""
+                End If
+                i = i + 1
+            End While
+            Dim fileTasks As Collection
+            Dim fileTaskIds As Collection
+            fileTasks = New Collection
+            fileTaskIds = New Collection
+            If AnyFileItemChecked() = True Then
+                i = 1
+                While FileItems(i) <> ""
+                    If fich(i) = True Then
+                        fileTasks.Add(szink(i))
+                        fileTaskIds.Add(i)
+                    End If
+                    i = i + 1
+                End While
+                For i = 1 To fileTasks.Count
+                    mithajt(4) = mithajt(4) & "PVA0"
+                    mithajt(5) = mithajt(5) & "PVA0"
+                    mithajt(1) = "L2|Feladat: " & FileItems(fileTaskIds(i))
+                    masol = fileTasks(i)
+                    CopyCount = 0
+                    While Len(masol) <> 0
+                        CopyCount = CopyCount + 1
+                        While Not masol.Substring(0, 1) = "¤"
+                            masol = masol.Substring(1)
+                        End While
+                        masol = masol.Substring(1)
+                    End While
+                    mithajt(2) = "PM|" & CopyCount
+                    masol = fileTasks(i)
+                    While Len(masol) <> 0
+                        masol1 = ""
+                        While Not masol.Substring(0, 1) = "¤"
+                            masol1 = masol1 + masol.Substring(0, 1)
+                            masol = masol.Substring(1)
+                        End While
+                        masol = masol.Substring(1)
+                        masol2 = masol1
+                        talalte = False
+                        While Len(masol2) <> 0
+                            If masol2.Substring(0, 1) = "." Then
+                                talalte = True
+                            End If
+                            masol2 = masol2.Substring(1)
+                        End While
+                        If talalte = True Then
+                            masolasq(masol1, filename)
+                        Else
+                            mappamasolq(masol1, filename)
+                        End If
+                        If ProgressBar1.Value < ProgressBar1.Maximum Then
+                            mithajt(5) = mithajt(5) & "PVAL"
+                        Else
+                            mithajt(5) = mithajt(5) & "PVA0"
+                        End If
+                    End While
+                Next
+            End If
+            mithajt(6) = "UPD"
+            Dim lk As Collection
+            Dim ml As Collection
+            lk = New Collection
+            ml = New Collection
+            If AnyPathItemChecked() = True Then
+                i = 1
+                While PathItems(i) <> ""
+                    If pich(i) = True Then
+                        ml.Add(i)
+                        lk.Add(szinkprogram(i))
+                    End If
+                    i = i + 1
+                End While
+                For i = 1 To lk.Count
+                    mithajt(4) = mithajt(4) & "PVA0"
+                    mithajt(5) = mithajt(5) & "PVA0"
+                    mithajt(1) = "L2|Feladat: " & PathItems(ml(i))
+                    masol = lk(i)
+                    CopyCount = 0
+                    While Len(masol) <> 0
+                        CopyCount = CopyCount + 1
+                        While Not masol.Substring(0, 1) = "¤"
+                            masol = masol.Substring(1)
+                        End While
+                        masol = masol.Substring(1)
+                    End While
+                    mithajt(2) = "PM|" & CopyCount
+                    mithajt(6) = "UPD"
+                    masol = lk(i)
+                    While Len(masol) <> 0
+                        masol1 = ""
+                        While Not masol.Substring(0, 1) = "¤"
+                            masol1 = masol1 + masol.Substring(0, 1)
+                            masol = masol.Substring(1)
+                        End While
+                        masol = masol.Substring(1)
+                        masol2 = masol1
+                        talalte = False
+                        While Len(masol2) <> 0
+                            If masol2.Substring(0, 1) = "." Then
+                                talalte = True
+                            End If
+                            masol2 = masol2.Substring(1)
+                        End While
+                        If talalte = True Then
+                            masolasq(masol1, filename)
+                        Else
+                            mappamasolq(masol1, filename)
+                        End If
+                        If ProgressBar1.Value < ProgressBar1.Maximum Then
+                            mithajt(5) = mithajt(5) & "PVAL"
+                        Else
+                            mithajt(5) = mithajt(5) & "PVA0"
+                        End If
+                    End While
+                Next
+            End If
+        End If
+        WriteOutputFile()
+    End Sub
+
+
+    ''' <summary>
+    ''' Same steps as SyncAllFiles, but items go to masolasw and mappamasolw.
+    ''' </summary>
+    Private Sub snkw()
+        kiment = ""
+        If filename <> "" Then
+            If Not CheckBox2.Checked Then
+                mindene = True
+            Else
+                mindene = False
+                ElementIndex = 1
+                ItemOffset = 0
+                Dim pos As Double
+                pos = 0
+                While ElementIndex <> CountElements()
+                    If elemekch(ElementIndex) = True Then
+                        If InStr(elemek(ElementIndex), ";") Then
+                            CurrentLine = elemek(ElementIndex)
+                            While CurrentLine <> ""
+                                vege(pos + ItemOffset) = ReadToken()
+                                ItemOffset = ItemOffset + 1
+                            End While
+                            ItemOffset = ItemOffset - 1
+                            pos = pos + 1
+                        Else
+                            vege(pos + ItemOffset) = elemek(ElementIndex).Substring(2)
+                            pos = pos + 1
+                        End If
+                    End If
+                    ElementIndex = ElementIndex + 1
+                End While
+                CopiedBytes = pos + ItemOffset
+            End If
+            Dim i, j As Double
+            i = 0
+            While vege(i) <> ""
+                Dim duplicate As Boolean
+                duplicate = False
+                For j = 0 To i - 1
+                    If vege(i) = vege(j) Then
+                        duplicate = True
+                        Exit For
+                    End If
+                Next
+                If duplicate = True Then
+                    CopiedBytes = CopiedBytes - 1
+                    j = i
+                    While vege(j) <> ""
+                        vege(j) = vege(j + 1)
+                        j = j + 1
+                    End While
+                    vege(j) = ""
+                End If
+                i = i + 1
+            End While
+            Dim fileTasks As Collection
+            Dim fileTaskIds As Collection
+            fileTasks = New Collection
+            fileTaskIds = New Collection
+            If AnyFileItemChecked() = True Then
+                i = 1
+                While FileItems(i) <> ""
+                    If fich(i) = True Then
+                        fileTasks.Add(szink(i))
+                        fileTaskIds.Add(i)
+                    End If
+                    i = i + 1
+                End While
+                For i = 1 To fileTasks.Count
+                    mithajt(4) = mithajt(4) & "PVA0"
+                    mithajt(5) = mithajt(5) & "PVA0"
+                    mithajt(1) = "L2|Feladat: " & FileItems(fileTaskIds(i))
+                    masol = fileTasks(i)
+                    CopyCount = 0
+                    While Len(masol) <> 0
+                        CopyCount = CopyCount + 1
+                        While Not masol.Substring(0, 1) = "¤"
+                            masol = masol.Substring(1)
+                        End While
+                        masol = masol.Substring(1)
+                    End While
+                    mithajt(2) = "PM|" & CopyCount
+                    masol = fileTasks(i)
+                    While Len(masol) <> 0
+                        masol1 = ""
+                        While Not masol.Substring(0, 1) = "¤"
+                            masol1 = masol1 + masol.Substring(0, 1)
+                            masol = masol.Substring(1)
+                        End While
+                        masol = masol.Substring(1)
+                        masol2 = masol1
+                        talalte = False
+                        While Len(masol2) <> 0
+                            If masol2.Substring(0, 1) = "." Then
+                                talalte = True
+                            End If
+                            masol2 = masol2.Substring(1)
+                        End While
+                        If talalte = True Then
+                            masolasw(masol1, filename)
+                        Else
+                            mappamasolw(masol1, filename)
+                        End If
+                        If ProgressBar1.Value < ProgressBar1.Maximum Then
+                            mithajt(5) = mithajt(5) & "PVAL"
+                        Else
+                            mithajt(5) = mithajt(5) & "PVA0"
+                        End If
+                    End While
+                Next
+            End If
+            mithajt(6) = "UPD"
+            Dim lk As Collection
+            Dim ml As Collection
+            lk = New Collection
+            ml = New Collection
+            If AnyPathItemChecked() = True Then
+                i = 1
+                While PathItems(i) <> ""
+                    If pich(i) = True Then
+                        ml.Add(i)
+                        lk.Add(szinkprogram(i))
+                    End If
+                    i = i + 1
+                End While
+                For i = 1 To lk.Count
+                    mithajt(4) = mithajt(4) & "PVA0"
+                    mithajt(5) = mithajt(5) & "PVA0"
+                    mithajt(1) = "L2|Feladat: " & PathItems(ml(i))
+                    masol = lk(i)
+                    CopyCount = 0
+                    While Len(masol) <> 0
+                        CopyCount = CopyCount + 1
+                        While Not masol.Substring(0, 1) = "¤"
+                            masol = masol.Substring(1)
+                        End While
+                        masol = masol.Substring(1)
+                    End While
+                    mithajt(2) = "PM|" & CopyCount
+                    mithajt(6) = "UPD"
+                    masol = lk(i)
+                    While Len(masol) <> 0
+                        masol1 = ""
+                        While Not masol.Substring(0, 1) = "¤"
+                            masol1 = masol1 + masol.Substring(0, 1)
+                            masol = masol.Substring(1)
+                        End While
+                        masol = masol.Substring(1)
+                        masol2 = masol1
+                        talalte = False
+                        While Len(masol2) <> 0
+                            If masol2.Substring(0, 1) = "." Then
+                                talalte = True
+                            End If
+                            masol2 = masol2.Substring(1)
+                        End While
+                        If talalte = True Then
+                            masolasw(masol1, filename)
+                        Else
+                            mappamasolw(masol1, filename)
+                        End If
+                        If ProgressBar1.Value < ProgressBar1.Maximum Then
+                            mithajt(5) = mithajt(5) & "PVAL"
+                        Else
+                            mithajt(5) = mithajt(5) & "PVA0"
+                        End If
+                    End While
+                Next
+            End If
+        End If
+        WriteOutputFile()
+    End Sub
+
+
+    ''' <summary>
     ''' Reassigns the shared filename field, so any later sync sees this fixed path as its target.
     ''' OpenMode.Output replaces any earlier content.
     ''' </summary>

@@ -44,6 +44,7 @@ Partial Public Class Form1
                             vege(nm + ItemOffset) = ReadToken()
                             ItemOffset += 1
                         Loop
+                        ItemOffset -= 1
                         nm += 1
                     Else
 
@@ -516,4 +517,14 @@ hibakez:
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' Makes sure the target folder almappa exists on the server; one that is already there is
+    ''' left as it is.
+    ''' </summary>
+    Private Sub mappasit(ByRef sftp As Sftp)
+        On Error Resume Next
+        If almappa <> "" Then sftp.MakeDir(almappa)
+    End Sub
+
 End Class

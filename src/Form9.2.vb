@@ -98,6 +98,7 @@ Partial Public Class Form9
         masol22 = ListBox1.Items(ListBox1.SelectedIndex)
         masol3 = ListBox2.Items(ListBox2.SelectedIndex)
         masol33 = ListBox2.Items(ListBox2.SelectedIndex)
+        foablak = Form1
 
 
         ' The group boxes, panels and buttons are disabled while the sync runs and are not
@@ -129,20 +130,20 @@ Partial Public Class Form9
         Loop
 
 
-        If Form1.CheckBox2.Checked = True Then
+        If foablak.CheckBox2.Checked = True Then
             mindene = False
             _lineLength = 1
             _numValue = 0
             c = 0
 
 
-            ' Runs for indices 1 to sza - 1, and only checked entries contribute.
-            Do Until _lineLength = Form1.sza
-                If Form1.elemekch(_lineLength) = True Then
+            ' Runs for indices 1 to CountElements - 1, and only checked entries contribute.
+            Do Until _lineLength = foablak.CountElements
+                If foablak.elemekch(_lineLength) = True Then
 
 
-                    If InStr(Form1.elemek(_lineLength), ";") <> 0 Then
-                        _remainingText = Form1.elemek(_lineLength)
+                    If InStr(foablak.elemek(_lineLength), ";") <> 0 Then
+                        _remainingText = foablak.elemek(_lineLength)
                         Do Until _remainingText = ""
                             ' Write position is c + _numValue, where c counts entries and
                             ' _numValue counts extra tokens. For example, an entry yielding three
@@ -155,7 +156,7 @@ Partial Public Class Form9
                         c = c + 1
                     Else
                         ' Entries without a semicolon lose their first two characters.
-                        vege(c + _numValue) = Form1.elemek(_lineLength).Substring(2)
+                        vege(c + _numValue) = foablak.elemek(_lineLength).Substring(2)
                         c = c + 1
                     End If
                 End If
@@ -212,6 +213,111 @@ Partial Public Class Form9
 
         ' Set last, after both sides have been scanned.
         Status(0) = "VEG"
+    End Sub
+
+    ''' <summary>
+    ''' The compare runs here, on a thread-pool thread. osszhas fills only fields and the two hidden
+    ''' lists; PollTimer shows the result when Status(0) turns "VEG".
+    ''' </summary>
+    Private Sub SyncWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SyncWorker.DoWork
+        osszhas()
+    End Sub
+
+    ''' <summary>
+    ''' Carries out on the UI thread what the workers leave in Status: (2) "FO|text" goes to
+    ''' folyamat, (3) holds one "PP" per row masolas has passed, (0) "VEG" ends a compare and (1)
+    ''' "VEG" ends a copy. Both ends unlock what StartSync and Button4_Click disabled.
+    ''' </summary>
+    Private Sub PollTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollTimer.Tick
+        If Len(Status(2)) > 3 Then
+            If Status(2).Substring(0, 3) = "FO|" Then
+                folyamat.Text = Status(2).Substring(3)
+                Status(2) = ""
+            End If
+        End If
+        If Len(Status(3)) > 1 Then
+            ' Clamped, because a Value past Maximum throws.
+            If Len(Status(3)) / 2 < ProgressBar1.Maximum Then ProgressBar1.Value = Len(Status(3)) / 2 Else ProgressBar1.Value = ProgressBar1.Maximum
+        End If
+        If Status(0) = "VEG" Then
+            Status(0) = ""
+            ' With a type filter the lists are cut down to the wanted endings; repeats that
+            ' differ only in case are dropped before the pairing in WriteResults.
+            If mindene = False Then
+                ellenkellorizni()
+                ellenkellorizni1()
+            End If
+            kitorol()
+            kitorol1()
+            WriteResults()
+            val = 0
+            VScrollBar1.Value = val
+            VScrollBar2.Value = val
+            ' RefreshBoard leaves the filtered row count in _currentIndex.
+            RefreshBoard()
+            VScrollBar1.Enabled = True
+            VScrollBar2.Enabled = True
+            If _currentIndex + 9 - 25 > 0 Then
+                VScrollBar1.Maximum = _currentIndex + 9 - 25
+                VScrollBar2.Maximum = _currentIndex + 9 - 25
+            Else
+                VScrollBar1.Maximum = 0
+                VScrollBar2.Maximum = 0
+                VScrollBar1.Enabled = False
+                VScrollBar2.Enabled = False
+            End If
+            PollTimer.Enabled = False
+            Panel4.Visible = False
+            GroupBox1.Enabled = True
+            GroupBox2.Enabled = True
+            GroupBox3.Enabled = True
+            Panel1.Enabled = True
+            Panel2.Enabled = True
+            Panel3.Enabled = True
+            Button3.Enabled = True
+            If BSlotLabel1.Text <> "" Or HoverLabel1.Text <> "" Then
+                Button4.Enabled = True
+            Else
+                Button4.Enabled = False
+            End If
+        End If
+        If Status(1) = "VEG" Then
+            Status(1) = ""
+            Status(2) = ""
+            Status(3) = ""
+            SaveOutput()
+            ' masolas has emptied Entries, so the board is cleared as after the menu's copy.
+            ResetPictureImages()
+            For _currentIndex = 1 To 100000
+                SelectedLeft(_currentIndex) = False
+                SelectedRight(_currentIndex) = False
+            Next
+            hollenyom = 0
+            val = 0
+            VScrollBar1.Maximum = 0
+            VScrollBar2.Maximum = 0
+            VScrollBar1.Enabled = False
+            VScrollBar2.Enabled = False
+            VScrollBar1.Value = 0
+            VScrollBar2.Value = 0
+            RefreshBoard()
+            folyamat.Text = ""
+            ProgressBar1.Value = 0
+            PollTimer.Enabled = False
+            Panel4.Visible = False
+            GroupBox1.Enabled = True
+            GroupBox2.Enabled = True
+            GroupBox3.Enabled = True
+            Panel1.Enabled = True
+            Panel2.Enabled = True
+            Panel3.Enabled = True
+            Button3.Enabled = True
+            If BSlotLabel1.Text <> "" Or HoverLabel1.Text <> "" Then
+                Button4.Enabled = True
+            Else
+                Button4.Enabled = False
+            End If
+        End If
     End Sub
 
     Private Sub ellenkellorizni()

@@ -191,6 +191,35 @@ hiba:
 
     End Sub
 
+    ''' <summary>
+    ''' Forgets the board of the previous folder pair when a folder is added or picked: Entries,
+    ''' the selection and the scroll position are cleared and the empty board is drawn, so
+    ''' Button4 has nothing to copy until the next compare.
+    ''' </summary>
+    Private Sub ResetState()
+        _currentIndex = 1
+        Do While Entries(2, _currentIndex) <> ""
+            Entries(1, _currentIndex) = ""
+            Entries(2, _currentIndex) = ""
+            Entries(3, _currentIndex) = ""
+            _currentIndex = _currentIndex + 1
+        Loop
+        For _currentIndex = 1 To 100000
+            SelectedLeft(_currentIndex) = False
+            SelectedRight(_currentIndex) = False
+        Next _currentIndex
+        hollenyom = 0
+        val = 0
+        VScrollBar1.Value = val
+        VScrollBar2.Value = val
+        VScrollBar1.Maximum = 0
+        VScrollBar2.Maximum = 0
+        VScrollBar1.Enabled = False
+        VScrollBar2.Enabled = False
+        ResetPictureImages()
+        RefreshBoard()
+    End Sub
+
     Private Sub VScrollBar1_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles VScrollBar1.MouseWheel
 
     End Sub
@@ -287,6 +316,202 @@ hiba:
 
     Private Sub B1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel1.Click
         lny(1, "b")
+    End Sub
+
+    Private Sub B2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel2.Click
+        lny(2, "b")
+    End Sub
+
+    Private Sub B3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel3.Click
+        lny(3, "b")
+    End Sub
+
+    Private Sub B4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel4.Click
+        lny(4, "b")
+    End Sub
+
+    Private Sub B5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel5.Click
+        lny(5, "b")
+    End Sub
+
+    Private Sub B6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel6.Click
+        lny(6, "b")
+    End Sub
+
+    Private Sub B7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel7.Click
+        lny(7, "b")
+    End Sub
+
+    Private Sub B8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel8.Click
+        lny(8, "b")
+    End Sub
+
+    Private Sub B9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel9.Click
+        lny(9, "b")
+    End Sub
+
+    Private Sub B10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel10.Click
+        lny(10, "b")
+    End Sub
+
+    Private Sub B11_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel11.Click
+        lny(11, "b")
+    End Sub
+
+    Private Sub B12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel12.Click
+        lny(12, "b")
+    End Sub
+
+    Private Sub B13_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel13.Click
+        lny(13, "b")
+    End Sub
+
+    Private Sub B14_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel14.Click
+        lny(14, "b")
+    End Sub
+
+    Private Sub B15_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel15.Click
+        lny(15, "b")
+    End Sub
+
+    Private Sub B16_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel16.Click
+        lny(16, "b")
+    End Sub
+
+    Private Sub B17_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel17.Click
+        lny(17, "b")
+    End Sub
+
+    Private Sub B18_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel18.Click
+        lny(18, "b")
+    End Sub
+
+    Private Sub B19_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel19.Click
+        lny(19, "b")
+    End Sub
+
+    Private Sub B20_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel20.Click
+        lny(20, "b")
+    End Sub
+
+    Private Sub B21_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel21.Click
+        lny(21, "b")
+    End Sub
+
+    Private Sub B22_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel22.Click
+        lny(22, "b")
+    End Sub
+
+    Private Sub B23_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel23.Click
+        lny(23, "b")
+    End Sub
+
+    Private Sub B24_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel24.Click
+        lny(24, "b")
+    End Sub
+
+    Private Sub B25_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSlotLabel25.Click
+        lny(25, "b")
+    End Sub
+
+    Private Sub j1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel1.Click
+        lny(1, "j")
+    End Sub
+
+    Private Sub j2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel2.Click
+        lny(2, "j")
+    End Sub
+
+    Private Sub j3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel3.Click
+        lny(3, "j")
+    End Sub
+
+    Private Sub j4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel4.Click
+        lny(4, "j")
+    End Sub
+
+    Private Sub j5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel5.Click
+        lny(5, "j")
+    End Sub
+
+    Private Sub j6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel6.Click
+        lny(6, "j")
+    End Sub
+
+    Private Sub j7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel7.Click
+        lny(7, "j")
+    End Sub
+
+    Private Sub j8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel8.Click
+        lny(8, "j")
+    End Sub
+
+    Private Sub j9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel9.Click
+        lny(9, "j")
+    End Sub
+
+    Private Sub j10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel10.Click
+        lny(10, "j")
+    End Sub
+
+    Private Sub j11_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel11.Click
+        lny(11, "j")
+    End Sub
+
+    Private Sub j12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel12.Click
+        lny(12, "j")
+    End Sub
+
+    Private Sub j13_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel13.Click
+        lny(13, "j")
+    End Sub
+
+    Private Sub j14_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel14.Click
+        lny(14, "j")
+    End Sub
+
+    Private Sub j15_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel15.Click
+        lny(15, "j")
+    End Sub
+
+    Private Sub j16_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel16.Click
+        lny(16, "j")
+    End Sub
+
+    Private Sub j17_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel17.Click
+        lny(17, "j")
+    End Sub
+
+    Private Sub j18_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel18.Click
+        lny(18, "j")
+    End Sub
+
+    Private Sub j19_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HoverLabel19.Click
+        lny(19, "j")
+    End Sub
+
+    Private Sub j20_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles JSlotLabel20.Click
+        lny(20, "j")
+    End Sub
+
+    Private Sub j21_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles JSlotLabel21.Click
+        lny(21, "j")
+    End Sub
+
+    Private Sub j22_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles JSlotLabel22.Click
+        lny(22, "j")
+    End Sub
+
+    Private Sub j23_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles JSlotLabel23.Click
+        lny(23, "j")
+    End Sub
+
+    Private Sub j24_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles JSlotLabel24.Click
+        lny(24, "j")
+    End Sub
+
+    Private Sub j25_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles JSlotLabel25.Click
+        lny(25, "j")
     End Sub
 
 End Class

@@ -208,6 +208,65 @@ Partial Public Class Form9
         End If
     End Sub
 
+    ''' <summary>
+    ''' Paints the selection of the 25 visible rows: a selected slot is black with white text, the
+    ''' others white with black text. The left slots follow SelectedRight and the right slots
+    ''' SelectedLeft, both at val + slot, as lny sets them.
+    ''' </summary>
+    Private Sub befekete()
+        If SelectedRight(val + 1) = True Then BSlotLabel1.BackColor = Color.Black : BSlotLabel1.ForeColor = Color.White Else BSlotLabel1.BackColor = Color.White : BSlotLabel1.ForeColor = Color.Black
+        If SelectedRight(val + 2) = True Then BSlotLabel2.BackColor = Color.Black : BSlotLabel2.ForeColor = Color.White Else BSlotLabel2.BackColor = Color.White : BSlotLabel2.ForeColor = Color.Black
+        If SelectedRight(val + 3) = True Then BSlotLabel3.BackColor = Color.Black : BSlotLabel3.ForeColor = Color.White Else BSlotLabel3.BackColor = Color.White : BSlotLabel3.ForeColor = Color.Black
+        If SelectedRight(val + 4) = True Then BSlotLabel4.BackColor = Color.Black : BSlotLabel4.ForeColor = Color.White Else BSlotLabel4.BackColor = Color.White : BSlotLabel4.ForeColor = Color.Black
+        If SelectedRight(val + 5) = True Then BSlotLabel5.BackColor = Color.Black : BSlotLabel5.ForeColor = Color.White Else BSlotLabel5.BackColor = Color.White : BSlotLabel5.ForeColor = Color.Black
+        If SelectedRight(val + 6) = True Then BSlotLabel6.BackColor = Color.Black : BSlotLabel6.ForeColor = Color.White Else BSlotLabel6.BackColor = Color.White : BSlotLabel6.ForeColor = Color.Black
+        If SelectedRight(val + 7) = True Then BSlotLabel7.BackColor = Color.Black : BSlotLabel7.ForeColor = Color.White Else BSlotLabel7.BackColor = Color.White : BSlotLabel7.ForeColor = Color.Black
+        If SelectedRight(val + 8) = True Then BSlotLabel8.BackColor = Color.Black : BSlotLabel8.ForeColor = Color.White Else BSlotLabel8.BackColor = Color.White : BSlotLabel8.ForeColor = Color.Black
+        If SelectedRight(val + 9) = True Then BSlotLabel9.BackColor = Color.Black : BSlotLabel9.ForeColor = Color.White Else BSlotLabel9.BackColor = Color.White : BSlotLabel9.ForeColor = Color.Black
+        If SelectedRight(val + 10) = True Then BSlotLabel10.BackColor = Color.Black : BSlotLabel10.ForeColor = Color.White Else BSlotLabel10.BackColor = Color.White : BSlotLabel10.ForeColor = Color.Black
+        If SelectedRight(val + 11) = True Then BSlotLabel11.BackColor = Color.Black : BSlotLabel11.ForeColor = Color.White Else BSlotLabel11.BackColor = Color.White : BSlotLabel11.ForeColor = Color.Black
+        If SelectedRight(val + 12) = True Then BSlotLabel12.BackColor = Color.Black : BSlotLabel12.ForeColor = Color.White Else BSlotLabel12.BackColor = Color.White : BSlotLabel12.ForeColor = Color.Black
+        If SelectedRight(val + 13) = True Then BSlotLabel13.BackColor = Color.Black : BSlotLabel13.ForeColor = Color.White Else BSlotLabel13.BackColor = Color.White : BSlotLabel13.ForeColor = Color.Black
+        If SelectedRight(val + 14) = True Then BSlotLabel14.BackColor = Color.Black : BSlotLabel14.ForeColor = Color.White Else BSlotLabel14.BackColor = Color.White : BSlotLabel14.ForeColor = Color.Black
+        If SelectedRight(val + 15) = True Then BSlotLabel15.BackColor = Color.Black : BSlotLabel15.ForeColor = Color.White Else BSlotLabel15.BackColor = Color.White : BSlotLabel15.ForeColor = Color.Black
+        If SelectedRight(val + 16) = True Then BSlotLabel16.BackColor = Color.Black : BSlotLabel16.ForeColor = Color.White Else BSlotLabel16.BackColor = Color.White : BSlotLabel16.ForeColor = Color.Black
+        If SelectedRight(val + 17) = True Then BSlotLabel17.BackColor = Color.Black : BSlotLabel17.ForeColor = Color.White Else BSlotLabel17.BackColor = Color.White : BSlotLabel17.ForeColor = Color.Black
+        If SelectedRight(val + 18) = True Then BSlotLabel18.BackColor = Color.Black : BSlotLabel18.ForeColor = Color.White Else BSlotLabel18.BackColor = Color.White : BSlotLabel18.ForeColor = Color.Black
+        If SelectedRight(val + 19) = True Then BSlotLabel19.BackColor = Color.Black : BSlotLabel19.ForeColor = Color.White Else BSlotLabel19.BackColor = Color.White : BSlotLabel19.ForeColor = Color.Black
+        If SelectedRight(val + 20) = True Then BSlotLabel20.BackColor = Color.Black : BSlotLabel20.ForeColor = Color.White Else BSlotLabel20.BackColor = Color.White : BSlotLabel20.ForeColor = Color.Black
+        If SelectedRight(val + 21) = True Then BSlotLabel21.BackColor = Color.Black : BSlotLabel21.ForeColor = Color.White Else BSlotLabel21.BackColor = Color.White : BSlotLabel21.ForeColor = Color.Black
+        If SelectedRight(val + 22) = True Then BSlotLabel22.BackColor = Color.Black : BSlotLabel22.ForeColor = Color.White Else BSlotLabel22.BackColor = Color.White : BSlotLabel22.ForeColor = Color.Black
+        If SelectedRight(val + 23) = True Then BSlotLabel23.BackColor = Color.Black : BSlotLabel23.ForeColor = Color.White Else BSlotLabel23.BackColor = Color.White : BSlotLabel23.ForeColor = Color.Black
+        If SelectedRight(val + 24) = True Then BSlotLabel24.BackColor = Color.Black : BSlotLabel24.ForeColor = Color.White Else BSlotLabel24.BackColor = Color.White : BSlotLabel24.ForeColor = Color.Black
+        If SelectedRight(val + 25) = True Then BSlotLabel25.BackColor = Color.Black : BSlotLabel25.ForeColor = Color.White Else BSlotLabel25.BackColor = Color.White : BSlotLabel25.ForeColor = Color.Black
+
+        If SelectedLeft(val + 1) = True Then HoverLabel1.BackColor = Color.Black : HoverLabel1.ForeColor = Color.White Else HoverLabel1.BackColor = Color.White : HoverLabel1.ForeColor = Color.Black
+        If SelectedLeft(val + 2) = True Then HoverLabel2.BackColor = Color.Black : HoverLabel2.ForeColor = Color.White Else HoverLabel2.BackColor = Color.White : HoverLabel2.ForeColor = Color.Black
+        If SelectedLeft(val + 3) = True Then HoverLabel3.BackColor = Color.Black : HoverLabel3.ForeColor = Color.White Else HoverLabel3.BackColor = Color.White : HoverLabel3.ForeColor = Color.Black
+        If SelectedLeft(val + 4) = True Then HoverLabel4.BackColor = Color.Black : HoverLabel4.ForeColor = Color.White Else HoverLabel4.BackColor = Color.White : HoverLabel4.ForeColor = Color.Black
+        If SelectedLeft(val + 5) = True Then HoverLabel5.BackColor = Color.Black : HoverLabel5.ForeColor = Color.White Else HoverLabel5.BackColor = Color.White : HoverLabel5.ForeColor = Color.Black
+        If SelectedLeft(val + 6) = True Then HoverLabel6.BackColor = Color.Black : HoverLabel6.ForeColor = Color.White Else HoverLabel6.BackColor = Color.White : HoverLabel6.ForeColor = Color.Black
+        If SelectedLeft(val + 7) = True Then HoverLabel7.BackColor = Color.Black : HoverLabel7.ForeColor = Color.White Else HoverLabel7.BackColor = Color.White : HoverLabel7.ForeColor = Color.Black
+        If SelectedLeft(val + 8) = True Then HoverLabel8.BackColor = Color.Black : HoverLabel8.ForeColor = Color.White Else HoverLabel8.BackColor = Color.White : HoverLabel8.ForeColor = Color.Black
+        If SelectedLeft(val + 9) = True Then HoverLabel9.BackColor = Color.Black : HoverLabel9.ForeColor = Color.White Else HoverLabel9.BackColor = Color.White : HoverLabel9.ForeColor = Color.Black
+        If SelectedLeft(val + 10) = True Then HoverLabel10.BackColor = Color.Black : HoverLabel10.ForeColor = Color.White Else HoverLabel10.BackColor = Color.White : HoverLabel10.ForeColor = Color.Black
+        If SelectedLeft(val + 11) = True Then HoverLabel11.BackColor = Color.Black : HoverLabel11.ForeColor = Color.White Else HoverLabel11.BackColor = Color.White : HoverLabel11.ForeColor = Color.Black
+        If SelectedLeft(val + 12) = True Then HoverLabel12.BackColor = Color.Black : HoverLabel12.ForeColor = Color.White Else HoverLabel12.BackColor = Color.White : HoverLabel12.ForeColor = Color.Black
+        If SelectedLeft(val + 13) = True Then HoverLabel13.BackColor = Color.Black : HoverLabel13.ForeColor = Color.White Else HoverLabel13.BackColor = Color.White : HoverLabel13.ForeColor = Color.Black
+        If SelectedLeft(val + 14) = True Then HoverLabel14.BackColor = Color.Black : HoverLabel14.ForeColor = Color.White Else HoverLabel14.BackColor = Color.White : HoverLabel14.ForeColor = Color.Black
+        If SelectedLeft(val + 15) = True Then HoverLabel15.BackColor = Color.Black : HoverLabel15.ForeColor = Color.White Else HoverLabel15.BackColor = Color.White : HoverLabel15.ForeColor = Color.Black
+        If SelectedLeft(val + 16) = True Then HoverLabel16.BackColor = Color.Black : HoverLabel16.ForeColor = Color.White Else HoverLabel16.BackColor = Color.White : HoverLabel16.ForeColor = Color.Black
+        If SelectedLeft(val + 17) = True Then HoverLabel17.BackColor = Color.Black : HoverLabel17.ForeColor = Color.White Else HoverLabel17.BackColor = Color.White : HoverLabel17.ForeColor = Color.Black
+        If SelectedLeft(val + 18) = True Then HoverLabel18.BackColor = Color.Black : HoverLabel18.ForeColor = Color.White Else HoverLabel18.BackColor = Color.White : HoverLabel18.ForeColor = Color.Black
+        If SelectedLeft(val + 19) = True Then HoverLabel19.BackColor = Color.Black : HoverLabel19.ForeColor = Color.White Else HoverLabel19.BackColor = Color.White : HoverLabel19.ForeColor = Color.Black
+        If SelectedLeft(val + 20) = True Then JSlotLabel20.BackColor = Color.Black : JSlotLabel20.ForeColor = Color.White Else JSlotLabel20.BackColor = Color.White : JSlotLabel20.ForeColor = Color.Black
+        If SelectedLeft(val + 21) = True Then JSlotLabel21.BackColor = Color.Black : JSlotLabel21.ForeColor = Color.White Else JSlotLabel21.BackColor = Color.White : JSlotLabel21.ForeColor = Color.Black
+        If SelectedLeft(val + 22) = True Then JSlotLabel22.BackColor = Color.Black : JSlotLabel22.ForeColor = Color.White Else JSlotLabel22.BackColor = Color.White : JSlotLabel22.ForeColor = Color.Black
+        If SelectedLeft(val + 23) = True Then JSlotLabel23.BackColor = Color.Black : JSlotLabel23.ForeColor = Color.White Else JSlotLabel23.BackColor = Color.White : JSlotLabel23.ForeColor = Color.Black
+        If SelectedLeft(val + 24) = True Then JSlotLabel24.BackColor = Color.Black : JSlotLabel24.ForeColor = Color.White Else JSlotLabel24.BackColor = Color.White : JSlotLabel24.ForeColor = Color.Black
+        If SelectedLeft(val + 25) = True Then JSlotLabel25.BackColor = Color.Black : JSlotLabel25.ForeColor = Color.White Else JSlotLabel25.BackColor = Color.White : JSlotLabel25.ForeColor = Color.Black
+    End Sub
+
     Private Sub Button1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Button1.KeyDown
         ' 16 is the Shift key code. lenyom is set only while one of these buttons has focus and
         ' receives the key.

@@ -79,11 +79,6 @@ Partial Public Class Form9
                         Entries(3, shiftPos) = Entries(3, shiftPos + 1)
                         shiftPos += 1
                     Loop
-                    For shiftPos = shiftPos To 99999
-                        Entries(1, shiftPos) = ""
-                        Entries(2, shiftPos) = "S"
-                        Entries(3, shiftPos) = ""
-                    Next
                 Else
                     ' The row keeps only its ListBox1 file, and its code becomes J.
                     Entries(3, pos) = ""

@@ -75,6 +75,14 @@ Partial Public Class Form9
         Status(1) = "VEG"
     End Sub
 
+    ''' <summary>
+    ''' The copy runs here, on a thread-pool thread, with the folders Button4_Click copied to
+    ''' li1selit and li2selit; PollTimer ends it when Status(1) turns "VEG".
+    ''' </summary>
+    Private Sub SecondWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SecondWorker.DoWork
+        masolas()
+    End Sub
+
     Private Sub PictureBox3_Click(sender As Object, e As EventArgs) Handles PictureBox3.Click
         val = 0
         ' Both bars get the same position so the two lists scroll together.

@@ -54,8 +54,8 @@ Partial Public Class Form9
     End Sub
 
     ''' <summary>
-    ''' Every slot's MouseLeave and Panel1's MouseLeave call this, so leaving a slot always removes
-    ''' both the pop-up and the status text. This file hides the pop-up nowhere else.
+    ''' Every slot's MouseLeave and Panel1's and Panel2's MouseLeave call this, so leaving a slot
+    ''' always removes both the pop-up and the status text. This file hides the pop-up nowhere else.
     ''' </summary>
     Private Sub HideInfoPanel()
         modpan.Visible = False
@@ -476,6 +476,10 @@ Partial Public Class Form9
         HideInfoPanel()
     End Sub
 
+    Private Sub Panel2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel2.MouseLeave
+        HideInfoPanel()
+    End Sub
+
     Private Sub BeállításokToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BeállításokToolStripMenuItem1.Click
         ' This syncs the three check marks with Form1.megjelen so exactly one is checked: 0 checks
         ' SssMenuItem, 1 checks RrrrMenuItem and 2 checks MmmmMenuItem. Any other value leaves the
@@ -517,6 +521,36 @@ Partial Public Class Form9
         ' This passes the raw wheel delta on. One notch is usually ±120, positive when the wheel
         ' turns away from the user.
         golyo(e.Delta)
+    End Sub
+
+    Private Sub Panel1_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseWheel
+        golyo(e.Delta)
+    End Sub
+
+    Private Sub Panel2_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel2.MouseWheel
+        golyo(e.Delta)
+    End Sub
+
+    Private Sub StatusStrip1_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles StatusStrip1.MouseWheel
+        golyo(e.Delta)
+    End Sub
+
+    ''' <summary>
+    ''' Scrolls both lists together by the wheel: a notch (delta 120) moves SmallChange rows, up for
+    ''' a positive delta, no further than the bars reach (Maximum - LargeChange + 1). Nothing moves
+    ''' while the board is locked, since a redraw then would rebuild Rows under masolas, or while
+    ''' the bars are off.
+    ''' </summary>
+    Private Sub golyo(ByVal delta As Integer)
+        Dim uj As Double
+        If Panel1.Enabled = False Or VScrollBar1.Enabled = False Then Exit Sub
+        uj = val - CInt(delta / 120 * VScrollBar1.SmallChange)
+        If uj > VScrollBar1.Maximum - VScrollBar1.LargeChange + 1 Then uj = VScrollBar1.Maximum - VScrollBar1.LargeChange + 1
+        If uj < 0 Then uj = 0
+        val = uj
+        VScrollBar1.Value = val
+        VScrollBar2.Value = val
+        RefreshBoard()
     End Sub
 
     Private Sub Form9_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize

@@ -147,6 +147,11 @@ Partial Public Class Form9
     Private Status(10) As String
     Private li2selit As String
     Private li1selit As String
+    ''' <summary>
+    ''' The main window, taken on the UI thread in StartSync. osszhas runs on SyncWorker's thread,
+    ''' where Form1 alone would name a new, hidden Form1 of that thread.
+    ''' </summary>
+    Private foablak As Form1
 
     ''' <summary>
     ''' Field initializers such as segit have already run by this point. Controls exist only after

@@ -15,7 +15,7 @@ Imports System.Reflection
 <Assembly: System.Reflection.AssemblyCompanyAttribute("Jscape"),  _
  Assembly: System.Reflection.AssemblyConfigurationAttribute("Debug"),  _
  Assembly: System.Reflection.AssemblyFileVersionAttribute("1.0.0.0"),  _
- Assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+5eebaed536ab7bc765d6d97dd2fb1f689d987c25"),  _
+ Assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+2ad7830b2e19126ad242fc1cb75dbc1cf3e5c152"),  _
  Assembly: System.Reflection.AssemblyProductAttribute("Jscape"),  _
  Assembly: System.Reflection.AssemblyTitleAttribute("Jscape"),  _
  Assembly: System.Reflection.AssemblyVersionAttribute("1.0.0.0")> 

@@ -1,0 +1,3 @@
+Public Class au
+
+End Class

@@ -1,0 +1,3 @@
+Public Class bejelentkez
+
+End Class

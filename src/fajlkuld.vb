@@ -1,0 +1,3 @@
+Public Class fajlkuld
+
+End Class

@@ -1,0 +1,3 @@
+Public Class lf
+
+End Class

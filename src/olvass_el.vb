@@ -1,0 +1,3 @@
+Public Class olvass_el
+
+End Class

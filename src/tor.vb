@@ -1,0 +1,3 @@
+Public Class tor
+
+End Class

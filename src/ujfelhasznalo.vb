@@ -1,0 +1,3 @@
+Public Class ujfelhasznalo
+
+End Class
