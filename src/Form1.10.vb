@@ -102,7 +102,7 @@ Partial Public Class Form1
                         Exit Sub
                     End If
                     If FileDateTime(honnan) > FileDateTime(MirrorPath) Then
-                        If mindigeeee = False Then
+                        If mindigeeee1 = False Then
 
                             Form5.Label2.Text = "(" & honnan & ")"
                             form5m = False
@@ -174,7 +174,7 @@ Partial Public Class Form1
                         Exit Sub
                     End If
                     If FileDateTime(honnan) > FileDateTime(MirrorPath) Then
-                        If mindigeeee = False Then
+                        If mindigeeee1 = False Then
                             mostigennem = False
                             szabademasolni(MirrorPath)
                             If mostigennem = True Then
@@ -291,7 +291,7 @@ Partial Public Class Form1
                     ' A source older than the target falls through to the unconditional copy
                     ' below, so the source always wins.
                     If FileDateTime(honnan) > FileDateTime(MirrorPath) Then
-                        If mindigeeee = False Then
+                        If mindigeeee1 = False Then
                             Form5.Label2.Text = "(" & honnan & ")"
                             form5m = False
                             Form5.Label1.Text = "A célhelyen régebbi fájlt találtam, mint a forráshelyen. Mit tegyek?"
@@ -323,7 +323,7 @@ Partial Public Class Form1
             If mindene = False Then
                 If My.Computer.FileSystem.FileExists(MirrorPath) Then
                     If FileDateTime(honnan) > FileDateTime(MirrorPath) Then
-                        If mindigeeee = False Then
+                        If mindigeeee1 = False Then
                             mostigennem = False
                             szabademasolni(MirrorPath)
                             If mostigennem = True Then

@@ -508,18 +508,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MásolásToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MásolásToolStripMenuItem.Click
-        Dim hol As Double
-        hol = 0
-        Do Until vege(hol) = ""
-            vege(hol) = ""
-            hol += 1
-        Loop
-        mindigeeee = False
-        filename = ""
-        If ForwardModeItem.Checked = True And RareMenuItem.Checked = False Then SyncAllFiles()
-        If ForwardModeItem.Checked = False And RareMenuItem.Checked = True Then snkq()
-        If ForwardModeItem.Checked = True And RareMenuItem.Checked = True Then snkw()
-        If ForwardModeItem.Checked = False And RareMenuItem.Checked = False Then SyncAllFilesEx()
+        Button4_Click(sender, e)
     End Sub
 
     Private Sub FTPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FTPToolStripMenuItem.Click
@@ -607,7 +596,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub HozzáadásToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HozzáadásToolStripMenuItem.Click
+    Private Sub HozzáadásToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HozzáadásToolStripMenuItem.Click, Button1.Click
         AddToList = True
         TextBox5.Text = ""
         Panel6.Visible = True

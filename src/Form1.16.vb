@@ -684,4 +684,24 @@ Partial Public Class Form1
         UpdateButtonStates()
     End Sub
 
+    ''' <summary>
+    ''' The list the mouse last entered (Panel1 filters, Panel2 tasks, Panel3 programs) is the one
+    ''' the mouse wheel scrolls.
+    ''' </summary>
+    Private Sub Panel1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel1.MouseEnter, Panel2.MouseEnter, Panel3.MouseEnter
+        gorgetettLista = sender
+        Me.Focus()
+    End Sub
+
+    Private Sub Form1_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseWheel
+        Dim sav As VScrollBar = VS1
+        If gorgetettLista Is Panel2 Then sav = FirstScrollBar
+        If gorgetettLista Is Panel3 Then sav = ScrollBarThree
+        If Not sav.Enabled Then Exit Sub
+        sav.Value = Math.Max(0, Math.Min(sav.Maximum - sav.LargeChange + 1, sav.Value - Math.Sign(e.Delta)))
+        If sav Is VS1 Then ShowElementOptions()
+        If sav Is FirstScrollBar Then irog1()
+        If sav Is ScrollBarThree Then irog2()
+    End Sub
+
 End Class

@@ -95,7 +95,7 @@ Partial Public Class Form1
 
     Private Sub BecsomagolásToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles BecsomagolásToolStripMenuItem1.Click
         If My.Computer.FileSystem.FileExists("C:/Program Files/zenmevex/7za.exe") Then
-            becsomagol()
+            Button3_Click(sender, e)
         Else
             MsgBox("Csatlakozzon az internethez, hogy a program frissíthesse magát!", MsgBoxStyle.Critical)
         End If
@@ -486,5 +486,52 @@ futofasz0:
         SyncAllFilesEx()
         mithajt(0) = "VEG"
     End Sub
+
+    ''' <summary>
+    ''' The rename menus open Panel6 with the name of the first ticked task or program; Button10 and
+    ''' Button11 write TextBox5 back as that entry's new name.
+    ''' </summary>
+    Private Sub FeladatÁtnevezéseToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles FeladatÁtnevezéseToolStripMenuItem.Click
+        AddToList = True
+        TextBox5.Text = FileItems(ElsoJelolt(fich, FileItems))
+        Panel6.Visible = True
+        TextBox5.Focus()
+    End Sub
+
+    Private Sub ProgramMentésÁtnevezéseToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ProgramMentésÁtnevezéseToolStripMenuItem.Click
+        AddToList = False
+        TextBox5.Text = PathItems(ElsoJelolt(pich, PathItems))
+        Panel6.Visible = True
+        TextBox5.Focus()
+    End Sub
+
+    Private Sub Button10_Click(sender As System.Object, e As System.EventArgs) Handles Button10.Click
+        Dim sz As Integer = ElsoJelolt(fich, FileItems)
+        ' An empty name would end the list, as in Button9_Click.
+        If sz = 0 Or TextBox5.Text = "" Then Exit Sub
+        FileItems(sz) = TextBox5.Text
+        irog1()
+        Panel6.Visible = False
+    End Sub
+
+    Private Sub Button11_Click(sender As System.Object, e As System.EventArgs) Handles Button11.Click
+        Dim sz As Integer = ElsoJelolt(pich, PathItems)
+        If sz = 0 Or TextBox5.Text = "" Then Exit Sub
+        PathItems(sz) = TextBox5.Text
+        irog2()
+        Panel6.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' The first ticked entry of a list from slot 1, or 0 when none is ticked.
+    ''' </summary>
+    Private Function ElsoJelolt(ByVal ch() As Boolean, ByVal nevek() As String) As Integer
+        Dim sz As Integer = 1
+        Do Until nevek(sz) = ""
+            If ch(sz) Then Return sz
+            sz += 1
+        Loop
+        Return 0
+    End Function
 
 End Class

@@ -296,5 +296,13 @@ L0:
     Private Sub BW6_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles UpdateWorker.DoWork
         Call becsomagol()
     End Sub
+    ''' <summary>
+    ''' The send of fajlkuld: packs into the program's own folder and uploads; e.Argument holds
+    ''' becsomagol1's three switches.
+    ''' </summary>
+    Private Sub BW7_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Worker7.DoWork
+        filename = "C:/Program Files/zenmevex/Szinkronizalas"
+        Call becsomagol1(e.Argument(0), e.Argument(1), e.Argument(2))
+    End Sub
 
 End Class

@@ -8,7 +8,7 @@ Partial Public Class Form1
     ''' </summary>
     Public szink(1000) As String
     Public szinkprogram(1000) As String
-    Dim star(1) As String
+    Public star(1) As String
     Dim vege(1000) As String
     Public balot(100) As String
     Public jobbot(100) As String

@@ -4,8 +4,6 @@ Imports Jscape.Ssh.Vt
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Public FtpPathPart As String
-
     Private Sub ment1(ByVal hova As String)
 
 
@@ -377,10 +375,10 @@ aaa:
         Me.FirstToken = NextToken()
         Me.FtpPassword = NextToken()
         Me.FtpUser = NextToken()
-        Me.FtpPathPart = NextToken()
+        Me.alma = NextToken()
         On Error GoTo aaa
 
-        My.Computer.Network.DownloadFile("ftp://" + FtpUser + ":" + FtpPassword + "@" + FirstToken + FtpPathPart + "/" + EnteredUserName + ".skr", "C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr", "", "", False, 100000, True)
+        My.Computer.Network.DownloadFile("ftp://" + FtpUser + ":" + FtpPassword + "@" + FirstToken + alma + "/" + EnteredUserName + ".skr", "C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr", "", "", False, 100000, True)
 
         Dim filename As String
         filename = "C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr"
@@ -441,10 +439,121 @@ aaa:
         End If
     End Sub
 
+    ''' <summary>
+    ''' The auto-login of a "normal" account: its file on the maker's server holds the password.
+    ''' Any failure to fetch it is taken as an unknown user.
+    ''' </summary>
     Private Sub VerifyRemoteLogin()
+        On Error GoTo aaa
+
+        My.Computer.Network.DownloadFile("ftp://zenmevex:<PASSWORD>@ftp.example/Szinkronizalas/" + EnteredUserName + ".skr", "C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr", "", "", False, 100000, True)
+
+        Dim filename As String
+        filename = "C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr"
+        Dim s As String
+        Dim filenum As String
+        filenum = FreeFile()
+        FileOpen(filenum, filename, OpenMode.Input)
+        s = LineInput(filenum)
+        FileClose(filenum)
+
+        If My.Computer.FileSystem.FileExists("C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr") Then
+            My.Computer.FileSystem.DeleteFile("C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr")
+        End If
+        If s = Password Then
+
+            Me.star(1) = "egyes"
+            Me.felhasznalonev = EnteredUserName
+        Else
+
+
+            Me.star(1) = "kettes"
+            Dim filenum1 As Double
+            Dim filename1 As String
+            filename1 = "C:/Program Files/zenmevex/Szinkronizalas/sajatfelhasznalo.skr"
+            filenum1 = FreeFile()
+            FileOpen(filenum1, filename1, OpenMode.Output)
+            PrintLine(filenum1, "")
+            FileClose(filenum1)
+            MsgBox("A jelszó hibás!", MsgBoxStyle.Critical, Nothing)
+
+        End If
+
+
+        Exit Sub
+aaa:
+
+        Me.star(1) = "kettes"
+        Dim filenum2 As Double
+        Dim filename2 As String
+        filename2 = "C:/Program Files/zenmevex/Szinkronizalas/sajatfelhasznalo.skr"
+        filenum2 = FreeFile()
+        FileOpen(filenum2, filename2, OpenMode.Output)
+        PrintLine(filenum2, "")
+        FileClose(filenum2)
+        MsgBox("Hibás felhasználónév!", MsgBoxStyle.Critical, Nothing)
     End Sub
 
+    ''' <summary>
+    ''' The SFTP twin of FetchRemoteSettings: the account's file lies in the folder alma on the
+    ''' user's own SFTP server.
+    ''' </summary>
     Private Sub VerifyLocalLogin()
+        Me.FirstToken = NextToken()
+        Me.FtpPassword = NextToken()
+        Me.FtpUser = NextToken()
+        Me.alma = NextToken()
+        On Error GoTo aaa
+
+        sleltolt(FirstToken, FtpUser, FtpPassword, alma + "/" + EnteredUserName + ".skr", "C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr")
+
+        Dim filename As String
+        filename = "C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr"
+        Dim s As String
+        Dim filenum As String
+        filenum = FreeFile()
+        FileOpen(filenum, filename, OpenMode.Input)
+        s = LineInput(filenum)
+        FileClose(filenum)
+
+        If My.Computer.FileSystem.FileExists("C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr") Then
+            My.Computer.FileSystem.DeleteFile("C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr")
+        End If
+        If s = Password Then
+
+            Me.star(1) = "egyes"
+            Me.felhasznalonev = EnteredUserName
+        Else
+
+
+            Me.star(1) = "kettes"
+            Dim filenum1 As Double
+            Dim filename1 As String
+            filename1 = "C:/Program Files/zenmevex/Szinkronizalas/sajatfelhasznalo.skr"
+            filenum1 = FreeFile()
+            FileOpen(filenum1, filename1, OpenMode.Output)
+            PrintLine(filenum1, "")
+            FileClose(filenum1)
+            MsgBox("A jelszó hibás!", MsgBoxStyle.Critical, Nothing)
+
+        End If
+
+
+        Exit Sub
+aaa:
+
+        If My.Computer.FileSystem.FileExists("C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr") Then
+            My.Computer.FileSystem.DeleteFile("C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr")
+        End If
+        Me.star(1) = "kettes"
+        Dim filenum2 As Double
+        Dim filename2 As String
+        filename2 = "C:/Program Files/zenmevex/Szinkronizalas/sajatfelhasznalo.skr"
+        filenum2 = FreeFile()
+        FileOpen(filenum2, filename2, OpenMode.Output)
+        PrintLine(filenum2, "")
+        FileClose(filenum2)
+        MsgBox("Hibás felhasználónév!", MsgBoxStyle.Critical, Nothing)
     End Sub
 
 End Class

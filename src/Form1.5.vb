@@ -152,6 +152,7 @@ Partial Public Class Form1
             c += 1
         End While
         mindigeeee = False
+        mindigeeee1 = False
         ' filename is cleared so the check after betolt1 shows whether a file was actually chosen.
         ' When it stays empty, no run starts.
         filename = ""

@@ -1203,10 +1203,24 @@ vege:       MsgBox(Err.Description)
         End If
     End Sub
 
+    ''' <summary>
+    ''' Uploads one archive by FTP under its own name: to the maker's server when the account is
+    ''' "normal" (FirstToken ""), else to the account's own server and folder. Errors reach the caller.
+    ''' </summary>
     Private Sub feltoltfile(ByVal archiv As String)
+        Dim nev As String = archiv.Substring(InStrRev(archiv, Elvalaszto))
+        If FirstToken = "" Then
+            My.Computer.Network.UploadFile(archiv, "ftp://zenmevex:<PASSWORD>@ftp.example/Szinkronizalas/" & nev, "", "", False, 100000)
+        Else
+            My.Computer.Network.UploadFile(archiv, "ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & alma & "/" & nev, "", "", False, 100000)
+        End If
     End Sub
 
+    ''' <summary>
+    ''' Uploads one archive under its own name into the account's folder over the open SFTP session.
+    ''' </summary>
     Private Sub feltoltfiles(ByVal archiv As String, ByRef sftp As Jscape.Sftp.Sftp)
+        sftp.Upload(archiv, alma & "/" & archiv.Substring(InStrRev(archiv, Elvalaszto)))
     End Sub
 
 End Class

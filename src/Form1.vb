@@ -239,5 +239,6 @@ Partial Public Class Form1
     Private WhereText As String
     Private csekolhate As Boolean
     Private IsMs As Boolean
+    Private gorgetettLista As Object
 
 End Class

@@ -30,6 +30,7 @@ Partial Class kapfile
         Me.Button2 = New System.Windows.Forms.Button()
         Me.BW1 = New System.ComponentModel.BackgroundWorker()
         Me.BW2 = New System.ComponentModel.BackgroundWorker()
+        Me.FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog()
         Me.SuspendLayout()
         '
         'Label1
@@ -121,4 +122,5 @@ Partial Class kapfile
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents BW1 As System.ComponentModel.BackgroundWorker
     Friend WithEvents BW2 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
 End Class

@@ -242,7 +242,7 @@ uzenet:
                 _archivePaths(i) = ""
             Next
             i = 0
-            While Form1.feladatok(i) <> ""
+            While Form1.feladatoknev(i) <> ""
                 _archivePaths(i) = Form1.feladatok(i)
                 i = i + 1
             End While

@@ -14,7 +14,7 @@ Public Class szerkeszt
         End Get
         Set(ByVal value As String)
             ListBox1.Items.Clear()
-            For Each f As String In value.Split("¤"c)
+            For Each f As String In (value & "").Split("¤"c)
                 If f <> "" Then ListBox1.Items.Add(f)
             Next
             Button3.Enabled = False

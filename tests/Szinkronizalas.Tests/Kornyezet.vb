@@ -44,6 +44,8 @@ Public Module Kornyezet
     ''' <summary>An empty working folder with 7-Zip in its place, as stubs/start.sh lays it.</summary>
     Private Sub Ujrakezd()
         Szinkronizalas.My.MyApplication.DatumFormatum()
+        ' As the program's AuthenticationMode.Windows does: My.User.Name is "host\user".
+        Thread.CurrentPrincipal = New Security.Principal.WindowsPrincipal(Security.Principal.WindowsIdentity.GetCurrent())
         Directory.SetCurrentDirectory(Path.GetTempPath())
         If Directory.Exists(Mappa) Then Directory.Delete(Mappa, True)
         Directory.CreateDirectory(Mappa & "/" & Sajat)
@@ -84,4 +86,32 @@ Public Module Kornyezet
         s &= String.Concat(programok.Select(Function(x) x.Split("|"c)(2) & "<>")) & "_"
         Return s & "Naponta<>False<>12<>0<><><>*.*;<>False<><>;<><><><>1<>Óránként<>False<>False<>"
     End Function
+
+    ''' <summary>
+    ''' Answers for the user: while the test pumps messages (Var), the first open window that
+    ''' feltetel picks gets teendo on its own thread (a dialog shown from a worker has its own).
+    ''' MessageBoxes and the file and folder dialogs (CommonDialog) are picked by their type name.
+    ''' </summary>
+    Public Sub Ablakra(ByVal feltetel As Func(Of Form, Boolean), ByVal teendo As Action(Of Form))
+        Dim idozito As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler idozito.Tick, Sub()
+                                     For Each ablak As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                         If ablak.Visible AndAlso feltetel(ablak) Then
+                                             idozito.Stop()
+                                             ablak.BeginInvoke(teendo, ablak)
+                                             Exit For
+                                         End If
+                                     Next
+                                 End Sub
+        idozito.Start()
+    End Sub
+
+    Public Function Tipusu(ByVal nev As String) As Func(Of Form, Boolean)
+        Return Function(ablak) ablak.GetType().FullName.Contains(nev)
+    End Function
+
+    ''' <summary>The next message box is answered with valasz.</summary>
+    Public Sub MsgBoxValasz(ByVal valasz As DialogResult)
+        Ablakra(Tipusu("MessageBox"), Sub(ablak) ablak.DialogResult = valasz)
+    End Sub
 End Module

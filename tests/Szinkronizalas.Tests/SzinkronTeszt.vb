@@ -1,0 +1,183 @@
+Imports System.Reflection
+
+''' <summary>Issue 3: the three lists, copying into a folder in the four modes, and Form5.</summary>
+Public Class SzinkronTeszt
+    Private ReadOnly forras As String = Path.Combine(Mappa, "forras")
+    Private ReadOnly cel As String = Path.Combine(Mappa, "cel")
+
+    ''' <summary>A file and a folder with a subfolder to copy.</summary>
+    Private Sub Forrasfa()
+        Directory.CreateDirectory(forras & "/mappa/al")
+        File.WriteAllText(forras & "/egy.txt", "egy")
+        File.WriteAllText(forras & "/mappa/ketto.pdf", "ketto")
+        File.WriteAllText(forras & "/mappa/al/harom.doc", "harom")
+        File.WriteAllText(forras & "/mappa/al/negy.exe", "negy")
+    End Sub
+
+    ''' <summary>Button4, with the folder dialog answered by hova, until the window unlocks.</summary>
+    Private Sub Masol(ByVal f As Szinkronizalas.Form1, ByVal hova As String)
+        Directory.CreateDirectory(hova)
+        Ablakra(Tipusu("CommonDialog"), Sub(ablak)
+                                            f.FolderBrowserDialog1.SelectedPath = hova
+                                            ablak.DialogResult = DialogResult.OK
+                                        End Sub)
+        f.Button4.PerformClick()
+        Assert.True(Var(Function() f.GroupBox1.Enabled AndAlso Not f.Panel5.Visible))
+    End Sub
+
+    Private Shared Sub Esemeny(ByVal vezerlo As Control, ByVal nev As String, ByVal e As EventArgs)
+        vezerlo.GetType().GetMethod(nev, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(vezerlo, {e})
+    End Sub
+
+    <Fact>
+    Public Sub MindANegyModATeljesFatMasolja()
+        Futtat(Sub()
+                   Forrasfa()
+                   Dim f = Ablak({}, {"Fájl|True|" & forras & "/egy.txt¤", "Mappa|True|" & forras & "/mappa¤"})
+                   f.CheckBox2.Checked = False
+                   For Each mod_ In {(True, False), (False, True), (True, True), (False, False)}
+                       f.ForwardModeItem.Checked = mod_.Item1
+                       f.RareMenuItem.Checked = mod_.Item2
+                       Dim hova = cel & mod_.Item1 & mod_.Item2
+                       Masol(f, hova)
+                       Assert.Equal("egy", File.ReadAllText(hova & "/egy.txt"))
+                       Assert.Equal("ketto", File.ReadAllText(hova & "/mappa/ketto.pdf"))
+                       Assert.Equal("harom", File.ReadAllText(hova & "/mappa/al/harom.doc"))
+                       Assert.Contains(hova & "/egy.txt", File.ReadAllText("C:/Program Files/zenmevex/files.txt"))
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ASzurokCsakAJeloltVegzoduseketEngedikAt()
+        Futtat(Sub()
+                   Forrasfa()
+                   Dim f = Ablak({"*.txt|True", "*.doc;*.pdf;|True", "*.exe|False"}, {"Mappa|True|" & forras & "/mappa¤", "Fájl|True|" & forras & "/egy.txt¤"})
+                   Masol(f, cel)
+                   Assert.True(File.Exists(cel & "/egy.txt"))
+                   Assert.True(File.Exists(cel & "/mappa/ketto.pdf"))
+                   Assert.True(File.Exists(cel & "/mappa/al/harom.doc"))
+                   Assert.False(File.Exists(cel & "/mappa/al/negy.exe"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Form5KerdeziMitTegyenAzUjabbCelfajllal()
+        Futtat(Sub()
+                   Forrasfa()
+                   File.WriteAllText(forras & "/ket.txt", "ket")
+                   Dim f = Ablak({}, {"Fájlok|True|" & forras & "/egy.txt¤" & forras & "/ket.txt¤"})
+                   f.CheckBox2.Checked = False
+                   f.RareMenuItem.Checked = False
+                   Masol(f, cel)
+                   For Each nev In {"/egy.txt", "/ket.txt"}
+                       File.WriteAllText(cel & nev, "uj")
+                       File.SetLastWriteTime(cel & nev, DateTime.Now.AddHours(1))
+                   Next
+                   ' The first question is answered "copy the target back" with "do not ask again":
+                   ' the second file gets the same answer without a question.
+                   Dim kerdes = ""
+                   Ablakra(Tipusu("Form5"), Sub(ablak)
+                                                Dim k = DirectCast(ablak, Szinkronizalas.Form5)
+                                                kerdes = k.Label1.Text
+                                                k.CheckBox1.Checked = True
+                                                k.Button2.PerformClick()
+                                            End Sub)
+                   Masol(f, cel)
+                   Assert.Contains("újabb", kerdes)
+                   Assert.Equal("uj", File.ReadAllText(forras & "/egy.txt"))
+                   Assert.Equal("uj", File.ReadAllText(forras & "/ket.txt"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ASzurolistaBovulJelolodikEsTorlodik()
+        Futtat(Sub()
+                   Dim f = Ablak({"*.txt|True"}, {"Munka|True|/tmp/a.txt¤"})
+                   f.TextBox1.Text = ""
+                   Assert.False(f.Button5.Enabled)
+                   f.TextBox1.Text = "*.doc"
+                   f.Button5.PerformClick()
+                   Assert.Equal("*.doc", f.C2.Text)
+                   Assert.True(f.elemekch(2))
+                   f.C2.Checked = False
+                   Assert.False(f.elemekch(2))
+                   MsgBoxValasz(DialogResult.Yes)
+                   f.D1.Links(0).Enabled = True
+                   Esemeny(f.D1, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(f.D1.Links(0)))
+                   Assert.Equal("*.doc", f.elemek(1))
+                   Assert.True(f.elemek(2) = "")
+                   Assert.False(f.C2.Visible)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AFeladatlistaBovulAtnevezodikSzerkesztodikEsTorlodik()
+        Futtat(Sub()
+                   Dim f = Ablak({}, {"Munka|True|/tmp/a.txt¤"})
+                   f.Button1.PerformClick()
+                   Assert.True(f.Panel6.Visible)
+                   f.TextBox5.Text = "Új"
+                   f.Button9.PerformClick()
+                   Assert.Equal("Új", f.F2.Text)
+                   f.FeladatÁtnevezéseToolStripMenuItem.PerformClick()
+                   Assert.Equal("Munka", f.TextBox5.Text)
+                   f.TextBox5.Text = "Régi"
+                   f.Button10.PerformClick()
+                   Assert.Equal("Régi", f.CheckBoxOne.Text)
+                   Ablakra(Tipusu("szerkeszt"), Sub(ablak)
+                                                    Dim sz = DirectCast(ablak, Szinkronizalas.szerkeszt)
+                                                    sz.ListBox1.Items.Add("/tmp/mappa")
+                                                    sz.Button4.PerformClick()
+                                                End Sub)
+                   Esemeny(f.SzLinkTwo, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(f.SzLinkTwo.Links(0)))
+                   Assert.Equal("/tmp/mappa¤", f.szink(2))
+                   MsgBoxValasz(DialogResult.Yes)
+                   Esemeny(f.FtLinkOne, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(f.FtLinkOne.Links(0)))
+                   Assert.Equal("Új", f.CheckBoxOne.Text)
+                   Assert.Equal("/tmp/mappa¤", f.szink(1))
+                   Assert.False(f.F2.Visible)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AProgramlistaSzerkesztodikEsVisszaall()
+        Futtat(Sub()
+                   Dim f = Ablak({}, {"Munka|True|/tmp/a.txt¤"}, {"Saját|True|/tmp/p¤"})
+                   f.Button2.PerformClick()
+                   f.TextBox5.Text = "Másik"
+                   f.Button9.PerformClick()
+                   Assert.Equal("Másik", f.OptionCheckBox2.Text)
+                   Ablakra(Tipusu("szerkeszt"), Sub(ablak)
+                                                    Dim sz = DirectCast(ablak, Szinkronizalas.szerkeszt)
+                                                    sz.ListBox1.SelectedIndex = 0
+                                                    sz.Button3.PerformClick()
+                                                    sz.ListBox1.Items.Add("/tmp/q.txt")
+                                                    sz.Button4.PerformClick()
+                                                End Sub)
+                   Esemeny(f.LinkLabel1, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(f.LinkLabel1.Links(0)))
+                   Assert.Equal("/tmp/q.txt¤", f.szinkprogram(1))
+                   MsgBoxValasz(DialogResult.Yes)
+                   f.VisszaállításAlapállapotbaToolStripMenuItem.PerformClick()
+                   Assert.Equal("Outlook Express", f.OptionCheckBox1.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AzEgergorgoAzAlattaLevoListatGorgeti()
+        Futtat(Sub()
+                   Dim szurok = Enumerable.Range(1, 20).Select(Function(i) "*.a" & i & "|True").ToArray()
+                   Dim feladatok = Enumerable.Range(1, 20).Select(Function(i) "F" & i & "|True|").ToArray()
+                   Dim f = Ablak(szurok, feladatok)
+                   Esemeny(f.Panel2, "OnMouseEnter", EventArgs.Empty)
+                   Esemeny(f, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, -120))
+                   Assert.Equal("F2", f.CheckBoxOne.Text)
+                   Assert.Equal("*.a1", f.C1.Text)
+                   Esemeny(f.Panel1, "OnMouseEnter", EventArgs.Empty)
+                   Esemeny(f, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, -120))
+                   Assert.Equal("*.a2", f.C1.Text)
+                   Esemeny(f, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, 240))
+                   Assert.Equal("*.a1", f.C1.Text)
+               End Sub)
+    End Sub
+End Class
