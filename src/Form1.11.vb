@@ -204,11 +204,11 @@ Partial Public Class Form1
                     End Select
                 Else
                     FileCopy(sourcePath, targetPath)
-                    kiment = kiment & MirrorPath & "|"
+                    kiment = kiment & targetPath & "|"
                 End If
             Else
                 FileCopy(sourcePath, targetPath)
-                kiment = kiment & MirrorPath & "|"
+                kiment = kiment & targetPath & "|"
             End If
 hatra:
             If ProgressBar2.Value < ProgressBar2.Maximum Then

@@ -43,7 +43,9 @@ Public Class SzinkronTeszt
                        Assert.Equal("egy", File.ReadAllText(hova & "/egy.txt"))
                        Assert.Equal("ketto", File.ReadAllText(hova & "/mappa/ketto.pdf"))
                        Assert.Equal("harom", File.ReadAllText(hova & "/mappa/al/harom.doc"))
-                       Assert.Contains(hova & "/egy.txt", File.ReadAllText("C:/Program Files/zenmevex/files.txt"))
+                       Dim lista = File.ReadAllText("C:/Program Files/zenmevex/files.txt")
+                       Assert.Contains(hova & "/egy.txt|", lista)
+                       Assert.Contains(hova & "/mappa/al/harom.doc|", lista)
                    Next
                End Sub)
     End Sub
