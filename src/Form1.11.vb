@@ -41,10 +41,16 @@ Partial Public Class Form1
         Do While InStr(mymag, Elvalaszto) <> 0
             mymag = mymag.Substring(InStr(mymag, Elvalaszto))
         Loop
+        ' An upload makes no folder, so almappa/mymag and every subfolder of mit are made first.
+        mappasitf(almappa & "/" & mymag)
+        For Each almappa1 As String In My.Computer.FileSystem.GetDirectories(mit, FileIO.SearchOption.SearchAllSubDirectories)
+            mappasitf(almappa & "/" & mymag & "/" & almappa1.Substring(Len(mit) + 1))
+        Next
         For sd1 As Integer = 1 To _fileList.Count
             RetryText = _fileList(sd1)
-            ' The +1 drops the leading backslash, so the path is relative to mit, e.g. 2\a.jpg.
-            TempText = _fileList(sd1).ToString.Substring(Len(mit) + 1)
+            ' The +1 drops the leading backslash, so the path is mymag plus the part below mit,
+            ' e.g. dir/2\a.jpg, as in smappamasolf.
+            TempText = mymag & "/" & _fileList(sd1).ToString.Substring(Len(mit) + 1)
             UploadFileFtp(TempText, RetryText)
             ' Stops at the first file after which hiba is True, so later files are not sent.
             If hiba = True Then
@@ -62,9 +68,12 @@ Partial Public Class Form1
         Do While InStr(mymag, Elvalaszto) <> 0
             mymag = mymag.Substring(InStr(mymag, Elvalaszto))
         Loop
-        ' The remote folder almappa/mymag is made before any upload, since every file is written
-        ' beneath it.
-        sftp.MakeDir(almappa & "/" & mymag)
+        ' The remote folder almappa/mymag and its subfolders are made before any upload, since
+        ' every file is written beneath them.
+        smappasit(almappa & "/" & mymag, sftp)
+        For Each almappa1 As String In My.Computer.FileSystem.GetDirectories(mit, FileIO.SearchOption.SearchAllSubDirectories)
+            smappasit(almappa & "/" & mymag & "/" & almappa1.Substring(Len(mit) + 1), sftp)
+        Next
         For sd1 As Integer = 1 To _fileList.Count
             RetryText = _fileList(sd1)
             TempText = _fileList(sd1).ToString.Substring(Len(mit) + 1)

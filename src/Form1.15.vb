@@ -580,6 +580,13 @@ HIBA:
     ''' </summary>
     Private Sub letolt(ByVal url As String, ByVal file As String)
         My.Computer.Network.DownloadFile(url, file, "", "", False, 100000, True)
+        ' Windows starts any downloaded program; Mono's Shell starts one named by a relative path
+        ' only with its run bit.
+        If file.EndsWith(".exe") And Environment.OSVersion.Platform = PlatformID.Unix Then chmod(file, &O755)
     End Sub
+
+    <Runtime.InteropServices.DllImport("libc")>
+    Private Shared Function chmod(ByVal path As String, ByVal mode As Integer) As Integer
+    End Function
 
 End Class

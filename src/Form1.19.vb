@@ -36,6 +36,10 @@ Partial Public Class Form1
         SynchronizeViaSftp()
         mithajt(0) = "VEG"
     End Sub
+    Private Sub ProcessWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles ProcessWorker.DoWork
+        SynchronizeViaFtp()
+        mithajt(0) = "VEG"
+    End Sub
     Private Sub eltuntet_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles eltuntet.Tick
         FadeOpacity = FadeOpacity - 0.04
         If FadeOpacity <= 0 Then
@@ -80,7 +84,7 @@ Partial Public Class Form1
         au.Focus()
     End Sub
 
-    Private Sub ToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem7.Click
+    Private Sub ToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem7.Click, AubejMenuItem.Click
         If AubejMenuItem.Checked = True Then
             AubejMenuItem.Checked = False
         Else
@@ -432,6 +436,7 @@ hibs:
         Dim cim, sor, rekord, resz As String
         Dim fn, i, f As Integer
         JiiValue = 0
+        kf.filek1.Clear()
         On Error GoTo vege
         If FirstToken = "" Then
             cim = "ftp://zenmevex:<PASSWORD>@ftp.example/Szinkronizalas/kuldve" & felhasznalonev & ".skr"
@@ -460,7 +465,6 @@ hibs:
         End If
         My.Computer.FileSystem.DeleteFile(hely)
 
-        kf.filek1.Clear()
         For Each rekord In Split(sor, "<>")
             ' The first part of a record is the time of the send.
             For Each resz In Split(rekord, "|").Skip(1)
@@ -511,18 +515,13 @@ vege:
 
     ''' <summary>
     ''' Shows the lf pop-up with szoveg the way the received-files check does (ProgressTimer's
-    ''' tick); LFEL_Tick moves it.
+    ''' tick); LFEL_Tick moves it. kapfile calls it while it is shown modally, so the desktop is
+    ''' measured from Screen: a bejelentkez shown then stays disabled afterwards (seen under Mono).
     ''' </summary>
     Public Sub lfmutat(ByVal szoveg As String)
         If ablakmeretx = 0 Then
-            bejelentkez.Visible = True
-            bejelentkez.MaximizeBox = True
-            bejelentkez.WindowState = FormWindowState.Maximized
-            ablakmeretx = bejelentkez.Size.Width
-            ablakmerety = bejelentkez.Size.Height
-            bejelentkez.Visible = False
-            bejelentkez.WindowState = FormWindowState.Normal
-            bejelentkez.MaximizeBox = False
+            ablakmeretx = Screen.PrimaryScreen.WorkingArea.Width
+            ablakmerety = Screen.PrimaryScreen.WorkingArea.Height
         End If
         merre = 1
         HeightValue = 0

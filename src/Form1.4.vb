@@ -215,7 +215,7 @@ Partial Public Class Form1
                 Me.IsManual = False
                 Form8.ShowDialog()
 
-                If Me.IsManual = True Then Me.idozmasol()
+                If Me.IsManual = True Then Me.Invoke(New MethodInvoker(AddressOf Me.idozmasol))
                 UpdateLastRunDate()
 
             End If
@@ -224,7 +224,7 @@ Partial Public Class Form1
             Me.IsManual = False
             Form8.ShowDialog()
 
-            If Me.IsManual = True Then Me.idozmasol()
+            If Me.IsManual = True Then Me.Invoke(New MethodInvoker(AddressOf Me.idozmasol))
             UpdateLastRunDate()
 
         End If

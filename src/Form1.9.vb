@@ -237,6 +237,207 @@ hibakez:
         MsgBox(Err.Description, MsgBoxStyle.Critical)
     End Sub
     ''' <summary>
+    ''' FTP twin of SynchronizeViaSftp: the same lists and entries, each file sent by masolasf and
+    ''' each folder by mappamasolf, every upload a login of its own.
+    ''' </summary>
+    Private Sub SynchronizeViaFtp()
+        On Error GoTo hibakez
+        mappasitf(almappa)
+
+        mithajt(4) = mithajt(4) + "PVA0"
+        mithajt(5) = mithajt(5) + "PVA0"
+        mithajt(6) = "UPD"
+
+        If CheckBox2.Checked = False Then
+            mindene = True
+        Else
+            mindene = False
+            ElementIndex = 1
+            ItemOffset = 0
+            Dim nm As Double = 0
+            Do Until ElementIndex = CountElements()
+                If elemekch(ElementIndex) Then
+                    If InStr(elemek(ElementIndex), ";") <> 0 Then
+
+                        CurrentLine = elemek(ElementIndex)
+                        Do Until CurrentLine = ""
+                            vege(nm + ItemOffset) = ReadToken()
+                            ItemOffset += 1
+                        Loop
+                        ItemOffset -= 1
+                        nm += 1
+                    Else
+
+                        vege(nm + ItemOffset) = elemek(ElementIndex).Substring(2)
+                        nm += 1
+                    End If
+                End If
+                ElementIndex += 1
+            Loop
+
+            CopiedBytes = nm + ItemOffset
+
+        End If
+        Dim o As Double = 0
+        Dim p As Double
+        Dim q As Boolean
+        hiba = False
+        Do While vege(o) <> ""
+            q = False
+            For p = 0 To o - 1
+                If vege(o) = vege(p) Then
+                    q = True
+                    Exit For
+                End If
+            Next p
+            If q = True Then
+                CopiedBytes = CopiedBytes - 1
+                p = o
+                Do While vege(p) <> ""
+                    vege(p) = vege(p + 1)
+                    p = p + 1
+                Loop
+                vege(p) = ""
+            End If
+            o = o + 1
+        Loop
+
+        Dim szinkban As New Collection
+        Dim szinksz As New Collection
+        mithajt(6) = "UPD"
+        If AnyFileItemChecked() = True Then
+            p = 1
+            Do Until FileItems(p) = ""
+                If fich(p) Then
+                    szinkban.Add(szink(p))
+                    szinksz.Add(p)
+                End If
+                p += 1
+            Loop
+
+            For p = 1 To szinkban.Count
+                mithajt(4) = mithajt(4) + "PVA0"
+                mithajt(5) = mithajt(5) + "PVA0"
+                mithajt(1) = "L2|Feladat: " + FileItems(szinksz.Item(p))
+                mithajt(6) = "UPD"
+                masol = szinkban.Item(p)
+                CopyCount = 0
+                Do While Len(masol) <> 0
+                    CopyCount = CopyCount + 1
+                    Do While masol.Substring(0, 1) <> "¤"
+                        masol = masol.Substring(1)
+                    Loop
+                    masol = masol.Substring(1)
+                Loop
+                mithajt(2) = "PM|" & CopyCount
+                mithajt(6) = "UPD"
+                masol = szinkban.Item(p)
+                Do While Len(masol) <> 0
+                    masol1 = ""
+                    Do While masol.Substring(0, 1) <> "¤"
+                        masol1 = masol1 + masol.Substring(0, 1)
+                        masol = masol.Substring(1)
+                    Loop
+                    masol = masol.Substring(1)
+                    masol2 = masol1
+                    talalte = False
+                    Do While Len(masol2) <> 0
+                        If masol2.Substring(0, 1) = "." Then
+                            talalte = True
+                        End If
+                        masol2 = masol2.Substring(1)
+                    Loop
+                    If talalte Then
+                        masolasf(masol1)
+                    Else
+                        mappamasolf(masol1)
+                    End If
+
+                    If ProgressBar1.Value < ProgressBar1.Maximum Then
+                        mithajt(5) = mithajt(5) + "PVAL"
+                        mithajt(6) = "UPD"
+                    Else
+                        mithajt(5) = mithajt(5) + "PVA0"
+                        mithajt(6) = "UPD"
+                    End If
+
+                    If hiba = True Then Exit Sub
+                Loop
+            Next p
+        End If
+
+        mithajt(6) = "UPD"
+
+        Dim szinkban2 As New Collection
+        Dim szinksz2 As New Collection
+        If AnyPathItemChecked() = True Then
+            p = 1
+            Do Until PathItems(p) = ""
+                If pich(p) Then
+                    szinksz2.Add(p)
+                    szinkban2.Add(szinkprogram(p))
+                End If
+                p += 1
+            Loop
+
+            For p = 1 To szinkban2.Count
+                mithajt(4) = mithajt(4) + "PVA0"
+                mithajt(5) = mithajt(5) + "PVA0"
+                mithajt(1) = "L2|Feladat: " + PathItems(szinksz2.Item(p))
+                masol = szinkban2.Item(p)
+                CopyCount = 0
+                Do While Len(masol) <> 0
+                    CopyCount = CopyCount + 1
+                    Do While masol.Substring(0, 1) <> "¤"
+                        masol = masol.Substring(1)
+                    Loop
+                    masol = masol.Substring(1)
+                Loop
+                mithajt(2) = "PM|" & CopyCount
+                mithajt(6) = "UPD"
+                masol = szinkban2.Item(p)
+                Do While Len(masol) <> 0
+                    masol1 = ""
+                    Do While masol.Substring(0, 1) <> "¤"
+                        masol1 = masol1 + masol.Substring(0, 1)
+                        masol = masol.Substring(1)
+                    Loop
+                    masol = masol.Substring(1)
+                    masol2 = masol1
+                    talalte = False
+                    Do While Len(masol2) <> 0
+                        If masol2.Substring(0, 1) = "." Then
+                            talalte = True
+                        End If
+                        masol2 = masol2.Substring(1)
+                    Loop
+                    If talalte Then
+                        masolasf(masol1)
+                    Else
+                        mappamasolf(masol1)
+                    End If
+
+                    If ProgressBar1.Value < ProgressBar1.Maximum Then
+                        mithajt(5) = mithajt(5) + "PVAL"
+                        mithajt(6) = "UPD"
+                    Else
+                        mithajt(5) = mithajt(5) + "PVA0"
+                        mithajt(6) = "UPD"
+                    End If
+
+                    If hiba = True Then Exit Sub
+                Loop
+            Next p
+        End If
+
+
+        mithajt(6) = "UPD"
+
+        Exit Sub
+hibakez:
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
+    End Sub
+    ''' <summary>
     ''' Creates the directory only when it is missing; nothing is deleted.
     ''' </summary>
     Private Sub torol(ByVal mit)
@@ -525,6 +726,24 @@ hibakez:
     Private Sub mappasit(ByRef sftp As Sftp)
         On Error Resume Next
         If almappa <> "" Then sftp.MakeDir(almappa)
+    End Sub
+    ''' <summary>
+    ''' Makes the folder mit on the server; one that is already there is left as it is.
+    ''' </summary>
+    Private Sub smappasit(ByVal mit As String, ByRef sftp As Sftp)
+        On Error Resume Next
+        sftp.MakeDir(mit)
+    End Sub
+    ''' <summary>
+    ''' FTP twin of mappasit: makes the folder mit (a path from the server root, e.g. almappa) on
+    ''' the server, since an FTP upload makes none; one that is already there is left as it is.
+    ''' </summary>
+    Private Sub mappasitf(ByVal mit As String)
+        On Error Resume Next
+        If mit = "" Then Exit Sub
+        Dim keres As System.Net.FtpWebRequest = System.Net.WebRequest.Create("ftp://" & TextBox3.Text & ":" & TextBox4.Text & "@" & TextBox2.Text & mit)
+        keres.Method = System.Net.WebRequestMethods.Ftp.MakeDirectory
+        keres.GetResponse().Close()
     End Sub
 
 End Class

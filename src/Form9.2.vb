@@ -286,7 +286,7 @@ Partial Public Class Form9
             Status(2) = ""
             Status(3) = ""
             SaveOutput()
-            ' masolas has emptied Entries, so the board is cleared as after the menu's copy.
+            ' masolas has emptied Entries, so the selection, the bars and the board are cleared.
             ResetPictureImages()
             For _currentIndex = 1 To 100000
                 SelectedLeft(_currentIndex) = False

@@ -33,8 +33,8 @@ Partial Public Class Form9
                     pos += 1
                 End While
                 ' With no ListBox2 name the row has nothing left, so it is removed by shifting
-                ' every later row up one. Otherwise only the ListBox1 name is cleared and the row
-                ' stays.
+                ' every later row up one. Otherwise only the ListBox1 name is cleared, the row
+                ' stays and its code becomes B.
                 If Entries(3, pos) = "" Then
                     shiftPos = pos
                     ' The copy stops at the row with an empty code, the end marker. After the
@@ -47,6 +47,7 @@ Partial Public Class Form9
                     Loop
                 Else
                     Entries(1, pos) = ""
+                    Entries(2, pos) = "B"
                 End If
                 deleted += 1
             End If

@@ -145,32 +145,7 @@ Partial Public Class Form9
     End Sub
 
     Private Sub SzinkronizálásToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles SzinkronizálásToolStripMenuItem1.Click
-        masolas()
-        If BSlotLabel1.Text <> "" Or HoverLabel1.Text <> "" Then
-            Button4.Enabled = 1
-        Else
-            Button4.Enabled = 0
-        End If
-
-
-        ' After copying, every selection is cleared, both bars go back to the top with
-        ' scrolling off, and the board is redrawn.
-        ResetPictureImages()
-        For _currentIndex = 1 To 100000
-            SelectedLeft(_currentIndex) = False
-            SelectedRight(_currentIndex) = False
-        Next
-        hollenyom = 0
-        befekete()
-        VScrollBar1.Enabled = False
-        VScrollBar2.Enabled = False
-        VScrollBar1.Maximum = 0
-        VScrollBar2.Maximum = 0
-        VScrollBar1.Enabled = False
-        VScrollBar2.Enabled = False
-        VScrollBar1.Value = 0
-        VScrollBar2.Value = 0
-        RefreshBoard()
+        Button4_Click(sender, e)
     End Sub
 
     ''' <summary>

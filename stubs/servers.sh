@@ -109,6 +109,14 @@ else
 fi
 
 # --- HTTP on 127.0.0.1:80 ---------------------------------------------------
+# Below stubs/web/Szinkronizalas/: version.txt and Szinkronizalas.lnk are kept there; 7za.exe is
+# Debian's 7za; Update.exe (the updater's stand-in) is built from stubs/Update.
+ln -sf /usr/bin/7za "$WEB/Szinkronizalas/7za.exe"
+if [ "$STUBS/Update/Update.vb" -nt "$WEB/Szinkronizalas/Update.exe" ]; then
+    dotnet build "$STUBS/Update" -v q -nologo >/dev/null \
+        && cp "$STUBS/Update/bin/Debug/net48/Update.exe" "$WEB/Szinkronizalas/Update.exe" \
+        || { echo "servers.sh: building stubs/Update failed" >&2; exit 1; }
+fi
 if listening 80; then
     http_state="already listening"
 else

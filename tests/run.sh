@@ -8,7 +8,7 @@ dotnet build "$top/tests/Szinkronizalas.Tests" -v q -nologo
 out=$top/tests/Szinkronizalas.Tests/bin/Debug/net48
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 set +e
-PATH="$top/stubs:$PATH" xvfb-run -a mono "$runner" "$out/Szinkronizalas.Tests.dll" -parallel none -noshadow | tee "$out/tests.log"
+PATH="$top/stubs:$PATH" timeout 1500 xvfb-run -a mono "$runner" "$out/Szinkronizalas.Tests.dll" -parallel none -noshadow -noappdomain -verbose | grep -v "^    .* \[STARTING\]$" | tee "$out/tests.log"
 set -e
 summary=$(grep -E "^=== TEST EXECUTION SUMMARY ===" -A3 "$out/tests.log" | grep -oE "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+" | head -1)
 total=$(echo "$summary" | sed -E 's/Total: ([0-9]+).*/\1/')

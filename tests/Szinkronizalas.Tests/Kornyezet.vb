@@ -32,7 +32,11 @@ Public Module Kornyezet
                            Catch ex As Exception
                                hiba = ex
                            Finally
-                               Szinkronizalas.My.MyProject.Forms.Form1 = Nothing
+                               ' Every default form instance goes, so that no window's state
+                               ' reaches the next test.
+                               For Each p In GetType(Szinkronizalas.My.MyProject.MyForms).GetProperties()
+                                   p.SetValue(Szinkronizalas.My.MyProject.Forms, Nothing)
+                               Next
                            End Try
                            kesz.Set()
                        End Sub)

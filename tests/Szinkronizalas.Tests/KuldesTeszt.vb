@@ -38,7 +38,7 @@ Public Class KuldesTeszt
         File.WriteAllText(skr, If(File.Exists(skr), File.ReadAllText(skr).Trim(), "") & "2026.01.02. 3:04:05|" & forras & "|<>" & vbCrLf)
     End Sub
 
-    ''' <summary>Runs munka with the program's dialogs of this issue thrown away afterwards.</summary>
+    ''' <summary>Runs munka, then removes this test's files from the server.</summary>
     Private Sub Teszt(ByVal munka As Action)
         Futtat(Sub()
                    Try
@@ -47,10 +47,6 @@ Public Class KuldesTeszt
                        For Each n In Directory.GetFiles(Szerver, "*" & id & "*")
                            File.Delete(n)
                        Next
-                       Szinkronizalas.My.MyProject.Forms.fajlkuld = Nothing
-                       Szinkronizalas.My.MyProject.Forms.kapfile = Nothing
-                       Szinkronizalas.My.MyProject.Forms.lf = Nothing
-                       Szinkronizalas.My.MyProject.Forms.au = Nothing
                    End Try
                End Sub)
     End Sub

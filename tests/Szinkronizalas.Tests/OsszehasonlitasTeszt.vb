@@ -1,0 +1,124 @@
+Imports System.Reflection
+
+''' <summary>Issue 6: the two-folder compare window (Form9), opened by the main window's Button13.</summary>
+Public Class OsszehasonlitasTeszt
+    Private ReadOnly bal As String = Path.Combine(Mappa, "bal")
+    Private ReadOnly jobb As String = Path.Combine(Mappa, "jobb")
+
+    ''' <summary>
+    ''' bal holds a newer a.txt and b.txt, jobb an older a.txt and c.txt. Form9 is opened from the
+    ''' main window, its Button1 and Button2 take the folders from the folder dialog, and Button3
+    ''' compares them; the window is handed to teszt and closed afterwards.
+    ''' </summary>
+    Private Sub Hasonlit(ByVal teszt As Action(Of Szinkronizalas.Form9))
+        Directory.CreateDirectory(bal)
+        Directory.CreateDirectory(jobb)
+        File.WriteAllText(bal & "/a.txt", "uj")
+        File.WriteAllText(bal & "/b.txt", "b")
+        File.WriteAllText(jobb & "/a.txt", "regi")
+        File.WriteAllText(jobb & "/c.txt", "c")
+        File.SetLastWriteTime(bal & "/a.txt", New DateTime(2024, 5, 2, 10, 0, 0))
+        File.SetLastWriteTime(jobb & "/a.txt", New DateTime(2024, 5, 1, 10, 0, 0))
+        Dim f = Ablak({}, {})
+        f.CheckBox2.Checked = False
+        f.Button13.PerformClick()
+        Dim g = Szinkronizalas.My.MyProject.Forms.Form9
+        Mappat(g, g.Button1, bal)
+        Mappat(g, g.Button2, jobb)
+        g.Button3.PerformClick()
+        Assert.True(Var(Function() g.Button3.Enabled AndAlso Not g.Panel4.Visible))
+        teszt(g)
+    End Sub
+
+    Private Sub Mappat(ByVal g As Szinkronizalas.Form9, ByVal gomb As Button, ByVal mappa As String)
+        Ablakra(Tipusu("CommonDialog"), Sub(ablak)
+                                  g.FolderBrowserDialog1.SelectedPath = mappa
+                                  ablak.DialogResult = DialogResult.OK
+                              End Sub)
+        gomb.PerformClick()
+    End Sub
+
+    ''' <summary>A click on a board label or arrow, which have no PerformClick.</summary>
+    Private Sub Kattint(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Left label, arrow and right label of the first three rows. The arrow images are blank
+    ''' stand-ins, so the arrow is read from the code that picks the image (Rows column 2).
+    ''' </summary>
+    Private Function Tabla(ByVal g As Szinkronizalas.Form9) As String()
+        Dim sorok = CType(GetType(Szinkronizalas.Form9).GetField("Rows", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(g), String(,))
+        Dim nyil = Function(k As Integer) If(sorok(2, k) = "J", "->", If(sorok(2, k) = "B", "<-", sorok(2, k)))
+        Return {g.BSlotLabel1.Text & nyil(1) & g.HoverLabel1.Text, g.BSlotLabel2.Text & nyil(2) & g.HoverLabel2.Text, g.BSlotLabel3.Text & nyil(3) & g.HoverLabel3.Text}
+    End Function
+
+    <Fact>
+    Public Sub AzUjabbEsAzEgyoldaluFajlokAMasikOldalraMutatnak()
+        Futtat(Sub() Hasonlit(Sub(g)
+                                  Assert.Equal({"a.txt->a.txt", "b.txt->", "<-c.txt"}, Tabla(g))
+                                  Assert.True(g.Button4.Enabled)
+                              End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub AMegforditottNyilSzerintMasol()
+        Futtat(Sub() Hasonlit(Sub(g)
+                                  Kattint(g.P1)
+                                  Kattint(g.P1)
+                                  Assert.Equal("a.txt<-a.txt", Tabla(g)(0))
+                                  g.Button4.PerformClick()
+                                  Assert.True(Var(Function() g.Button3.Enabled AndAlso Not g.Panel4.Visible))
+                                  For Each m In {bal, jobb}
+                                      Assert.Equal({"regi", "b", "c"}, {"a", "b", "c"}.Select(Function(n) File.ReadAllText(m & "/" & n & ".txt")))
+                                  Next
+                                  Assert.Equal({"", "", ""}, Tabla(g))
+                              End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub AKijeloltFajlALemezrolEsATablarolIsTorlodik()
+        Futtat(Sub() Hasonlit(Sub(g)
+                                  Kattint(g.BSlotLabel2)
+                                  Assert.Equal(Drawing.Color.Black, g.BSlotLabel2.BackColor)
+                                  MsgBoxValasz(DialogResult.Yes)
+                                  g.KijelöltFájlokTörléseToolStripMenuItem.PerformClick()
+                                  Assert.False(File.Exists(bal & "/b.txt"))
+                                  Assert.Equal({"a.txt->a.txt", "<-c.txt", ""}, Tabla(g))
+                              End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub AJobbraNyilSzuroElrejtiEsVisszahozzaASorokat()
+        Futtat(Sub() Hasonlit(Sub(g)
+                                  Kattint(g.PictureBox1)
+                                  Assert.Equal({"<-c.txt", "", ""}, Tabla(g))
+                                  Kattint(g.PictureBox1)
+                                  Assert.Equal({"a.txt->a.txt", "b.txt->", "<-c.txt"}, Tabla(g))
+                              End Sub))
+    End Sub
+
+    ''' <summary>The copy of a row whose left file was deleted brings it back from the right.</summary>
+    <Fact>
+    Public Sub ABalFajlTorleseUtanAJobbOldaliMasolodikVissza()
+        Futtat(Sub() Hasonlit(Sub(g)
+                                  Kattint(g.BSlotLabel1)
+                                  MsgBoxValasz(DialogResult.Yes)
+                                  g.KijelöltFájlokTörléseToolStripMenuItem.PerformClick()
+                                  Assert.Equal("<-a.txt", Tabla(g)(0))
+                                  g.Button4.PerformClick()
+                                  Assert.True(Var(Function() g.Button3.Enabled AndAlso Not g.Panel4.Visible, 5))
+                                  Assert.Equal("regi", File.ReadAllText(bal & "/a.txt"))
+                              End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub ASzinkronizalasMenuUgyanugyMasolMintAGomb()
+        Futtat(Sub() Hasonlit(Sub(g)
+                                  g.SzinkronizálásToolStripMenuItem1.PerformClick()
+                                  Assert.True(Var(Function() g.Button3.Enabled AndAlso Not g.Panel4.Visible, 5))
+                                  Assert.Equal({"uj", "b", "c"}, {"a", "b", "c"}.Select(Function(n) File.ReadAllText(jobb & "/" & n & ".txt")))
+                                  Assert.Equal("c", File.ReadAllText(bal & "/c.txt"))
+                              End Sub))
+    End Sub
+End Class
