@@ -4,6 +4,8 @@ Imports Jscape.Ssh.Vt
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
+    Public FtpPathPart As String
+
     Private Sub ment1(ByVal hova As String)
 
 
