@@ -6,20 +6,6 @@
 ''' </summary>
 Public Class Form5
 
-    ''' <summary>
-    ''' Default form instances are per thread, and this form is shown from a BackgroundWorker, where
-    ''' Form1 would name a second, hidden main window. The answer goes to the open one.
-    ''' </summary>
-    Private Function foablak() As Form1
-        Dim i As Integer
-        For i = 0 To Application.OpenForms.Count - 1
-            If TypeOf Application.OpenForms(i) Is Form1 Then
-                Return Application.OpenForms(i)
-            End If
-        Next
-        Return Form1
-    End Function
-
     Private Sub valasz(ByVal mit As Integer)
         Dim fo As Form1 = foablak()
         If fo.form5m = True Then

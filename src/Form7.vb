@@ -10,19 +10,6 @@ Public Class Form7
     Public ritkment As String
     Public gyakment As String
 
-    ''' <summary>
-    ''' The main window that is open, so the values never land on a second default instance.
-    ''' </summary>
-    Private Function foablak() As Form1
-        Dim i As Integer
-        For i = 0 To Application.OpenForms.Count - 1
-            If TypeOf Application.OpenForms(i) Is Form1 Then
-                Return Application.OpenForms(i)
-            End If
-        Next
-        Return Form1
-    End Function
-
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         FolderBrowserDialog1.Description = "Válassza ki a ritka mentés helyét!"
         If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then

@@ -5,19 +5,6 @@
 ''' </summary>
 Public Class au
 
-    ''' <summary>
-    ''' The main window that is open, so the list never lands on a second default instance.
-    ''' </summary>
-    Private Function foablak() As Form1
-        Dim i As Integer
-        For i = 0 To Application.OpenForms.Count - 1
-            If TypeOf Application.OpenForms(i) Is Form1 Then
-                Return Application.OpenForms(i)
-            End If
-        Next
-        Return Form1
-    End Function
-
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
         If ListBox1.SelectedIndex >= 0 Then
             Label3.Text = "Célmappa: " & foablak().autlehely(ListBox1.SelectedIndex + 1)

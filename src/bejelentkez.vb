@@ -6,20 +6,6 @@
 ''' </summary>
 Public Class bejelentkez
 
-    ''' <summary>
-    ''' Default form instances are per thread, and this form is also shown from the STARTING
-    ''' worker, where Form1 would name a second, hidden main window. The login goes to the open one.
-    ''' </summary>
-    Private Function foablak() As Form1
-        Dim i As Integer
-        For i = 0 To Application.OpenForms.Count - 1
-            If TypeOf Application.OpenForms(i) Is Form1 Then
-                Return Application.OpenForms(i)
-            End If
-        Next
-        Return Form1
-    End Function
-
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim fo As Form1 = foablak()
         Dim uzenet As String

@@ -5,19 +5,6 @@
 ''' </summary>
 Public Class fajlkuld
 
-    ''' <summary>
-    ''' The main window that is open, so the send never lands on a second default instance.
-    ''' </summary>
-    Private Function foablak() As Form1
-        Dim i As Integer
-        For i = 0 To Application.OpenForms.Count - 1
-            If TypeOf Application.OpenForms(i) Is Form1 Then
-                Return Application.OpenForms(i)
-            End If
-        Next
-        Return Form1
-    End Function
-
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim f As Form1 = foablak()
         Dim l As Double

@@ -22,19 +22,6 @@ Public Class kapfile
         Next
     End Sub
 
-    ''' <summary>
-    ''' The main window that is open, so nothing lands on a second default instance.
-    ''' </summary>
-    Private Function foablak() As Form1
-        Dim i As Integer
-        For i = 0 To Application.OpenForms.Count - 1
-            If TypeOf Application.OpenForms(i) Is Form1 Then
-                Return Application.OpenForms(i)
-            End If
-        Next
-        Return Form1
-    End Function
-
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         Dim i As Integer
         For i = 0 To ListBox1.Items.Count - 1
