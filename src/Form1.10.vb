@@ -19,9 +19,9 @@ Partial Public Class Form1
         If My.Computer.FileSystem.FileExists(honnan) Then
             ' Longer paths show only their last 90 characters, so the status text stays readable.
             If Len(honnan) > 90 Then
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
             Else
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
             End If
             If My.Computer.FileSystem.FileExists(MirrorPath) Then
                 ' The timestamps are compared as text. This assumes ToString gives a date with no
@@ -236,9 +236,9 @@ Partial Public Class Form1
         MirrorPath = hova & Elvalaszto & newfile
         If My.Computer.FileSystem.FileExists(honnan) Then
             If Len(honnan) > 90 Then
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
             Else
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
             End If
             If My.Computer.FileSystem.FileExists(MirrorPath) Then
                 _sourceTimeText = FileDateTime(honnan).ToString
@@ -317,8 +317,6 @@ Partial Public Class Form1
                     FileCopy(honnan, MirrorPath)
                     kiment = kiment & MirrorPath & "|"
                 End If
-                FileCopy(honnan, MirrorPath)
-                kiment = kiment & MirrorPath & "|"
             End If
             If mindene = False Then
                 If My.Computer.FileSystem.FileExists(MirrorPath) Then
@@ -385,9 +383,9 @@ Partial Public Class Form1
         MirrorPath = "/" & newfile
         If My.Computer.FileSystem.FileExists(honnan) Then
             If Len(honnan) > 90 Then
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
             Else
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
             End If
             If mindene Then
                 ' TextBox3 and TextBox4 go before "@" as user and password, and TextBox2 goes
@@ -423,9 +421,9 @@ Partial Public Class Form1
         MirrorPath = "/" & newfile
         If My.Computer.FileSystem.FileExists(honnan) Then
             If Len(honnan) > 90 Then
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
             Else
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
             End If
             If mindene Then
                 sftp.Upload(honnan, almappa & MirrorPath)

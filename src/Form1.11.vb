@@ -88,9 +88,9 @@ Partial Public Class Form1
             ' Only the last 90 characters of a long path are shown, so the status text keeps a
             ' bounded length.
             If Len(sourcePath) > 90 Then
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
             Else
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath
             End If
             feltolt(sourcePath, "ftp://" & TextBox3.Text & ":" & TextBox4.Text & "@" & TextBox2.Text & almappa & "/" & targetPath)
             ' Each file appends one token to mithajt(4): PVAL while the bar is below its maximum,
@@ -107,9 +107,9 @@ Partial Public Class Form1
     Private Sub UploadFileSftp(ByVal targetPath As String, ByVal sourcePath As String, ByVal subFolder As String, ByRef sftp As Sftp)
         If My.Computer.FileSystem.FileExists(sourcePath) = True Then
             If Len(sourcePath) > 90 Then
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
             Else
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath
             End If
             sftp.Upload(sourcePath, almappa & "/" & subFolder & "/" & targetPath)
             If ProgressBar2.Value < ProgressBar2.Maximum Then
@@ -128,9 +128,9 @@ Partial Public Class Form1
     Private Sub SyncFileTwoWay(ByVal targetPath, ByVal sourcePath)
         If My.Computer.FileSystem.FileExists(sourcePath) = True Then
             If Len(sourcePath) > 90 Then
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
             Else
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath
             End If
             If My.Computer.FileSystem.FileExists(targetPath) = True Then
                 _sourceTimeText = FileDateTime(sourcePath).ToString
@@ -236,9 +236,9 @@ hatra:
     Private Sub SyncFileOneWay(ByVal targetPath, ByVal sourcePath)
         If My.Computer.FileSystem.FileExists(sourcePath) = True Then
             If Len(sourcePath) > 90 Then
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
             Else
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath
             End If
             If My.Computer.FileSystem.FileExists(targetPath) = True Then
                 _sourceTimeText = FileDateTime(sourcePath).ToString

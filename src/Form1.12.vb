@@ -9,9 +9,9 @@ Partial Public Class Form1
         If My.Computer.FileSystem.FileExists(sourceFile) = True Then
             ' Paths over 90 characters show only their last 90, so the file name stays visible.
             If Len(sourceFile) > 90 Then
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourceFile.ToString.Substring(Len(sourceFile) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourceFile.ToString.Substring(Len(sourceFile) - 90)
             Else
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourceFile
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourceFile
             End If
             If My.Computer.FileSystem.FileExists(targetFile) = True Then
                 ' The date and time are split from this culture-formatted text, so it must be the
@@ -135,9 +135,9 @@ vvvvvvvvv1:
     Private Sub SyncFilePairReversed(ByVal targetFile As Object, ByVal sourceFile As Object) 'tenyleges_masolasok
         If My.Computer.FileSystem.FileExists(sourceFile) = True Then
             If Len(sourceFile) > 90 Then
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourceFile.ToString.Substring(Len(sourceFile) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourceFile.ToString.Substring(Len(sourceFile) - 90)
             Else
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourceFile
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourceFile
             End If
             If My.Computer.FileSystem.FileExists(targetFile) = True Then
                 _sourceTimeText = FileDateTime(sourceFile).ToString

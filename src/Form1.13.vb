@@ -114,7 +114,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
 
-        fajlkuld.Visible = True
+        FTPToolStripMenuItem_Click(sender, e)
 
     End Sub
     ''' <summary>

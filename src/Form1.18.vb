@@ -46,7 +46,9 @@ Partial Public Class Form1
     If Len(mithajt(5)) > 3 Then
         While mithajt(5) <> ""
             If (mithajt(5).Substring(0, 4)) = "PVAL" Then
-                ProgressBar1.Value += 1
+                If ProgressBar1.Maximum > ProgressBar1.Value Then
+                    ProgressBar1.Value += 1
+                End If
                 ProgressBar1.Update()
                 mithajt(5) = mithajt(5).Substring(4)
                 Me.Update()
@@ -60,6 +62,12 @@ Partial Public Class Form1
                 End If
             End If
         End While
+    End If
+    If Len(mithajt(7)) > 3 Then
+        If (mithajt(7).Substring(0, 3)) = "FO|" Then
+            folyamat.Text = mithajt(7).Substring(3)
+            mithajt(7) = ""
+        End If
     End If
     If Len(mithajt(6)) > 3 Then
         If (mithajt(6)) = "UPD" Then

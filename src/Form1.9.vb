@@ -456,9 +456,9 @@ hibakez:
         If My.Computer.FileSystem.FileExists(honnan) Then
             ' Long paths are shown by their last 90 characters so the file name stays visible.
             If Len(honnan) > 90 Then
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
             Else
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & honnan
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & honnan
             End If
 
             If My.Computer.FileSystem.FileExists(MirrorPath) Then
@@ -635,9 +635,9 @@ hibakez:
 
         If My.Computer.FileSystem.FileExists(honnan) Then
             If Len(honnan) > 90 Then
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
             Else
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & honnan
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & honnan
             End If
 
             If My.Computer.FileSystem.FileExists(MirrorPath) Then

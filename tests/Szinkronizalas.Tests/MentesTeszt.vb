@@ -99,7 +99,8 @@ Public Class MentesTeszt
     Public Sub RosszJelszonalAProgramHibauzeneteJonEsAzAblakFeloldodik()
         Futtat(Sub()
                    Dim f = Feladat({}, "rossz", "")
-                   f.FTPToolStripMenuItem.PerformClick()
+                   ' The "FTP mentés" button does what the menu item does.
+                   f.Button7.PerformClick()
                    Dim szoveg As String = Nothing
                    Assert.True(Var(Function()
                                        szoveg = Uzenet()

@@ -33,7 +33,9 @@ Public Class SzinkronTeszt
     Public Sub MindANegyModATeljesFatMasolja()
         Futtat(Sub()
                    Forrasfa()
-                   Dim f = Ablak({}, {"Fájl|True|" & forras & "/egy.txt¤", "Mappa|True|" & forras & "/mappa¤"})
+                   File.WriteAllText(forras & "/ot.txt", "ot")
+                   ' The second task has fewer entries than the first: the task bar must not run past its end.
+                   Dim f = Ablak({}, {"Két elem|True|" & forras & "/egy.txt¤" & forras & "/mappa¤", "Fájl|True|" & forras & "/ot.txt¤"})
                    f.CheckBox2.Checked = False
                    For Each mod_ In {(True, False), (False, True), (True, True), (False, False)}
                        f.ForwardModeItem.Checked = mod_.Item1
@@ -43,6 +45,7 @@ Public Class SzinkronTeszt
                        Assert.Equal("egy", File.ReadAllText(hova & "/egy.txt"))
                        Assert.Equal("ketto", File.ReadAllText(hova & "/mappa/ketto.pdf"))
                        Assert.Equal("harom", File.ReadAllText(hova & "/mappa/al/harom.doc"))
+                       Assert.Equal("ot", File.ReadAllText(hova & "/ot.txt"))
                        Dim lista = File.ReadAllText("C:/Program Files/zenmevex/files.txt")
                        Assert.Contains(hova & "/egy.txt|", lista)
                        Assert.Contains(hova & "/mappa/al/harom.doc|", lista)
@@ -54,12 +57,22 @@ Public Class SzinkronTeszt
     Public Sub ASzurokCsakAJeloltVegzoduseketEngedikAt()
         Futtat(Sub()
                    Forrasfa()
-                   Dim f = Ablak({"*.txt|True", "*.doc;*.pdf;|True", "*.exe|False"}, {"Mappa|True|" & forras & "/mappa¤", "Fájl|True|" & forras & "/egy.txt¤"})
-                   Masol(f, cel)
-                   Assert.True(File.Exists(cel & "/egy.txt"))
-                   Assert.True(File.Exists(cel & "/mappa/ketto.pdf"))
-                   Assert.True(File.Exists(cel & "/mappa/al/harom.doc"))
-                   Assert.False(File.Exists(cel & "/mappa/al/negy.exe"))
+                   File.WriteAllText(forras & "/ot.exe", "ot")
+                   Dim f = Ablak({"*.txt|True", "*.doc;*.pdf;|True", "*.exe|False"}, {"Mappa|True|" & forras & "/mappa¤", "Fájl|True|" & forras & "/egy.txt¤" & forras & "/ot.exe¤"})
+                   For Each mod_ In {(True, False), (False, True), (True, True), (False, False)}
+                       f.ForwardModeItem.Checked = mod_.Item1
+                       f.RareMenuItem.Checked = mod_.Item2
+                       Dim hova = cel & mod_.Item1 & mod_.Item2
+                       Masol(f, hova)
+                       Assert.True(File.Exists(hova & "/egy.txt"))
+                       Assert.True(File.Exists(hova & "/mappa/ketto.pdf"))
+                       Assert.True(File.Exists(hova & "/mappa/al/harom.doc"))
+                       Assert.False(File.Exists(hova & "/mappa/al/negy.exe"))
+                       Assert.False(File.Exists(hova & "/ot.exe"))
+                       ' files.txt lists each copied file once.
+                       Dim lista = File.ReadAllText("C:/Program Files/zenmevex/files.txt")
+                       Assert.Equal(1, lista.Split("|"c).Count(Function(x) x = hova & "/egy.txt"))
+                   Next
                End Sub)
     End Sub
 
