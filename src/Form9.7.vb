@@ -7,62 +7,25 @@ Partial Public Class Form9
         ' skipped.
         On Error GoTo m
         Dim counted, pos, shiftPos As Double
-        Dim deleted As Double = 0
         ' Every selected file is deleted before Entries is touched, so a failed deletion jumps to
         ' m with the list still unchanged.
         For _currentIndex = 1 To 100000
             If SelectedRight(_currentIndex) = True Then
                 My.Computer.FileSystem.DeleteFile(ListBox1.SelectedItem & Elvalaszto & Rows(1, _currentIndex))
             End If
-        Next
-        For _currentIndex = 1 To 100000
-            If SelectedRight(_currentIndex) = True Then
-                counted = 1
-                pos = 1
-                ' Maps displayed row i to its Entries position by counting only entries whose code
-                ' has its filter box raised (BorderStyle 2). Each earlier removal in this pass
-                ' moved later rows up by one, so deleted is subtracted. Counting to i-1 leaves pos
-                ' just past the previous visible entry, so no pos -= 1 follows. Example: i=5 after
-                ' 2 removals stops after 2 visible entries.
-                While counted <= _currentIndex - deleted - 1
-                    Select Case Entries(2, pos)
-                        Case "J" : If PictureBox1.BorderStyle = 2 Then counted += 1
-                        Case "B" : If PictureBox2.BorderStyle = 2 Then counted += 1
-                        Case "S" : If PictureBox3.BorderStyle = 2 Then counted += 1
-                    End Select
-                    pos += 1
-                End While
-                ' With no ListBox2 name the row has nothing left, so it is removed by shifting
-                ' every later row up one. Otherwise only the ListBox1 name is cleared, the row
-                ' stays and its code becomes B.
-                If Entries(3, pos) = "" Then
-                    shiftPos = pos
-                    ' The copy stops at the row with an empty code, the end marker. After the
-                    ' shift that marker sits one row higher.
-                    Do Until Entries(2, shiftPos) = ""
-                        Entries(1, shiftPos) = Entries(1, shiftPos + 1)
-                        Entries(2, shiftPos) = Entries(2, shiftPos + 1)
-                        Entries(3, shiftPos) = Entries(3, shiftPos + 1)
-                        shiftPos += 1
-                    Loop
-                Else
-                    Entries(1, pos) = ""
-                    Entries(2, pos) = "B"
-                End If
-                deleted += 1
-            End If
-        Next
-        deleted = 0
-        For _currentIndex = 1 To 100000
             If SelectedLeft(_currentIndex) = True Then
                 My.Computer.FileSystem.DeleteFile(ListBox2.SelectedItem & Elvalaszto & Rows(3, _currentIndex))
             End If
         Next
-        For _currentIndex = 1 To 100000
-            If SelectedLeft(_currentIndex) = True Then
+        ' Displayed rows are taken from the last one up, so a row removed or changed here never
+        ' moves a displayed row still to come.
+        For _currentIndex = 100000 To 1 Step -1
+            If SelectedRight(_currentIndex) = True Or SelectedLeft(_currentIndex) = True Then
                 counted = 1
                 pos = 1
-                While counted <= _currentIndex - deleted - 1
+                ' Maps displayed row i to its Entries position by counting only entries whose code
+                ' has its filter box raised (BorderStyle 2); pos -= 1 steps back onto the i-th.
+                While counted <= _currentIndex
                     Select Case Entries(2, pos)
                         Case "J" : If PictureBox1.BorderStyle = 2 Then counted += 1
                         Case "B" : If PictureBox2.BorderStyle = 2 Then counted += 1
@@ -70,9 +33,14 @@ Partial Public Class Form9
                     End Select
                     pos += 1
                 End While
-                ' Mirror of the first pass: with no ListBox1 name the row is removed, otherwise
-                ' only the ListBox2 side is cleared.
-                If Entries(1, pos) = "" Then
+                pos -= 1
+                ' A cleared ListBox1 side leaves the row its ListBox2 file and the code B, a
+                ' cleared ListBox2 side its ListBox1 file and the code J.
+                If SelectedRight(_currentIndex) = True Then Entries(1, pos) = "" : Entries(2, pos) = "B"
+                If SelectedLeft(_currentIndex) = True Then Entries(3, pos) = "" : Entries(2, pos) = "J"
+                ' A row with no file left is removed by shifting every later row up one. The copy
+                ' stops at the row with an empty code, the end marker.
+                If Entries(1, pos) = "" And Entries(3, pos) = "" Then
                     shiftPos = pos
                     Do Until Entries(2, shiftPos) = ""
                         Entries(1, shiftPos) = Entries(1, shiftPos + 1)
@@ -80,12 +48,7 @@ Partial Public Class Form9
                         Entries(3, shiftPos) = Entries(3, shiftPos + 1)
                         shiftPos += 1
                     Loop
-                Else
-                    ' The row keeps only its ListBox1 file, and its code becomes J.
-                    Entries(3, pos) = ""
-                    Entries(2, pos) = "J"
                 End If
-                deleted += 1
             End If
         Next
         ' Selections are indexed by displayed row, and the removals above renumbered those rows,

@@ -348,7 +348,7 @@ Hiba:
         End If
     End Sub
 
-    Private Sub KijelöltFájlokTörléseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KijelöltFájlokTörléseToolStripMenuItem.Click
+    Private Sub KijelöltFájlokTörléseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KijelöltFájlokTörléseToolStripMenuItem.Click, PictureBox4.Click
         ' Files are deleted only after the user answers Yes.
         If MsgBox("Biztosan törölni kívánja a kijelölt fájlokat?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then torlikijelolt()
     End Sub

@@ -76,15 +76,20 @@ Public Class OsszehasonlitasTeszt
                               End Sub))
     End Sub
 
+    ''' <summary>A left-only and a right-only file, selected together, deleted with the trash picture.</summary>
     <Fact>
-    Public Sub AKijeloltFajlALemezrolEsATablarolIsTorlodik()
+    Public Sub AKijeloltFajlokALemezrolEsATablarolIsTorlodnek()
         Futtat(Sub() Hasonlit(Sub(g)
                                   Kattint(g.BSlotLabel2)
+                                  Kattint(g.HoverLabel3)
                                   Assert.Equal(Drawing.Color.Black, g.BSlotLabel2.BackColor)
                                   MsgBoxValasz(DialogResult.Yes)
-                                  g.KijelöltFájlokTörléseToolStripMenuItem.PerformClick()
+                                  Kattint(g.PictureBox4)
                                   Assert.False(File.Exists(bal & "/b.txt"))
-                                  Assert.Equal({"a.txt->a.txt", "<-c.txt", ""}, Tabla(g))
+                                  Assert.False(File.Exists(jobb & "/c.txt"))
+                                  Assert.Equal({"a.txt->a.txt", "", ""}, Tabla(g))
+                                  g.Button4.PerformClick()
+                                  Assert.True(Var(Function() g.Button3.Enabled AndAlso Not g.Panel4.Visible, 5))
                               End Sub))
     End Sub
 
