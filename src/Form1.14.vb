@@ -16,11 +16,13 @@ Partial Public Class Form1
         ma2 = ma
         If ma2 >= utora + FrequentCount Or ma2 < utora Then
             utora = ma2
-            idozmasol()
+            idozmasol(hovamentgyakori)
         End If
     End Sub
     Private Sub CheckScheduledTime()
         Dim ev, hon, nap As String
+        ' A weekly schedule runs only on its own weekday (the day names ellenoriz maps).
+        If idozit <> "Naponta" And Array.IndexOf(New String() {"Vasárnaponként", "Hétfőnként", "Keddenként", "Szerdánként", "Csütörtökönként", "Péntekenként", "Szombatonként"}, idozit) <> My.Computer.Clock.LocalTime.DayOfWeek Then Exit Sub
         ev = My.Computer.Clock.LocalTime
         Do Until ev.Substring(0, 1) = "."
             ev = ev.Substring(1)
@@ -84,20 +86,26 @@ Partial Public Class Form1
         End If
 
     End Sub
+    ''' <summary>
+    ''' The daily and the missed backup copy into hovamentritka, the hourly one into hovamentgyakori.
+    ''' </summary>
     Private Sub idozmasol()
+        idozmasol(hovamentritka)
+    End Sub
+    Private Sub idozmasol(ByVal hova As String)
         mindigeeee = True
         eredmeny = 1
         Me.Icon = My.Resources.PD52
         NotifyIcon1.Icon = My.Resources.PD52
         ProgressTimer.Enabled = True
-        Worker5.RunWorkerAsync()
+        Worker5.RunWorkerAsync(hova)
     End Sub
-    Private Sub CopyTaskAndProgramFiles()
+    Private Sub CopyTaskAndProgramFiles(ByVal hovament As String)
         kiment = ""
 
-        If hovamentritka <> "" Then
-            If My.Computer.FileSystem.DirectoryExists(hovamentritka) = False Then
-                My.Computer.FileSystem.CreateDirectory(hovamentritka)
+        If hovament <> "" Then
+            If My.Computer.FileSystem.DirectoryExists(hovament) = False Then
+                My.Computer.FileSystem.CreateDirectory(hovament)
             End If
 
             mithajt(6) = "UPD"
@@ -159,9 +167,9 @@ Partial Public Class Form1
                             masol2 = masol2.Substring(1)
                         Loop
                         If talalte = True Then
-                            masolase(masol1, hovamentritka)
+                            masolase(masol1, hovament)
                         Else
-                            mappamasoluuu(masol1, hovamentritka)
+                            mappamasoluuu(masol1, hovament)
                         End If
                     Loop
                 Next
@@ -210,9 +218,9 @@ Partial Public Class Form1
                             masol2 = masol2.Substring(1)
                         Loop
                         If talalte = True Then
-                            masolase(masol1, hovamentritka)
+                            masolase(masol1, hovament)
                         Else
-                            mappamasoluuu(masol1, hovamentritka)
+                            mappamasoluuu(masol1, hovament)
                         End If
                     Loop
                 Next

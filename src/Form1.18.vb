@@ -299,7 +299,7 @@ L0:
 
     End Sub
     Private Sub BW5_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Worker5.DoWork
-        Call CopyTaskAndProgramFiles()
+        Call CopyTaskAndProgramFiles(e.Argument)
     End Sub
     Private Sub BW6_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles UpdateWorker.DoWork
         Call becsomagol()

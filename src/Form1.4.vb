@@ -104,10 +104,11 @@ Partial Public Class Form1
             Dim vmi As String
             vmi = Me.idozit
 
+            ' The last due day is today once today's Hours:perc has passed, else yesterday.
             If vmi = "Naponta" Then
-                If Hour < Hours Then ido = 1
-                If Hour = Hours Then If Pause < perc Then ido = 1 Else ido = 0
-                If Hour > Hours Then ido = 0
+                If DateTime.UtcNow.Hour < Hours Then ido = 1
+                If DateTime.UtcNow.Hour = Hours Then If DateTime.UtcNow.Minute < perc Then ido = 1 Else ido = 0
+                If DateTime.UtcNow.Hour > Hours Then ido = 0
             End If
             If vmi = "Hétfőnként" Then
                 Select Case DateTime.UtcNow.DayOfWeek
@@ -239,9 +240,9 @@ Partial Public Class Form1
         vmi = Me.idozit
 
         If vmi = "Naponta" Then
-            If Hour < Hours Then ido = 1
-            If Hour = Hours Then If Pause < perc Then ido = 1 Else ido = 0
-            If Hour > Hours Then ido = 0
+            If DateTime.UtcNow.Hour < Hours Then ido = 1
+            If DateTime.UtcNow.Hour = Hours Then If DateTime.UtcNow.Minute < perc Then ido = 1 Else ido = 0
+            If DateTime.UtcNow.Hour > Hours Then ido = 0
         End If
         If vmi = "Hétfőnként" Then
             Select Case DateTime.UtcNow.DayOfWeek

@@ -18,6 +18,7 @@ Public Class IdozitesTeszt
                    Finally
                        For Each f In Application.OpenForms.OfType(Of Szinkronizalas.Form1)()
                            f.RareSyncEnabled = False
+                           f.FrequentSyncEnabled = False
                        Next
                    End Try
                End Sub)
@@ -39,9 +40,9 @@ Public Class IdozitesTeszt
     End Sub
 
     ''' <summary>The backup has copied the folder and the window is idle again.</summary>
-    Private Function Mentve(ByVal f As Szinkronizalas.Form1) As Boolean
+    Private Function Mentve(ByVal f As Szinkronizalas.Form1, Optional ByVal mp As Double = 30) As Boolean
         Return Var(Function() File.Exists(cel & "/forras/a.txt") AndAlso File.Exists(cel & "/forras/b.doc") AndAlso
-                       Not f.Worker5.IsBusy AndAlso Not f.ProgressTimer.Enabled AndAlso f.GroupBox1.Enabled, 30)
+                       Not f.Worker5.IsBusy AndAlso Not f.ProgressTimer.Enabled AndAlso f.GroupBox1.Enabled, mp)
     End Function
 
     <Fact>
@@ -123,6 +124,58 @@ Public Class IdozitesTeszt
                       Assert.True(Kerdezi(f, esedekes.AddDays(-1).ToString("yyyy.MM.dd.") & " 0:00"), f.idozit)
                       Assert.StartsWith(esedekes.ToString("yyyy.MM.dd."), f.lastmentdate)
                   Next
+              End Sub)
+    End Sub
+
+    ''' <summary>The hourly backup, run by Timer1 once the hour has changed, copies into its own folder.</summary>
+    <Fact>
+    Public Sub AzOrankentiMentesASajatMappajabaMasol()
+        Teszt(Sub()
+                  Dim f = Ablak({}, {"Munka|True|" & forras & "¤"})
+                  f.feladat = forras & "¤;"
+                  f.hovamentritka = Mappa & "/napi"
+                  f.hovamentgyakori = cel
+                  GetType(Szinkronizalas.Form1).GetField("utora", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, -1)
+                  f.FrequentSyncEnabled = True
+                  Assert.True(Mentve(f))
+                  Assert.False(Directory.Exists(Mappa & "/napi"))
+              End Sub)
+    End Sub
+
+    ''' <summary>A weekly schedule at this minute runs on its own weekday only.</summary>
+    <Fact>
+    Public Sub AHetiMentesCsakAMegadottNaponFut()
+        Teszt(Sub()
+                  Dim f = Ablak({}, {"Munka|True|" & forras & "¤"})
+                  f.CheckBox2.Checked = False
+                  Var(Function() DateTime.Now.Second < 40, 25)
+                  Idozit(f, napok((DateTime.Now.DayOfWeek + 1) Mod 7), DateTime.Now.Hour, DateTime.Now.Minute)
+                  Assert.False(Mentve(f, 6))
+                  Idozit(f, napok(DateTime.Now.DayOfWeek), DateTime.Now.Hour, DateTime.Now.Minute)
+                  Assert.True(Mentve(f))
+              End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A daily schedule whose time today has not come yet is not missed with yesterday's backup;
+    ''' one whose time today has passed is.
+    ''' </summary>
+    <Fact>
+    Public Sub ANapiIdozitesMaiIdopontjatCsakElmulasaUtanKeri()
+        Teszt(Sub()
+                  Dim f = Ablak({}, {"Munka|True|" & forras & "¤"})
+                  Var(Function() Not f.STARTING.IsBusy)
+                  Var(Function() DateTime.UtcNow.ToString("H:mm") <> "23:59", 65)
+                  f.RareSyncEnabled = True
+                  f.utana = True
+                  f.idozit = "Naponta"
+                  Dim tegnap = DateTime.UtcNow.AddDays(-1).ToString("yyyy.MM.dd.")
+                  f.Hours = 23
+                  f.perc = 59
+                  Assert.False(Kerdezi(f, tegnap & " 23:59"))
+                  f.Hours = 0
+                  f.perc = 0
+                  Assert.True(Kerdezi(f, tegnap & " 0:00"))
               End Sub)
     End Sub
 
