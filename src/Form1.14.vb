@@ -435,7 +435,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub BeállításokToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BeállításokToolStripMenuItem1.Click
-        ToolStripMenuItem7.Checked = CheckBox1.Checked
+        ToolStripMenuItem7.Checked = AubejMenuItem.Checked
         RemoveToolStripMenuItem.Checked = DeleteToolStripMenuItem.Checked
         StartToolStripMenuItem.Checked = CheckBox1.Checked
         HcuMenuItem.Checked = ForwardModeItem.Checked

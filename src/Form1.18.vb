@@ -154,28 +154,7 @@ Partial Public Class Form1
             KeepFolder = KeepFolder.Substring(0, Len(KeepFolder) - 2)
         End If
         If KeepFolder <> "" And jelez < 3 Then
-            If ablakmeretx = 0 Then
-                bejelentkez.Visible = True
-                bejelentkez.MaximizeBox = True
-                bejelentkez.WindowState = FormWindowState.Maximized
-                ablakmeretx = bejelentkez.Size.Width
-                ablakmerety = bejelentkez.Size.Height
-                bejelentkez.Visible = False
-                bejelentkez.WindowState = FormWindowState.Normal
-                bejelentkez.MaximizeBox = False
-            End If
-            merre = 1
-            HeightValue = 0
-            lf.Height = 0
-            lf.Width = 0
-            FadeOpacity = 0
-            WidthValue = 0
-            lf.Top = 10000
-            lf.Left = 10000
-            lf.Label1.Text = "A szinkronizálás a következő fájlokat töltötte le: " & KeepFolder
-            lf.Show()
-            lf.Focus()
-            LFEL.Enabled = True
+            lfmutat("A szinkronizálás a következő fájlokat töltötte le: " & KeepFolder)
         End If
         For kf22 = 1 To JiiValue
             If KeepFlags(kf22) = True Then

@@ -276,7 +276,7 @@ Partial Public Class Form1
     ''' A new password for the logged-in user, written into the account's file on its server
     ''' (and into sajatfelhasznalo.skr when it logs in automatically).
     ''' </summary>
-    Private Sub Jelmod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Jelmod.Click
+    Private Sub Jelmod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Jelmod.Click, JelszóMódosításaToolStripMenuItem1.Click
         Dim uj, m As String
         Dim c As Double
         uj = InputBox("Az új jelszó:", "Jelszó módosítása")

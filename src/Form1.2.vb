@@ -22,7 +22,7 @@ Partial Public Class Form1
     Public feladatok(1000) As String
     Public feladatoknev(1000) As String
     Dim mithajt(100) As String
-    Dim PendingItems As New System.Collections.ObjectModel.Collection(Of String)
+    Friend PendingItems As New System.Collections.ObjectModel.Collection(Of String)
 
     Public autle(1000) As String
     Public autlehely(1000) As String

@@ -1,7 +1,8 @@
 ''' <summary>
-''' Sends the ticked tasks and programs to the users selected in ListBox1. The main window packs
-''' and uploads them (Worker7, becsomagol1); its ProgressTimer moves P and, at the end, writes the
-''' records for the recipients (TransferFiles) and enables the controls again.
+''' Sends the ticked tasks and programs, and with "Egyéb fájlok" the files listed in ListBox2, to
+''' the users selected in ListBox1. The main window packs and uploads them (Worker7,
+''' becsomagol1); its ProgressTimer moves P and, at the end, writes the records for the
+''' recipients (TransferFiles) and enables the controls again.
 ''' </summary>
 Public Class fajlkuld
 
@@ -21,6 +22,15 @@ Public Class fajlkuld
                 If f.pich(l) = True Then db = db + Len(f.szinkprogram(l)) - Len(Replace(f.szinkprogram(l), "¤", ""))
                 l = l + 1
             Loop
+        End If
+        ' The other files reach the main window's PendingItems, which becsomagol1 sends in its
+        ' second pass, one step each.
+        f.PendingItems.Clear()
+        If CheckBox2.Checked = True Then
+            For Each fajl As String In ListBox2.Items
+                f.PendingItems.Add(fajl)
+                db = db + 1
+            Next
         End If
         f.mittoltfel = ""
         P.Value = 0
@@ -47,6 +57,16 @@ Public Class fajlkuld
             TextBox1.Text = ""
             foablak().fajlkuldmentesit()
         End If
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        OpenFileDialog1.FileName = ""
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        ListBox2.Items.AddRange(OpenFileDialog1.FileNames)
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        If ListBox2.SelectedIndex >= 0 Then ListBox2.Items.RemoveAt(ListBox2.SelectedIndex)
     End Sub
 
     Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
