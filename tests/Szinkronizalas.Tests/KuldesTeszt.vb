@@ -87,40 +87,24 @@ Public Class KuldesTeszt
                   Dim k = Szinkronizalas.My.MyProject.Forms.fajlkuld
                   Assert.True(k.Visible And k.CheckBox1.Checked And k.Button1.Enabled)
                   Assert.Equal(id & "b", k.ListBox1.SelectedItem)
+                  ' "Egyéb fájlok": a file added with the file dialog, answered as a user does (the
+                  ' name typed, then "Open"), goes with the task.
+                  Dim egyeb = Mappa & "/kuld/" & id & "egyeb.txt"
+                  File.WriteAllText(egyeb, "más")
+                  k.CheckBox2.Checked = True
+                  Ablakra(Tipusu("CommonDialog"), Sub(ablak)
+                                                      ablak.Controls.OfType(Of ComboBox).OrderBy(Function(c) c.TabIndex).First().Text = egyeb
+                                                      ablak.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                                                  End Sub)
+                  k.Button2.PerformClick()
                   k.Button1.PerformClick()
                   Assert.True(Var(Function() k.alulir.Text = "Készen van!", 30))
                   Assert.True(k.Button1.Enabled)
                   Assert.True(File.Exists(Szerver & id & "level.zip"))
                   Assert.True(File.Exists(Szerver & id & "mappa.zip"))
+                  Assert.True(File.Exists(Szerver & id & "egyeb.zip"))
                   Dim rekord = File.ReadAllText(Szerver & "kuldve" & id & "b.skr")
-                  Assert.Matches("^\d{4}\.\d\d\.\d\d\. \d+:\d\d:\d\d\|" & Regex.Escape(forras(0) & "|" & forras(1) & "|") & "<>\s*$", rekord)
-              End Sub)
-    End Sub
-
-    ''' <summary>"Egyéb fájlok": a file added with the file dialog is sent and recorded like a task's.</summary>
-    <Fact>
-    Public Sub AzEgyebFajlIsMegerkezik()
-        Teszt(Sub()
-                  Dim forras = Kuldendo(id)
-                  File.WriteAllText(Szerver & "kuldve" & id & "b.skr", vbCrLf)
-                  Dim f = Ablak({}, {})
-                  f.CheckBox2.Checked = False
-                  Belep(f, id & "a")
-                  f.fajlkuldment = "1<>" & id & "b<>"
-                  f.Button6.PerformClick()
-                  Dim k = Szinkronizalas.My.MyProject.Forms.fajlkuld
-                  k.CheckBox2.Checked = True
-                  ' The file dialog is answered as a user does: the name typed, then "Open".
-                  Ablakra(Tipusu("CommonDialog"), Sub(ablak)
-                                                      ablak.Controls.OfType(Of ComboBox).OrderBy(Function(c) c.TabIndex).First().Text = forras(0)
-                                                      ablak.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
-                                                  End Sub)
-                  k.Button2.PerformClick()
-                  Assert.Equal({forras(0)}, k.ListBox2.Items.Cast(Of String))
-                  k.Button1.PerformClick()
-                  Assert.True(Var(Function() k.alulir.Text = "Készen van!", 30))
-                  Assert.True(File.Exists(Szerver & id & "level.zip"))
-                  Assert.Contains("|" & forras(0) & "|<>", File.ReadAllText(Szerver & "kuldve" & id & "b.skr"))
+                  Assert.Matches("^\d{4}\.\d\d\.\d\d\. \d+:\d\d:\d\d\|" & Regex.Escape(forras(0) & "|" & forras(1) & "|" & egyeb & "|") & "<>\s*$", rekord)
               End Sub)
     End Sub
 
