@@ -135,10 +135,10 @@ Partial Public Class Form1
                             Loop
                             masol = masol.Substring(1)
 
-                            masol2 = masol1
+                            masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                             talalte = False
-                            ' Any dot anywhere in the path sets talalte, also a dot in a parent
-                            ' folder name, and such a path then takes the file branch.
+                            ' A dot in the last part of the path sets talalte, and such a path
+                            ' takes the file branch; a dot in a parent folder name does not.
                             Do While Len(masol2) <> 0
                                 If masol2.Substring(0, 1) = "." Then
                                     talalte = True
@@ -257,7 +257,7 @@ Partial Public Class Form1
                             Loop
                             masol = masol.Substring(1)
 
-                            masol2 = masol1
+                            masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                             talalte = False
                             Do While Len(masol2) <> 0
                                 If masol2.Substring(0, 1) = "." Then
@@ -358,7 +358,7 @@ Partial Public Class Form1
                             Loop
                             masol = masol.Substring(1)
 
-                            masol2 = masol1
+                            masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                             talalte = False
                             Do While Len(masol2) <> 0
                                 If masol2.Substring(0, 1) = "." Then
@@ -476,7 +476,7 @@ Partial Public Class Form1
                             Loop
                             masol = masol.Substring(1)
 
-                            masol2 = masol1
+                            masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                             talalte = False
                             Do While Len(masol2) <> 0
                                 If masol2.Substring(0, 1) = "." Then

@@ -138,10 +138,10 @@ Partial Public Class Form1
                                     masol = masol.Substring(1)
                                 Loop
                                 masol = masol.Substring(1)
-                                masol2 = masol1
+                                masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                                 talalte = False
-                                ' A dot anywhere in the path, even in a folder name, sends it down
-                                ' the single-file branch.
+                                ' A dot in the last part of the path sends it down the single-file
+                                ' branch; a dot in a parent folder name does not.
                                 Do Until Len(masol2) = 0
                                     If masol2.Substring(0, 1) = "." Then
                                         talalte = True
@@ -188,9 +188,9 @@ Partial Public Class Form1
                                     ' connection per archive.
                                     feltoltfiles(filename2, sftp)
                                 Else
-                                    ' A path without a dot is packed as a folder, and the archive
-                                    ' takes the folder name plus ".zip". Example: "D:\Docs" gives
-                                    ' filename & "\Docs.zip".
+                                    ' A path whose last part has no dot is packed as a folder, and
+                                    ' the archive takes the folder name plus ".zip". Example:
+                                    ' "D:\Docs" gives filename & "\Docs.zip".
                                     filen = masol1
                                     Do Until InStr(filen, Elvalaszto) = 0
                                         filen = filen.Substring(InStr(filen, Elvalaszto))
@@ -230,7 +230,7 @@ Partial Public Class Form1
                                     masol = masol.Substring(1)
                                 Loop
                                 masol = masol.Substring(1)
-                                masol2 = masol1
+                                masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                                 talalte = False
                                 Do Until Len(masol2) = 0
                                     If masol2.Substring(0, 1) = "." Then
@@ -296,7 +296,7 @@ Partial Public Class Form1
                                     masol = masol.Substring(1)
                                 Loop
                                 masol = masol.Substring(1)
-                                masol2 = masol1
+                                masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                                 talalte = False
                                 Do Until Len(masol2) = 0
                                     If masol2.Substring(0, 1) = "." Then
@@ -379,7 +379,7 @@ Partial Public Class Form1
                                     masol = masol.Substring(1)
                                 Loop
                                 masol = masol.Substring(1)
-                                masol2 = masol1
+                                masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                                 talalte = False
                                 Do Until Len(masol2) = 0
                                     If masol2.Substring(0, 1) = "." Then
@@ -518,7 +518,7 @@ Partial Public Class Form1
                                 masol = masol.Substring(1)
                             Loop
                             masol = masol.Substring(1)
-                            masol2 = masol1
+                            masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                             talalte = False
                             Do Until Len(masol2) = 0
                                 If masol2.Substring(0, 1) = "." Then
@@ -578,7 +578,7 @@ Partial Public Class Form1
                                 masol = masol.Substring(1)
                             Loop
                             masol = masol.Substring(1)
-                            masol2 = masol1
+                            masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                             talalte = False
                             Do Until Len(masol2) = 0
                                 If masol2.Substring(0, 1) = "." Then
@@ -739,7 +739,7 @@ vege:       MsgBox(Err.Description)
                                     masol = masol.Substring(1)
                                 Loop
                                 masol = masol.Substring(1)
-                                masol2 = masol1
+                                masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                                 talalte = False
                                 Do Until Len(masol2) = 0
                                     If masol2.Substring(0, 1) = "." Then
@@ -806,7 +806,7 @@ vege:       MsgBox(Err.Description)
                                     masol = masol.Substring(1)
                                 Loop
                                 masol = masol.Substring(1)
-                                masol2 = masol1
+                                masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                                 talalte = False
                                 Do Until Len(masol2) = 0
                                     If masol2.Substring(0, 1) = "." Then
@@ -872,7 +872,7 @@ vege:       MsgBox(Err.Description)
                                     masol = masol.Substring(1)
                                 Loop
                                 masol = masol.Substring(1)
-                                masol2 = masol1
+                                masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                                 talalte = False
                                 Do Until Len(masol2) = 0
                                     If masol2.Substring(0, 1) = "." Then
@@ -949,7 +949,7 @@ vege:       MsgBox(Err.Description)
                                     masol = masol.Substring(1)
                                 Loop
                                 masol = masol.Substring(1)
-                                masol2 = masol1
+                                masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                                 talalte = False
                                 Do Until Len(masol2) = 0
                                     If masol2.Substring(0, 1) = "." Then
@@ -1083,7 +1083,7 @@ vege:       MsgBox(Err.Description)
                                 masol = masol.Substring(1)
                             Loop
                             masol = masol.Substring(1)
-                            masol2 = masol1
+                            masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                             talalte = False
                             Do Until Len(masol2) = 0
                                 If masol2.Substring(0, 1) = "." Then
@@ -1143,7 +1143,7 @@ vege:       MsgBox(Err.Description)
                                 masol = masol.Substring(1)
                             Loop
                             masol = masol.Substring(1)
-                            masol2 = masol1
+                            masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                             talalte = False
                             Do Until Len(masol2) = 0
                                 If masol2.Substring(0, 1) = "." Then

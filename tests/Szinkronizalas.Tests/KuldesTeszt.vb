@@ -77,8 +77,12 @@ Public Class KuldesTeszt
     Public Sub AKuldesFeltoltiAFeladatotEsFeljegyziACimzettnek()
         Teszt(Sub()
                   Dim forras = Kuldendo(id)
+                  ' A folder below a folder with a dot in its name is sent as a folder too.
+                  Dim pontos = Mappa & "/kuld/v1.0/" & id & "doboz"
+                  Directory.CreateDirectory(pontos)
+                  File.WriteAllText(pontos & "/c.txt", "cé")
                   File.WriteAllText(Szerver & "kuldve" & id & "b.skr", vbCrLf)
-                  Dim f = Ablak({}, {"Munka|True|" & forras(0) & "¤" & forras(1) & "¤"})
+                  Dim f = Ablak({}, {"Munka|True|" & forras(0) & "¤" & forras(1) & "¤" & pontos & "¤"})
                   f.CheckBox2.Checked = False
                   Belep(f, id & "a")
                   f.fajlkuldment = "1<>" & id & "b<>"
@@ -103,8 +107,9 @@ Public Class KuldesTeszt
                   Assert.True(File.Exists(Szerver & id & "level.zip"))
                   Assert.True(File.Exists(Szerver & id & "mappa.zip"))
                   Assert.True(File.Exists(Szerver & id & "egyeb.zip"))
+                  Assert.True(File.Exists(Szerver & id & "doboz.zip"))
                   Dim rekord = File.ReadAllText(Szerver & "kuldve" & id & "b.skr")
-                  Assert.Matches("^\d{4}\.\d\d\.\d\d\. \d+:\d\d:\d\d\|" & Regex.Escape(forras(0) & "|" & forras(1) & "|" & egyeb & "|") & "<>\s*$", rekord)
+                  Assert.Matches("^\d{4}\.\d\d\.\d\d\. \d+:\d\d:\d\d\|" & Regex.Escape(forras(0) & "|" & forras(1) & "|" & pontos & "|" & egyeb & "|") & "<>\s*$", rekord)
               End Sub)
     End Sub
 
