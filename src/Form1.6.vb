@@ -204,6 +204,8 @@ Partial Public Class Form1
                                 Loop
                                 tomamasol = filename & Elvalaszto & masolnev
 
+                                ' Gzip and bzip2 hold a single file only, so with them a folder
+                                ' is packed into a tar.
                                 If ZipMenuItem.Checked = True Then
                                     FinishText = "zip"
                                 End If
@@ -211,10 +213,10 @@ Partial Public Class Form1
                                     FinishText = "7z"
                                 End If
                                 If GzipMenuItem.Checked = True Then
-                                    FinishText = "gzip"
+                                    FinishText = "tar"
                                 End If
                                 If Bzip2MenuItem.Checked = True Then
-                                    FinishText = "bzip2"
+                                    FinishText = "tar"
                                 End If
                                 If TarMenuItem.Checked = True Then
                                     FinishText = "tar"
@@ -312,10 +314,10 @@ Partial Public Class Form1
                                     FinishText = "7z"
                                 End If
                                 If GzipMenuItem.Checked = True Then
-                                    FinishText = "gzip"
+                                    FinishText = "tar"
                                 End If
                                 If Bzip2MenuItem.Checked = True Then
-                                    FinishText = "bzip2"
+                                    FinishText = "tar"
                                 End If
                                 If TarMenuItem.Checked = True Then
                                     FinishText = "tar"
@@ -419,10 +421,10 @@ Partial Public Class Form1
                                     FinishText = "7z"
                                 End If
                                 If GzipMenuItem.Checked = True Then
-                                    FinishText = "gzip"
+                                    FinishText = "tar"
                                 End If
                                 If Bzip2MenuItem.Checked = True Then
-                                    FinishText = "bzip2"
+                                    FinishText = "tar"
                                 End If
                                 If TarMenuItem.Checked = True Then
                                     FinishText = "tar"
@@ -535,10 +537,10 @@ Partial Public Class Form1
                                     FinishText = "7z"
                                 End If
                                 If GzipMenuItem.Checked = True Then
-                                    FinishText = "gzip"
+                                    FinishText = "tar"
                                 End If
                                 If Bzip2MenuItem.Checked = True Then
-                                    FinishText = "bzip2"
+                                    FinishText = "tar"
                                 End If
                                 If TarMenuItem.Checked = True Then
                                     FinishText = "tar"

@@ -90,6 +90,23 @@ Public Class CsomagolasTeszt
     End Sub
 
     <Fact>
+    Public Sub GzipnelAMappaTarbaKerulPontosNevuSzuloMappaAlattIs()
+        Futtat(Sub()
+                   Forrasfa()
+                   Directory.CreateDirectory(forras & "/v1.0/doboz")
+                   File.WriteAllText(forras & "/v1.0/doboz/negy.txt", "negy")
+                   Dim f = Ablak({}, {"Munka|True|" & forras & "/mappa¤" & forras & "/v1.0/doboz¤"})
+                   f.CheckBox2.Checked = False
+                   f.GzipMenuItem.PerformClick()
+                   MappaValasz(f.FolderBrowserDialog1, cel)
+                   f.Button3.PerformClick()
+                   Assert.True(Var(Function() f.MenuStrip1.Enabled AndAlso Not f.Panel4.Visible))
+                   Assert.Equal({"mappa", "mappa/al", "mappa/al/harom.doc", "mappa/ketto.txt"}, Tartalom(cel & "/mappa.tar"))
+                   Assert.Equal({"doboz", "doboz/negy.txt"}, Tartalom(cel & "/doboz.tar"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SzurokkelAMappabolCsakAJeloltVegzodesekKerulnekAzArchivumba()
         Futtat(Sub()
                    Forrasfa()
