@@ -94,6 +94,8 @@ Partial Public Class Form1
                         i1 = i1 + 1
                     Loop
                     vege(i1) = ""
+                    ' The entry shifted into slot i is checked next.
+                    i = i - 1
                 End If
                 i = i + 1
             Loop

@@ -104,6 +104,8 @@ Partial Public Class Form1
                             x = x + 1
                         Loop
                         vege(x) = ""
+                        ' The entry shifted into slot l is checked next.
+                        l = l - 1
                     End If
                     l = l + 1
                 Loop
@@ -499,6 +501,8 @@ Partial Public Class Form1
                             x = x + 1
                         Loop
                         vege(x) = ""
+                        ' The entry shifted into slot l is checked next.
+                        l = l - 1
                     End If
                     l = l + 1
                 Loop
@@ -716,6 +720,8 @@ vege:       MsgBox(Err.Description)
                             x = x + 1
                         Loop
                         vege(x) = ""
+                        ' The entry shifted into slot l is checked next.
+                        l = l - 1
                     End If
                     l = l + 1
                 Loop
@@ -1064,6 +1070,8 @@ vege:       MsgBox(Err.Description)
                             x = x + 1
                         Loop
                         vege(x) = ""
+                        ' The entry shifted into slot l is checked next.
+                        l = l - 1
                     End If
                     l = l + 1
                 Loop
