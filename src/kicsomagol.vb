@@ -295,9 +295,10 @@ uzenet:
     Private Sub outbet()
         filen = ""
         On Error GoTo uzenet
-        FolderBrowserDialog1.ShowDialog()
-        filen = FolderBrowserDialog1.SelectedPath
-        ' D:\ is the preset path, so it counts as no choice. A cancel keeps the last path chosen.
+        If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
+            filen = FolderBrowserDialog1.SelectedPath
+        End If
+        ' D:\ is the preset path, so it counts as no choice, and so does a cancel.
         If FolderBrowserDialog1.SelectedPath = "D:\" Then filen = ""
         hova = filen
         Exit Sub
@@ -324,7 +325,6 @@ uzenet:
 
         ' The 7-Zip -o switch takes the folder with no space after it. -y answers every prompt
         ' with yes.
-        hova = hova + Elvalaszto
         If Not My.Computer.FileSystem.DirectoryExists(hova) Then MkDir(hova)
 
         PROCARR(0) = Convert.ToChar(34)

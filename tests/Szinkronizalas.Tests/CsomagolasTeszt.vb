@@ -204,6 +204,12 @@ Public Class CsomagolasTeszt
                    Assert.Equal("egy", File.ReadAllText(ki & "/egy.txt"))
                    Assert.Equal("ketto", File.ReadAllText(ki & "/mappa/ketto.txt"))
                    Assert.Equal("harom", File.ReadAllText(ki & "/mappa/al/harom.doc"))
+                   ' A cancelled folder choice unpacks nothing, not even into the folder chosen before.
+                   Directory.Delete(ki, True)
+                   Ablakra(Tipusu("CommonDialog"), Sub(ablak) ablak.DialogResult = DialogResult.Cancel)
+                   k.Button6.PerformClick()
+                   Assert.False(Var(Function() Directory.Exists(ki), 3))
+                   Assert.True(k.GroupBox1.Enabled)
                    k.Close()
                End Sub)
     End Sub
