@@ -3,12 +3,12 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Settings are saved on every close attempt, including one that is cancelled to fade the
-    ''' window out.
+    ''' window out. A logoff or shutdown is never cancelled.
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         SaveState("C:/Program Files/zenmevex/Szinkronizalas/szinkronizal.skr")
         If DeleteToolStripMenuItem.Checked = True Then
-            If Me.Visible = True Then
+            If Me.Visible = True And e.CloseReason <> CloseReason.WindowsShutDown Then
                 ' Cancelling keeps the process alive; the eltuntet timer fades the window from
                 ' full opacity.
                 e.Cancel = True

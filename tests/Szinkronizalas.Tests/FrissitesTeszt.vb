@@ -84,6 +84,10 @@ Public Class FrissitesTeszt
                    Assert.True(Var(Function() Not f.Visible, 10))
                    f.FűToolStripMenuItem.PerformClick()
                    Assert.True(Var(Function() f.Visible And f.Opacity = 1, 10))
+                   ' A logoff or shutdown is not held up.
+                   Dim leall As New FormClosingEventArgs(CloseReason.WindowsShutDown, False)
+                   GetType(Form).GetMethod("OnFormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {leall})
+                   Assert.False(leall.Cancel)
                End Sub)
     End Sub
 
