@@ -106,12 +106,12 @@ Partial Public Class Form1
 
             ' The last due day is today once today's Hours:perc has passed, else yesterday.
             If vmi = "Naponta" Then
-                If DateTime.UtcNow.Hour < Hours Then ido = 1
-                If DateTime.UtcNow.Hour = Hours Then If DateTime.UtcNow.Minute < perc Then ido = 1 Else ido = 0
-                If DateTime.UtcNow.Hour > Hours Then ido = 0
+                If DateTime.Now.Hour < Hours Then ido = 1
+                If DateTime.Now.Hour = Hours Then If DateTime.Now.Minute < perc Then ido = 1 Else ido = 0
+                If DateTime.Now.Hour > Hours Then ido = 0
             End If
             If vmi = "Hétfőnként" Then
-                Select Case DateTime.UtcNow.DayOfWeek
+                Select Case DateTime.Now.DayOfWeek
                     Case 1 : ido = 7
                     Case 2 : ido = 1
                     Case 3 : ido = 2
@@ -122,7 +122,7 @@ Partial Public Class Form1
                 End Select
             End If
             If vmi = "Keddenként" Then
-                Select Case DateTime.UtcNow.DayOfWeek
+                Select Case DateTime.Now.DayOfWeek
                     Case 1 : ido = 6
                     Case 2 : ido = 7
                     Case 3 : ido = 1
@@ -133,7 +133,7 @@ Partial Public Class Form1
                 End Select
             End If
             If vmi = "Szerdánként" Then
-                Select Case DateTime.UtcNow.DayOfWeek
+                Select Case DateTime.Now.DayOfWeek
                     Case 1 : ido = 5
                     Case 2 : ido = 6
                     Case 3 : ido = 7
@@ -144,7 +144,7 @@ Partial Public Class Form1
                 End Select
             End If
             If vmi = "Csütörtökönként" Then
-                Select Case DateTime.UtcNow.DayOfWeek
+                Select Case DateTime.Now.DayOfWeek
                     Case 1 : ido = 4
                     Case 2 : ido = 5
                     Case 3 : ido = 6
@@ -155,7 +155,7 @@ Partial Public Class Form1
                 End Select
             End If
             If vmi = "Péntekenként" Then
-                Select Case DateTime.UtcNow.DayOfWeek
+                Select Case DateTime.Now.DayOfWeek
                     Case 1 : ido = 3
                     Case 2 : ido = 4
                     Case 3 : ido = 5
@@ -166,7 +166,7 @@ Partial Public Class Form1
                 End Select
             End If
             If vmi = "Szombatonként" Then
-                Select Case DateTime.UtcNow.DayOfWeek
+                Select Case DateTime.Now.DayOfWeek
                     Case 1 : ido = 2
                     Case 2 : ido = 3
                     Case 3 : ido = 4
@@ -177,7 +177,7 @@ Partial Public Class Form1
                 End Select
             End If
             If vmi = "Vasárnaponként" Then
-                Select Case DateTime.UtcNow.DayOfWeek
+                Select Case DateTime.Now.DayOfWeek
                     Case 1 : ido = 1
                     Case 2 : ido = 2
                     Case 3 : ido = 3
@@ -188,7 +188,7 @@ Partial Public Class Form1
                 End Select
             End If
 
-            valami = DateTime.UtcNow.AddDays(-ido)
+            valami = DateTime.Now.AddDays(-ido)
             metric = ""
             While valami.Substring(0, 1) <> "."
                 metric = metric + valami.Substring(0, 1)
@@ -240,12 +240,12 @@ Partial Public Class Form1
         vmi = Me.idozit
 
         If vmi = "Naponta" Then
-            If DateTime.UtcNow.Hour < Hours Then ido = 1
-            If DateTime.UtcNow.Hour = Hours Then If DateTime.UtcNow.Minute < perc Then ido = 1 Else ido = 0
-            If DateTime.UtcNow.Hour > Hours Then ido = 0
+            If DateTime.Now.Hour < Hours Then ido = 1
+            If DateTime.Now.Hour = Hours Then If DateTime.Now.Minute < perc Then ido = 1 Else ido = 0
+            If DateTime.Now.Hour > Hours Then ido = 0
         End If
         If vmi = "Hétfőnként" Then
-            Select Case DateTime.UtcNow.DayOfWeek
+            Select Case DateTime.Now.DayOfWeek
                 Case 1 : ido = 7
                 Case 2 : ido = 1
                 Case 3 : ido = 2
@@ -256,7 +256,7 @@ Partial Public Class Form1
             End Select
         End If
         If vmi = "Keddenként" Then
-            Select Case DateTime.UtcNow.DayOfWeek
+            Select Case DateTime.Now.DayOfWeek
                 Case 1 : ido = 6
                 Case 2 : ido = 7
 
@@ -268,7 +268,7 @@ Partial Public Class Form1
             End Select
         End If
         If vmi = "Szerdánként" Then
-            Select Case DateTime.UtcNow.DayOfWeek
+            Select Case DateTime.Now.DayOfWeek
                 Case 1 : ido = 5
                 Case 2 : ido = 6
                 Case 3 : ido = 7
@@ -279,7 +279,7 @@ Partial Public Class Form1
             End Select
         End If
         If vmi = "Csütörtökönként" Then
-            Select Case DateTime.UtcNow.DayOfWeek
+            Select Case DateTime.Now.DayOfWeek
                 Case 1 : ido = 4
                 Case 2 : ido = 5
                 Case 3 : ido = 6
@@ -290,7 +290,7 @@ Partial Public Class Form1
             End Select
         End If
         If vmi = "Péntekenként" Then
-            Select Case DateTime.UtcNow.DayOfWeek
+            Select Case DateTime.Now.DayOfWeek
                 Case 1 : ido = 3
                 Case 2 : ido = 4
                 Case 3 : ido = 5
@@ -301,7 +301,7 @@ Partial Public Class Form1
             End Select
         End If
         If vmi = "Szombatonként" Then
-            Select Case DateTime.UtcNow.DayOfWeek
+            Select Case DateTime.Now.DayOfWeek
                 Case 1 : ido = 2
                 Case 2 : ido = 3
                 Case 3 : ido = 4
@@ -312,7 +312,7 @@ Partial Public Class Form1
             End Select
         End If
         If vmi = "Vasárnaponként" Then
-            Select Case DateTime.UtcNow.DayOfWeek
+            Select Case DateTime.Now.DayOfWeek
                 Case 1 : ido = 1
                 Case 2 : ido = 2
                 Case 3 : ido = 3
@@ -324,7 +324,7 @@ Partial Public Class Form1
         End If
 
 
-        lastmentdate = DateTime.UtcNow.AddDays(-ido)
+        lastmentdate = DateTime.Now.AddDays(-ido)
         lastmentdate = lastmentdate.Substring(0, Len(lastmentdate) - 3)
     End Sub
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -93,7 +93,7 @@ Public Class IdozitesTeszt
     Public Sub AzElmaradtMentestIndulaskorFelajanljaEsIgenreElvegzi()
         Teszt(Sub()
                   ' A day old backup an hour earlier in the day, so Timer1 does not run it now.
-                  Dim regi = DateTime.UtcNow.AddDays(-1).AddHours(-1)
+                  Dim regi = DateTime.Now.AddDays(-1).AddHours(-1)
                   Dim beallitas = Beallitasok({}, {"Munka|True|" & forras & "¤"}, {}).Replace("Naponta<>False<>12<>0<><><>*.*;<>False<><>;<>",
                       "Naponta<>True<>" & regi.Hour & "<>" & regi.Minute & "<><>" & cel & "<>*.*;<>False<>" & regi.ToString("yyyy.MM.dd. H:mm") & "<>" & forras & "¤;<>").Replace("Óránként<>False<>", "Óránként<>True<>")
                   File.WriteAllText(Sajat & "szinkronizal.skr", beallitas & vbCrLf)
@@ -101,7 +101,7 @@ Public Class IdozitesTeszt
                   Dim f = Szinkronizalas.My.MyProject.Forms.Form1
                   f.Show()
                   Assert.True(Mentve(f))
-                  Assert.StartsWith(DateTime.UtcNow.ToString("yyyy.MM.dd."), f.lastmentdate)
+                  Assert.StartsWith(DateTime.Now.ToString("yyyy.MM.dd."), f.lastmentdate)
               End Sub)
     End Sub
 
@@ -118,7 +118,7 @@ Public Class IdozitesTeszt
                   f.utana = True
                   Dim k As Integer
                   For k = 1 To 7
-                      Dim esedekes = DateTime.UtcNow.AddDays(-k)
+                      Dim esedekes = DateTime.Now.AddDays(-k)
                       f.idozit = napok(esedekes.DayOfWeek)
                       Assert.False(Kerdezi(f, esedekes.ToString("yyyy.MM.dd.") & " 0:00"), f.idozit)
                       Assert.True(Kerdezi(f, esedekes.AddDays(-1).ToString("yyyy.MM.dd.") & " 0:00"), f.idozit)
@@ -165,11 +165,11 @@ Public Class IdozitesTeszt
         Teszt(Sub()
                   Dim f = Ablak({}, {"Munka|True|" & forras & "¤"})
                   Var(Function() Not f.STARTING.IsBusy)
-                  Var(Function() DateTime.UtcNow.ToString("H:mm") <> "23:59", 65)
+                  Var(Function() DateTime.Now.ToString("H:mm") <> "23:59", 65)
                   f.RareSyncEnabled = True
                   f.utana = True
                   f.idozit = "Naponta"
-                  Dim tegnap = DateTime.UtcNow.AddDays(-1).ToString("yyyy.MM.dd.")
+                  Dim tegnap = DateTime.Now.AddDays(-1).ToString("yyyy.MM.dd.")
                   f.Hours = 23
                   f.perc = 59
                   Assert.False(Kerdezi(f, tegnap & " 23:59"))
@@ -177,6 +177,34 @@ Public Class IdozitesTeszt
                   f.perc = 0
                   Assert.True(Kerdezi(f, tegnap & " 0:00"))
               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The start's check counts in local time: with the clock's date a day off UTC's, a backup at
+    ''' today's 0:00 is not missed, one at yesterday's is, and it is noted with today's date.
+    ''' </summary>
+    <Fact>
+    Public Sub AzIndulasiEllenorzesHelyiIdobenSzamol()
+        Dim tz = Environment.GetEnvironmentVariable("TZ")
+        Environment.SetEnvironmentVariable("TZ", If(DateTime.UtcNow.Hour < 12, "Etc/GMT+12", "Etc/GMT-12"))
+        TimeZoneInfo.ClearCachedData()
+        Try
+            Teszt(Sub()
+                      Dim f = Ablak({}, {"Munka|True|" & forras & "¤"})
+                      Var(Function() Not f.STARTING.IsBusy)
+                      f.RareSyncEnabled = True
+                      f.utana = True
+                      f.idozit = "Naponta"
+                      f.Hours = 0
+                      f.perc = 0
+                      Assert.False(Kerdezi(f, DateTime.Now.ToString("yyyy.MM.dd.") & " 0:00"))
+                      Assert.True(Kerdezi(f, DateTime.Now.AddDays(-1).ToString("yyyy.MM.dd.") & " 0:00"))
+                      Assert.StartsWith(DateTime.Now.ToString("yyyy.MM.dd."), f.lastmentdate)
+                  End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("TZ", tz)
+            TimeZoneInfo.ClearCachedData()
+        End Try
     End Sub
 
     ''' <summary>The start's check (STARTING) with the last backup at utolso; true if Form8 asked ("Nem").</summary>
