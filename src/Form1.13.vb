@@ -134,8 +134,8 @@ hibs:
 
     End Sub
     ''' <summary>
-    ''' Each SFTP helper opens and closes its own connection per call. Errors from Connect or the
-    ''' operation reach the caller.
+    ''' Each SFTP helper opens and closes its own connection per call, also when the operation
+    ''' fails. Errors from Connect or the operation reach the caller.
     ''' </summary>
     Sub sfeltolt(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal honnan As String, ByVal hova As String)
         Dim params As New SshParameters(kisz, fn, jelsz)
@@ -143,8 +143,11 @@ hibs:
         sftpClient.LicenseKey = "YOUR_SSH_FACTORY_LICENSE_KEY"
 
         sftpClient.Connect()
-        sftpClient.Upload(honnan, hova)
-        sftpClient.Disconnect()
+        Try
+            sftpClient.Upload(honnan, hova)
+        Finally
+            sftpClient.Disconnect()
+        End Try
     End Sub
     Sub storol(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal mit As String)
         Dim params As New SshParameters(kisz, fn, jelsz)
@@ -152,8 +155,11 @@ hibs:
         sftpClient.LicenseKey = "YOUR_SSH_FACTORY_LICENSE_KEY"
 
         sftpClient.Connect()
-        sftpClient.DeleteFile(mit)
-        sftpClient.Disconnect()
+        Try
+            sftpClient.DeleteFile(mit)
+        Finally
+            sftpClient.Disconnect()
+        End Try
 
     End Sub
     Sub mappanyit(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal mit As String)
@@ -162,8 +168,11 @@ hibs:
         sftpClient.LicenseKey = "YOUR_SSH_FACTORY_LICENSE_KEY"
 
         sftpClient.Connect()
-        sftpClient.MakeDir(mit)
-        sftpClient.Disconnect()
+        Try
+            sftpClient.MakeDir(mit)
+        Finally
+            sftpClient.Disconnect()
+        End Try
 
     End Sub
     Sub sleltolt(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal honnan As String, ByVal hova As String)
@@ -172,8 +181,11 @@ hibs:
         sftpClient.LicenseKey = "YOUR_SSH_FACTORY_LICENSE_KEY"
 
         sftpClient.Connect()
-        sftpClient.Download(hova, honnan)
-        sftpClient.Disconnect()
+        Try
+            sftpClient.Download(hova, honnan)
+        Finally
+            sftpClient.Disconnect()
+        End Try
     End Sub
     ''' <summary>
     ''' The three TextChanged handlers recheck only the server fields, the network and the element
