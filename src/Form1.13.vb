@@ -188,12 +188,12 @@ hibs:
         End Try
     End Sub
     ''' <summary>
-    ''' The three TextChanged handlers recheck only the server fields, the network and the element
-    ''' condition, not the file and path items.
+    ''' The three TextChanged handlers recheck Button7 by UpdateButtonStates' rules: the server
+    ''' fields, the network, a checked file or path item and the element condition.
     ''' </summary>
     Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
         If TextBox2.Text <> "" And TextBox3.Text <> "" And TextBox4.Text <> "" And My.Computer.Network.IsAvailable Then
-            If AnyElementChecked() = True Or Not CheckBox2.Checked Then
+            If (AnyElementChecked() = True Or Not CheckBox2.Checked) And (AnyFileItemChecked() = True Or AnyPathItemChecked() = True) Then
                 Button7.Enabled = True
             Else
                 Button7.Enabled = False
@@ -205,7 +205,7 @@ hibs:
 
     Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox3.TextChanged
         If TextBox2.Text <> "" And TextBox3.Text <> "" And TextBox4.Text <> "" And My.Computer.Network.IsAvailable Then
-            If AnyElementChecked() = True Or Not CheckBox2.Checked Then
+            If (AnyElementChecked() = True Or Not CheckBox2.Checked) And (AnyFileItemChecked() = True Or AnyPathItemChecked() = True) Then
                 Button7.Enabled = True
             Else
                 Button7.Enabled = False
@@ -217,7 +217,7 @@ hibs:
 
     Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox4.TextChanged
         If TextBox2.Text <> "" And TextBox3.Text <> "" And TextBox4.Text <> "" And My.Computer.Network.IsAvailable Then
-            If AnyElementChecked() = True Or Not CheckBox2.Checked Then
+            If (AnyElementChecked() = True Or Not CheckBox2.Checked) And (AnyFileItemChecked() = True Or AnyPathItemChecked() = True) Then
                 Button7.Enabled = True
             Else
                 Button7.Enabled = False
