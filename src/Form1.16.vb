@@ -24,11 +24,10 @@ Partial Public Class Form1
                 elemekch(index) = elemekch(index + 1)
                 index = index + 1
             Loop
-        End If
-        ' This sits outside the confirmation block, so the view moves up one row on either answer.
-        ' It stops at 0 and never goes negative.
-        If VS1.Value > 0 Then
-            VS1.Value = VS1.Value - 1
+            ' After a delete the view moves up one row. It stops at 0 and never goes negative.
+            If VS1.Value > 0 Then
+                VS1.Value = VS1.Value - 1
+            End If
         End If
         ' The entries have shifted, so the visible rows must be repainted from the arrays.
         ShowElementOptions()
