@@ -248,6 +248,8 @@ Partial Public Class Form1
                 End If
             End If
         End If
+        ' The errors above are skipped, so the tick follows whether the shortcut is there.
+        CheckBox1.Checked = My.Computer.FileSystem.FileExists("C:/Documents and Settings/All Users/Start Menu/Programs/Indítópult/Szinkronizalas.lnk")
         autostart.Checked = CheckBox1.Checked
     End Sub
     Private Sub szinkron()
