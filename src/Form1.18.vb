@@ -69,7 +69,7 @@ Partial Public Class Form1
             mithajt(7) = ""
         End If
     End If
-    If Len(mithajt(6)) > 3 Then
+    If Len(mithajt(6)) > 2 Then
         If (mithajt(6)) = "UPD" Then
             mithajt(6) = ""
             Me.Update()
