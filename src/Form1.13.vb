@@ -134,8 +134,8 @@ hibs:
 
     End Sub
     ''' <summary>
-    ''' Each SFTP helper opens and closes its own connection per call. Errors from Connect or the
-    ''' operation reach the caller.
+    ''' Each SFTP helper opens and closes its own connection per call, also when the operation
+    ''' fails. Errors from Connect or the operation reach the caller.
     ''' </summary>
     Sub sfeltolt(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal honnan As String, ByVal hova As String)
         Dim params As New SshParameters(kisz, fn, jelsz)
@@ -143,8 +143,11 @@ hibs:
         sftpClient.LicenseKey = "YOUR_SSH_FACTORY_LICENSE_KEY"
 
         sftpClient.Connect()
-        sftpClient.Upload(honnan, hova)
-        sftpClient.Disconnect()
+        Try
+            sftpClient.Upload(honnan, hova)
+        Finally
+            sftpClient.Disconnect()
+        End Try
     End Sub
     Sub storol(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal mit As String)
         Dim params As New SshParameters(kisz, fn, jelsz)
@@ -152,8 +155,11 @@ hibs:
         sftpClient.LicenseKey = "YOUR_SSH_FACTORY_LICENSE_KEY"
 
         sftpClient.Connect()
-        sftpClient.DeleteFile(mit)
-        sftpClient.Disconnect()
+        Try
+            sftpClient.DeleteFile(mit)
+        Finally
+            sftpClient.Disconnect()
+        End Try
 
     End Sub
     Sub mappanyit(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal mit As String)
@@ -162,8 +168,11 @@ hibs:
         sftpClient.LicenseKey = "YOUR_SSH_FACTORY_LICENSE_KEY"
 
         sftpClient.Connect()
-        sftpClient.MakeDir(mit)
-        sftpClient.Disconnect()
+        Try
+            sftpClient.MakeDir(mit)
+        Finally
+            sftpClient.Disconnect()
+        End Try
 
     End Sub
     Sub sleltolt(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal honnan As String, ByVal hova As String)
@@ -172,16 +181,19 @@ hibs:
         sftpClient.LicenseKey = "YOUR_SSH_FACTORY_LICENSE_KEY"
 
         sftpClient.Connect()
-        sftpClient.Download(hova, honnan)
-        sftpClient.Disconnect()
+        Try
+            sftpClient.Download(hova, honnan)
+        Finally
+            sftpClient.Disconnect()
+        End Try
     End Sub
     ''' <summary>
-    ''' The three TextChanged handlers recheck only the server fields, the network and the element
-    ''' condition, not the file and path items.
+    ''' The three TextChanged handlers recheck Button7 by UpdateButtonStates' rules: the server
+    ''' fields, the network, a checked file or path item and the element condition.
     ''' </summary>
     Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
         If TextBox2.Text <> "" And TextBox3.Text <> "" And TextBox4.Text <> "" And My.Computer.Network.IsAvailable Then
-            If AnyElementChecked() = True Or Not CheckBox2.Checked Then
+            If (AnyElementChecked() = True Or Not CheckBox2.Checked) And (AnyFileItemChecked() = True Or AnyPathItemChecked() = True) Then
                 Button7.Enabled = True
             Else
                 Button7.Enabled = False
@@ -193,7 +205,7 @@ hibs:
 
     Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox3.TextChanged
         If TextBox2.Text <> "" And TextBox3.Text <> "" And TextBox4.Text <> "" And My.Computer.Network.IsAvailable Then
-            If AnyElementChecked() = True Or Not CheckBox2.Checked Then
+            If (AnyElementChecked() = True Or Not CheckBox2.Checked) And (AnyFileItemChecked() = True Or AnyPathItemChecked() = True) Then
                 Button7.Enabled = True
             Else
                 Button7.Enabled = False
@@ -205,7 +217,7 @@ hibs:
 
     Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox4.TextChanged
         If TextBox2.Text <> "" And TextBox3.Text <> "" And TextBox4.Text <> "" And My.Computer.Network.IsAvailable Then
-            If AnyElementChecked() = True Or Not CheckBox2.Checked Then
+            If (AnyElementChecked() = True Or Not CheckBox2.Checked) And (AnyFileItemChecked() = True Or AnyPathItemChecked() = True) Then
                 Button7.Enabled = True
             Else
                 Button7.Enabled = False
