@@ -65,8 +65,9 @@ Partial Public Class Form1
                         Exit For
                     End If
                 Next
-                ' Removes the later copy by shifting the rest left one place. CopiedBytes drops by
-                ' one so it still equals the entry count.
+                ' Removes the later copy by shifting the rest left one place, and checks slot i
+                ' again for the entry shifted into it. CopiedBytes drops by one so it still equals
+                ' the entry count.
                 If duplicate = True Then
                     CopiedBytes = CopiedBytes - 1
                     j = i
@@ -75,6 +76,7 @@ Partial Public Class Form1
                         j = j + 1
                     End While
                     vege(j) = ""
+                    i = i - 1
                 End If
                 i = i + 1
             End While
@@ -260,6 +262,7 @@ Partial Public Class Form1
                         j = j + 1
                     End While
                     vege(j) = ""
+                    i = i - 1
                 End If
                 i = i + 1
             End While
@@ -434,6 +437,7 @@ Partial Public Class Form1
                         j = j + 1
                     End While
                     vege(j) = ""
+                    i = i - 1
                 End If
                 i = i + 1
             End While
@@ -608,6 +612,7 @@ Partial Public Class Form1
                         j = j + 1
                     End While
                     vege(j) = ""
+                    i = i - 1
                 End If
                 i = i + 1
             End While

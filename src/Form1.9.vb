@@ -65,8 +65,8 @@ Partial Public Class Form1
         Dim q As Boolean
         hiba = False
         ' vege is read up to the first empty string. Each duplicate is removed by shifting the
-        ' later items left one place and blanking the old last slot, and CopiedBytes drops by one.
-        ' vege needs a slot past the last item for the shift.
+        ' later items left one place and blanking the old last slot, and CopiedBytes drops by one;
+        ' slot o is then checked again. vege needs a slot past the last item for the shift.
         Do While vege(o) <> ""
             q = False
             For p = 0 To o - 1
@@ -83,6 +83,7 @@ Partial Public Class Form1
                     p = p + 1
                 Loop
                 vege(p) = ""
+                o = o - 1
             End If
             o = o + 1
         Loop
@@ -298,6 +299,7 @@ hibakez:
                     p = p + 1
                 Loop
                 vege(p) = ""
+                o = o - 1
             End If
             o = o + 1
         Loop

@@ -58,7 +58,8 @@ Public Class SzinkronTeszt
         Futtat(Sub()
                    Forrasfa()
                    File.WriteAllText(forras & "/ot.exe", "ot")
-                   Dim f = Ablak({"*.txt|True", "*.doc;*.pdf;|True", "*.exe|False"}, {"Mappa|True|" & forras & "/mappa¤", "Fájl|True|" & forras & "/egy.txt¤" & forras & "/ot.exe¤"})
+                   ' "*.doc" three times in a row: the folder's files are each taken once.
+                   Dim f = Ablak({"*.txt|True", "*.doc|True", "*.doc|True", "*.doc;*.pdf;|True", "*.exe|False"}, {"Mappa|True|" & forras & "/mappa¤", "Fájl|True|" & forras & "/egy.txt¤" & forras & "/ot.exe¤"})
                    For Each mod_ In {(True, False), (False, True), (True, True), (False, False)}
                        f.ForwardModeItem.Checked = mod_.Item1
                        f.RareMenuItem.Checked = mod_.Item2
@@ -69,6 +70,7 @@ Public Class SzinkronTeszt
                        Assert.True(File.Exists(hova & "/mappa/al/harom.doc"))
                        Assert.False(File.Exists(hova & "/mappa/al/negy.exe"))
                        Assert.False(File.Exists(hova & "/ot.exe"))
+                       Assert.Equal(2, f.ProgressBar2.Maximum)
                        ' files.txt lists each copied file once.
                        Dim lista = File.ReadAllText("C:/Program Files/zenmevex/files.txt")
                        Assert.Equal(1, lista.Split("|"c).Count(Function(x) x = hova & "/egy.txt"))
