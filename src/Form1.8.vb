@@ -163,7 +163,7 @@ Partial Public Class Form1
                     i = i + 1
                 End While
                 For i = 1 To lk.Count
-                    mithajt(4) = mithajt(4) + mithajt(4) & "PVA0"
+                    mithajt(4) = mithajt(4) & "PVA0"
                     mithajt(5) = mithajt(5) & "PVA0"
                     mithajt(1) = "L2|Feladat: " & PathItems(ml(i))
                     masol = lk(i)

@@ -78,6 +78,31 @@ Public Class SzinkronTeszt
                End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Each ticked program save adds one reset of the task bar to mithajt(4). The test pumps no
+    ''' messages until the copy ends, so the bar's timer takes none of them away meanwhile.
+    ''' </summary>
+    <Fact>
+    Public Sub AProgrammentesekEgyszerNullazzakASavot()
+        Futtat(Sub()
+                   Dim f = Ablak({}, {"Munka|False|/tmp/a.txt¤"}, {"P1|True|/nincs/a.txt¤", "P2|True|/nincs/b.txt¤", "P3|True|/nincs/c.txt¤"})
+                   f.CheckBox2.Checked = False
+                   f.RareMenuItem.Checked = False
+                   Ablakra(Tipusu("CommonDialog"), Sub(ablak)
+                                                       f.FolderBrowserDialog1.SelectedPath = Mappa
+                                                       ablak.DialogResult = DialogResult.OK
+                                                   End Sub)
+                   f.Button4.PerformClick()
+                   Dim mithajt = DirectCast(GetType(Szinkronizalas.Form1).GetField("mithajt", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), String())
+                   Dim vege = DateTime.Now.AddSeconds(20)
+                   While mithajt(0) <> "VEG" AndAlso DateTime.Now < vege
+                       Threading.Thread.Sleep(10)
+                   End While
+                   Assert.Equal("PVA0PVA0PVA0", mithajt(4))
+                   Assert.True(Var(Function() f.GroupBox1.Enabled))
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub Form5KerdeziMitTegyenAzUjabbCelfajllal()
         Futtat(Sub()
