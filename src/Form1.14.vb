@@ -166,7 +166,7 @@ Partial Public Class Form1
                             If masol2.Substring(0, 1) = "." Then talalte = True
                             masol2 = masol2.Substring(1)
                         Loop
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolase(masol1, hovament)
                         Else
                             mappamasoluuu(masol1, hovament)
@@ -217,7 +217,7 @@ Partial Public Class Form1
                             If masol2.Substring(0, 1) = "." Then talalte = True
                             masol2 = masol2.Substring(1)
                         Loop
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolase(masol1, hovament)
                         Else
                             mappamasoluuu(masol1, hovament)

@@ -124,15 +124,15 @@ Partial Public Class Form1
                         masol = masol.Substring(1)
                         masol2 = masol1
                         talalte = False
-                        ' A '.' anywhere in the item sends it to masolas, and none sends it to
-                        ' mappamasol. A folder whose name holds a dot is routed like a file.
+                        ' An existing folder goes to mappamasol, even with a '.' in its path. Any
+                        ' other item goes to masolas when it holds a '.', else to mappamasol.
                         While Len(masol2) <> 0
                             If masol2.Substring(0, 1) = "." Then
                                 talalte = True
                             End If
                             masol2 = masol2.Substring(1)
                         End While
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolas(masol1, filename)
                         Else
                             mappamasol(masol1, filename)
@@ -193,7 +193,7 @@ Partial Public Class Form1
                             End If
                             masol2 = masol2.Substring(1)
                         End While
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolas(masol1, filename)
                         Else
                             mappamasol(masol1, filename)
@@ -309,7 +309,7 @@ Partial Public Class Form1
                             End If
                             masol2 = masol2.Substring(1)
                         End While
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolase(masol1, filename)
                         Else
                             mappamasole(masol1, filename)
@@ -367,7 +367,7 @@ Partial Public Class Form1
                             End If
                             masol2 = masol2.Substring(1)
                         End While
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolase(masol1, filename)
                         Else
                             mappamasole(masol1, filename)
@@ -484,7 +484,7 @@ Partial Public Class Form1
                             End If
                             masol2 = masol2.Substring(1)
                         End While
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolasq(masol1, filename)
                         Else
                             mappamasolq(masol1, filename)
@@ -542,7 +542,7 @@ Partial Public Class Form1
                             End If
                             masol2 = masol2.Substring(1)
                         End While
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolasq(masol1, filename)
                         Else
                             mappamasolq(masol1, filename)
@@ -659,7 +659,7 @@ Partial Public Class Form1
                             End If
                             masol2 = masol2.Substring(1)
                         End While
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolasw(masol1, filename)
                         Else
                             mappamasolw(masol1, filename)
@@ -717,7 +717,7 @@ Partial Public Class Form1
                             End If
                             masol2 = masol2.Substring(1)
                         End While
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolasw(masol1, filename)
                         Else
                             mappamasolw(masol1, filename)

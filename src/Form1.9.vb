@@ -132,15 +132,16 @@ Partial Public Class Form1
                     masol = masol.Substring(1)
                     masol2 = masol1
                     talalte = False
-                    ' Any dot anywhere in the entry sends it to smasolasf, otherwise to
-                    ' smappamasolf. So "C:\v1.2\dir" is handled as a file.
+                    ' An existing folder goes to smappamasolf, even with a dot in its path, such
+                    ' as "C:\v1.2\dir". Any other entry goes to smasolasf when it holds a dot,
+                    ' else to smappamasolf.
                     Do While Len(masol2) <> 0
                         If masol2.Substring(0, 1) = "." Then
                             talalte = True
                         End If
                         masol2 = masol2.Substring(1)
                     Loop
-                    If talalte Then
+                    If talalte And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                         smasolasf(masol1, sftpc)
                     Else
                         smappamasolf(masol1, sftpc)
@@ -208,7 +209,7 @@ Partial Public Class Form1
                         End If
                         masol2 = masol2.Substring(1)
                     Loop
-                    If talalte Then
+                    If talalte And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                         smasolasf(masol1, sftpc)
                     Else
                         smappamasolf(masol1, sftpc)
@@ -349,7 +350,7 @@ hibakez:
                         End If
                         masol2 = masol2.Substring(1)
                     Loop
-                    If talalte Then
+                    If talalte And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                         masolasf(masol1)
                     Else
                         mappamasolf(masol1)
@@ -413,7 +414,7 @@ hibakez:
                         End If
                         masol2 = masol2.Substring(1)
                     Loop
-                    If talalte Then
+                    If talalte And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                         masolasf(masol1)
                     Else
                         mappamasolf(masol1)

@@ -127,17 +127,23 @@ Public Class IdozitesTeszt
               End Sub)
     End Sub
 
-    ''' <summary>The hourly backup, run by Timer1 once the hour has changed, copies into its own folder.</summary>
+    ''' <summary>
+    ''' The hourly backup, run by Timer1 once the hour has changed, copies into its own folder; a
+    ''' folder with a dot in its name is copied as a folder.
+    ''' </summary>
     <Fact>
     Public Sub AzOrankentiMentesASajatMappajabaMasol()
         Teszt(Sub()
+                  Directory.CreateDirectory(Mappa & "/v1.2")
+                  File.WriteAllText(Mappa & "/v1.2/c.txt", "c")
                   Dim f = Ablak({}, {"Munka|True|" & forras & "¤"})
-                  f.feladat = forras & "¤;"
+                  f.feladat = forras & "¤" & Mappa & "/v1.2¤;"
                   f.hovamentritka = Mappa & "/napi"
                   f.hovamentgyakori = cel
                   GetType(Szinkronizalas.Form1).GetField("utora", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, -1)
                   f.FrequentSyncEnabled = True
                   Assert.True(Mentve(f))
+                  Assert.True(File.Exists(cel & "/v1.2/c.txt"))
                   Assert.False(Directory.Exists(Mappa & "/napi"))
               End Sub)
     End Sub

@@ -7,9 +7,9 @@ Public Class MentesTeszt
     Private ReadOnly nev As String = "mentesteszt-" & Process.GetCurrentProcess().Id
 
     ''' <summary>
-    ''' The task "Mentés": a file and a folder with a subfolder (and a file the filters keep back),
-    ''' on a window whose server fields hold the test account and the folder mappa_; with no
-    ''' filters every file is backed up.
+    ''' The task "Mentés": a file, a folder with a subfolder, a folder with a dot in its name (and a
+    ''' file the filters keep back), on a window whose server fields hold the test account and the
+    ''' folder mappa_; with no filters every file is backed up.
     ''' </summary>
     Private Function Feladat(ByVal szurok As String(), ByVal jelszo As String, ByVal mappa_ As String) As Szinkronizalas.Form1
         Directory.CreateDirectory(forras & "/mappa/al")
@@ -17,7 +17,9 @@ Public Class MentesTeszt
         File.WriteAllText(forras & "/mappa/ketto.txt", "ketto")
         File.WriteAllText(forras & "/mappa/al/harom.txt", "harom")
         File.WriteAllText(forras & "/negy.exe", "negy")
-        Dim f = Ablak(szurok, {"Mentés|True|" & forras & "/egy.txt¤" & forras & "/negy.exe¤" & forras & "/mappa¤"})
+        Directory.CreateDirectory(forras & "/v1.2")
+        File.WriteAllText(forras & "/v1.2/ot.txt", "ot")
+        Dim f = Ablak(szurok, {"Mentés|True|" & forras & "/egy.txt¤" & forras & "/negy.exe¤" & forras & "/mappa¤" & forras & "/v1.2¤"})
         f.TextBox2.Text = "127.0.0.1"
         f.TextBox3.Text = "szinkteszt"
         f.TextBox4.Text = jelszo
@@ -54,6 +56,7 @@ Public Class MentesTeszt
                        Assert.Equal("egy", File.ReadAllText(Otthon & "/" & nev & "/egy.txt"))
                        Assert.Equal("ketto", File.ReadAllText(Otthon & "/" & nev & "/mappa/ketto.txt"))
                        Assert.Equal("harom", File.ReadAllText(Otthon & "/" & nev & "/mappa/al/harom.txt"))
+                       Assert.Equal("ot", File.ReadAllText(Otthon & "/" & nev & "/v1.2/ot.txt"))
                    Finally
                        If Directory.Exists(Otthon & "/" & nev) Then Directory.Delete(Otthon & "/" & nev, True)
                    End Try
@@ -70,6 +73,7 @@ Public Class MentesTeszt
                        Assert.Equal("egy", File.ReadAllText(Otthon & "/" & nev & "/egy.txt"))
                        Assert.Equal("ketto", File.ReadAllText(Otthon & "/" & nev & "/mappa/ketto.txt"))
                        Assert.Equal("harom", File.ReadAllText(Otthon & "/" & nev & "/mappa/al/harom.txt"))
+                       Assert.Equal("ot", File.ReadAllText(Otthon & "/" & nev & "/v1.2/ot.txt"))
                        Assert.False(File.Exists(Otthon & "/" & nev & "/negy.exe"))
                    Finally
                        If Directory.Exists(Otthon & "/" & nev) Then Directory.Delete(Otthon & "/" & nev, True)

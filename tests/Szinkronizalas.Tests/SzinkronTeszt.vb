@@ -34,8 +34,11 @@ Public Class SzinkronTeszt
         Futtat(Sub()
                    Forrasfa()
                    File.WriteAllText(forras & "/ot.txt", "ot")
+                   Directory.CreateDirectory(forras & "/v1.2")
+                   File.WriteAllText(forras & "/v1.2/hat.txt", "hat")
                    ' The second task has fewer entries than the first: the task bar must not run past its end.
-                   Dim f = Ablak({}, {"Két elem|True|" & forras & "/egy.txt¤" & forras & "/mappa¤", "Fájl|True|" & forras & "/ot.txt¤"})
+                   ' A folder with a dot in its name is copied as a folder.
+                   Dim f = Ablak({}, {"Két elem|True|" & forras & "/egy.txt¤" & forras & "/mappa¤" & forras & "/v1.2¤", "Fájl|True|" & forras & "/ot.txt¤"})
                    f.CheckBox2.Checked = False
                    For Each mod_ In {(True, False), (False, True), (True, True), (False, False)}
                        f.ForwardModeItem.Checked = mod_.Item1
@@ -46,6 +49,7 @@ Public Class SzinkronTeszt
                        Assert.Equal("ketto", File.ReadAllText(hova & "/mappa/ketto.pdf"))
                        Assert.Equal("harom", File.ReadAllText(hova & "/mappa/al/harom.doc"))
                        Assert.Equal("ot", File.ReadAllText(hova & "/ot.txt"))
+                       Assert.Equal("hat", File.ReadAllText(hova & "/v1.2/hat.txt"))
                        Dim lista = File.ReadAllText("C:/Program Files/zenmevex/files.txt")
                        Assert.Contains(hova & "/egy.txt|", lista)
                        Assert.Contains(hova & "/mappa/al/harom.doc|", lista)
