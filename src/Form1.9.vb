@@ -7,8 +7,8 @@ Partial Public Class Form1
     ''' <summary>
     ''' Reads the selection lists and drops duplicates. It then works through every "¤"-terminated
     ''' entry of the checked file items and path items over one SFTP connection. Any runtime error,
-    ''' including one raised inside a called procedure, jumps to hibakez and is only shown in a
-    ''' message box.
+    ''' including one raised inside a called procedure, jumps to hibakez, is only shown in a message
+    ''' box, and the connection is closed.
     ''' </summary>
     Private Sub SynchronizeViaSftp()
         On Error GoTo hibakez
@@ -157,7 +157,7 @@ Partial Public Class Form1
 
                     ' hiba is checked after each entry, so the run stops before the next entry
                     ' starts.
-                    If hiba = True Then Exit Sub
+                    If hiba = True Then sftpc.Disconnect() : Exit Sub
                 Loop
             Next p
         End If
@@ -223,7 +223,7 @@ Partial Public Class Form1
                         mithajt(6) = "UPD"
                     End If
 
-                    If hiba = True Then Exit Sub
+                    If hiba = True Then sftpc.Disconnect() : Exit Sub
                 Loop
             Next p
         End If
@@ -237,6 +237,10 @@ Partial Public Class Form1
         Exit Sub
 hibakez:
         MsgBox(Err.Description, MsgBoxStyle.Critical)
+        ' A connection that never opened gives no second error here.
+        On Error GoTo -1
+        On Error Resume Next
+        sftpc.Disconnect()
     End Sub
     ''' <summary>
     ''' FTP twin of SynchronizeViaSftp: the same lists and entries, each file sent by masolasf and
