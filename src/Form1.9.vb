@@ -28,6 +28,13 @@ Partial Public Class Form1
             mindene = True
         Else
             mindene = False
+            ' vege is cleared first, as Button4_Click does, so that no entry of an earlier, longer
+            ' list stays behind the new ones for the duplicate pass below.
+            Dim c As Double = 0
+            Do While vege(c) <> ""
+                vege(c) = ""
+                c += 1
+            Loop
             ElementIndex = 1
             ItemOffset = 0
             Dim nm As Double = 0
@@ -258,6 +265,13 @@ hibakez:
             mindene = True
         Else
             mindene = False
+            ' vege is cleared first, as Button4_Click does, so that no entry of an earlier, longer
+            ' list stays behind the new ones for the duplicate pass below.
+            Dim c As Double = 0
+            Do While vege(c) <> ""
+                vege(c) = ""
+                c += 1
+            Loop
             ElementIndex = 1
             ItemOffset = 0
             Dim nm As Double = 0

@@ -99,6 +99,26 @@ Public Class MentesTeszt
                End Sub)
     End Sub
 
+    ''' <summary>A filter unticked before the next backup takes no other ticked filter with it.</summary>
+    <Fact>
+    Public Sub AKivettSzuroMasikSzurotNemVisziMagaval()
+        Futtat(Sub()
+                   Try
+                       Dim f = Feladat({"*.doc|True", "*.txt|True", "*.exe|True"}, "teszt123", Otthon & "/" & nev)
+                       f.SFTPMentésToolStripMenuItem.PerformClick()
+                       Vegig(f)
+                       Directory.Delete(Otthon & "/" & nev, True)
+                       f.C1.Checked = False
+                       f.SzinkronizálásToolStripMenuItem.PerformClick()
+                       f.SFTPMentésToolStripMenuItem.PerformClick()
+                       Vegig(f)
+                       Assert.Equal("negy", File.ReadAllText(Otthon & "/" & nev & "/negy.exe"))
+                   Finally
+                       If Directory.Exists(Otthon & "/" & nev) Then Directory.Delete(Otthon & "/" & nev, True)
+                   End Try
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub RosszJelszonalAProgramHibauzeneteJonEsAzAblakFeloldodik()
         Futtat(Sub()
