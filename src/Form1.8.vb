@@ -65,8 +65,9 @@ Partial Public Class Form1
                         Exit For
                     End If
                 Next
-                ' Removes the later copy by shifting the rest left one place. CopiedBytes drops by
-                ' one so it still equals the entry count.
+                ' Removes the later copy by shifting the rest left one place, and checks slot i
+                ' again for the entry shifted into it. CopiedBytes drops by one so it still equals
+                ' the entry count.
                 If duplicate = True Then
                     CopiedBytes = CopiedBytes - 1
                     j = i
@@ -75,6 +76,7 @@ Partial Public Class Form1
                         j = j + 1
                     End While
                     vege(j) = ""
+                    i = i - 1
                 End If
                 i = i + 1
             End While
@@ -122,15 +124,15 @@ Partial Public Class Form1
                         masol = masol.Substring(1)
                         masol2 = masol1
                         talalte = False
-                        ' A '.' anywhere in the item sends it to masolas, and none sends it to
-                        ' mappamasol. A folder whose name holds a dot is routed like a file.
+                        ' An existing folder goes to mappamasol, even with a '.' in its path. Any
+                        ' other item goes to masolas when it holds a '.', else to mappamasol.
                         While Len(masol2) <> 0
                             If masol2.Substring(0, 1) = "." Then
                                 talalte = True
                             End If
                             masol2 = masol2.Substring(1)
                         End While
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolas(masol1, filename)
                         Else
                             mappamasol(masol1, filename)
@@ -161,7 +163,7 @@ Partial Public Class Form1
                     i = i + 1
                 End While
                 For i = 1 To lk.Count
-                    mithajt(4) = mithajt(4) + mithajt(4) & "PVA0"
+                    mithajt(4) = mithajt(4) & "PVA0"
                     mithajt(5) = mithajt(5) & "PVA0"
                     mithajt(1) = "L2|Feladat: " & PathItems(ml(i))
                     masol = lk(i)
@@ -191,7 +193,7 @@ Partial Public Class Form1
                             End If
                             masol2 = masol2.Substring(1)
                         End While
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolas(masol1, filename)
                         Else
                             mappamasol(masol1, filename)
@@ -260,6 +262,7 @@ Partial Public Class Form1
                         j = j + 1
                     End While
                     vege(j) = ""
+                    i = i - 1
                 End If
                 i = i + 1
             End While
@@ -306,7 +309,7 @@ Partial Public Class Form1
                             End If
                             masol2 = masol2.Substring(1)
                         End While
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolase(masol1, filename)
                         Else
                             mappamasole(masol1, filename)
@@ -364,7 +367,7 @@ Partial Public Class Form1
                             End If
                             masol2 = masol2.Substring(1)
                         End While
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolase(masol1, filename)
                         Else
                             mappamasole(masol1, filename)
@@ -434,6 +437,7 @@ Partial Public Class Form1
                         j = j + 1
                     End While
                     vege(j) = ""
+                    i = i - 1
                 End If
                 i = i + 1
             End While
@@ -480,7 +484,7 @@ Partial Public Class Form1
                             End If
                             masol2 = masol2.Substring(1)
                         End While
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolasq(masol1, filename)
                         Else
                             mappamasolq(masol1, filename)
@@ -538,7 +542,7 @@ Partial Public Class Form1
                             End If
                             masol2 = masol2.Substring(1)
                         End While
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolasq(masol1, filename)
                         Else
                             mappamasolq(masol1, filename)
@@ -608,6 +612,7 @@ Partial Public Class Form1
                         j = j + 1
                     End While
                     vege(j) = ""
+                    i = i - 1
                 End If
                 i = i + 1
             End While
@@ -654,7 +659,7 @@ Partial Public Class Form1
                             End If
                             masol2 = masol2.Substring(1)
                         End While
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolasw(masol1, filename)
                         Else
                             mappamasolw(masol1, filename)
@@ -712,7 +717,7 @@ Partial Public Class Form1
                             End If
                             masol2 = masol2.Substring(1)
                         End While
-                        If talalte = True Then
+                        If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                             masolasw(masol1, filename)
                         Else
                             mappamasolw(masol1, filename)

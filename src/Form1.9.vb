@@ -7,8 +7,8 @@ Partial Public Class Form1
     ''' <summary>
     ''' Reads the selection lists and drops duplicates. It then works through every "¤"-terminated
     ''' entry of the checked file items and path items over one SFTP connection. Any runtime error,
-    ''' including one raised inside a called procedure, jumps to hibakez and is only shown in a
-    ''' message box.
+    ''' including one raised inside a called procedure, jumps to hibakez, is only shown in a message
+    ''' box, and the connection is closed.
     ''' </summary>
     Private Sub SynchronizeViaSftp()
         On Error GoTo hibakez
@@ -28,6 +28,13 @@ Partial Public Class Form1
             mindene = True
         Else
             mindene = False
+            ' vege is cleared first, as Button4_Click does, so that no entry of an earlier, longer
+            ' list stays behind the new ones for the duplicate pass below.
+            Dim c As Double = 0
+            Do While vege(c) <> ""
+                vege(c) = ""
+                c += 1
+            Loop
             ElementIndex = 1
             ItemOffset = 0
             Dim nm As Double = 0
@@ -65,8 +72,8 @@ Partial Public Class Form1
         Dim q As Boolean
         hiba = False
         ' vege is read up to the first empty string. Each duplicate is removed by shifting the
-        ' later items left one place and blanking the old last slot, and CopiedBytes drops by one.
-        ' vege needs a slot past the last item for the shift.
+        ' later items left one place and blanking the old last slot, and CopiedBytes drops by one;
+        ' slot o is then checked again. vege needs a slot past the last item for the shift.
         Do While vege(o) <> ""
             q = False
             For p = 0 To o - 1
@@ -83,6 +90,7 @@ Partial Public Class Form1
                     p = p + 1
                 Loop
                 vege(p) = ""
+                o = o - 1
             End If
             o = o + 1
         Loop
@@ -131,15 +139,16 @@ Partial Public Class Form1
                     masol = masol.Substring(1)
                     masol2 = masol1
                     talalte = False
-                    ' Any dot anywhere in the entry sends it to smasolasf, otherwise to
-                    ' smappamasolf. So "C:\v1.2\dir" is handled as a file.
+                    ' An existing folder goes to smappamasolf, even with a dot in its path, such
+                    ' as "C:\v1.2\dir". Any other entry goes to smasolasf when it holds a dot,
+                    ' else to smappamasolf.
                     Do While Len(masol2) <> 0
                         If masol2.Substring(0, 1) = "." Then
                             talalte = True
                         End If
                         masol2 = masol2.Substring(1)
                     Loop
-                    If talalte Then
+                    If talalte And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                         smasolasf(masol1, sftpc)
                     Else
                         smappamasolf(masol1, sftpc)
@@ -155,7 +164,7 @@ Partial Public Class Form1
 
                     ' hiba is checked after each entry, so the run stops before the next entry
                     ' starts.
-                    If hiba = True Then Exit Sub
+                    If hiba = True Then sftpc.Disconnect() : Exit Sub
                 Loop
             Next p
         End If
@@ -207,7 +216,7 @@ Partial Public Class Form1
                         End If
                         masol2 = masol2.Substring(1)
                     Loop
-                    If talalte Then
+                    If talalte And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                         smasolasf(masol1, sftpc)
                     Else
                         smappamasolf(masol1, sftpc)
@@ -221,7 +230,7 @@ Partial Public Class Form1
                         mithajt(6) = "UPD"
                     End If
 
-                    If hiba = True Then Exit Sub
+                    If hiba = True Then sftpc.Disconnect() : Exit Sub
                 Loop
             Next p
         End If
@@ -235,6 +244,10 @@ Partial Public Class Form1
         Exit Sub
 hibakez:
         MsgBox(Err.Description, MsgBoxStyle.Critical)
+        ' A connection that never opened gives no second error here.
+        On Error GoTo -1
+        On Error Resume Next
+        sftpc.Disconnect()
     End Sub
     ''' <summary>
     ''' FTP twin of SynchronizeViaSftp: the same lists and entries, each file sent by masolasf and
@@ -252,6 +265,13 @@ hibakez:
             mindene = True
         Else
             mindene = False
+            ' vege is cleared first, as Button4_Click does, so that no entry of an earlier, longer
+            ' list stays behind the new ones for the duplicate pass below.
+            Dim c As Double = 0
+            Do While vege(c) <> ""
+                vege(c) = ""
+                c += 1
+            Loop
             ElementIndex = 1
             ItemOffset = 0
             Dim nm As Double = 0
@@ -298,6 +318,7 @@ hibakez:
                     p = p + 1
                 Loop
                 vege(p) = ""
+                o = o - 1
             End If
             o = o + 1
         Loop
@@ -347,7 +368,7 @@ hibakez:
                         End If
                         masol2 = masol2.Substring(1)
                     Loop
-                    If talalte Then
+                    If talalte And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                         masolasf(masol1)
                     Else
                         mappamasolf(masol1)
@@ -411,7 +432,7 @@ hibakez:
                         End If
                         masol2 = masol2.Substring(1)
                     Loop
-                    If talalte Then
+                    If talalte And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                         masolasf(masol1)
                     Else
                         mappamasolf(masol1)

@@ -34,8 +34,11 @@ Public Class SzinkronTeszt
         Futtat(Sub()
                    Forrasfa()
                    File.WriteAllText(forras & "/ot.txt", "ot")
+                   Directory.CreateDirectory(forras & "/v1.2")
+                   File.WriteAllText(forras & "/v1.2/hat.txt", "hat")
                    ' The second task has fewer entries than the first: the task bar must not run past its end.
-                   Dim f = Ablak({}, {"Két elem|True|" & forras & "/egy.txt¤" & forras & "/mappa¤", "Fájl|True|" & forras & "/ot.txt¤"})
+                   ' A folder with a dot in its name is copied as a folder.
+                   Dim f = Ablak({}, {"Két elem|True|" & forras & "/egy.txt¤" & forras & "/mappa¤" & forras & "/v1.2¤", "Fájl|True|" & forras & "/ot.txt¤"})
                    f.CheckBox2.Checked = False
                    For Each mod_ In {(True, False), (False, True), (True, True), (False, False)}
                        f.ForwardModeItem.Checked = mod_.Item1
@@ -46,6 +49,7 @@ Public Class SzinkronTeszt
                        Assert.Equal("ketto", File.ReadAllText(hova & "/mappa/ketto.pdf"))
                        Assert.Equal("harom", File.ReadAllText(hova & "/mappa/al/harom.doc"))
                        Assert.Equal("ot", File.ReadAllText(hova & "/ot.txt"))
+                       Assert.Equal("hat", File.ReadAllText(hova & "/v1.2/hat.txt"))
                        Dim lista = File.ReadAllText("C:/Program Files/zenmevex/files.txt")
                        Assert.Contains(hova & "/egy.txt|", lista)
                        Assert.Contains(hova & "/mappa/al/harom.doc|", lista)
@@ -58,7 +62,8 @@ Public Class SzinkronTeszt
         Futtat(Sub()
                    Forrasfa()
                    File.WriteAllText(forras & "/ot.exe", "ot")
-                   Dim f = Ablak({"*.txt|True", "*.doc;*.pdf;|True", "*.exe|False"}, {"Mappa|True|" & forras & "/mappa¤", "Fájl|True|" & forras & "/egy.txt¤" & forras & "/ot.exe¤"})
+                   ' "*.doc" three times in a row: the folder's files are each taken once.
+                   Dim f = Ablak({"*.txt|True", "*.doc|True", "*.doc|True", "*.doc;*.pdf;|True", "*.exe|False"}, {"Mappa|True|" & forras & "/mappa¤", "Fájl|True|" & forras & "/egy.txt¤" & forras & "/ot.exe¤"})
                    For Each mod_ In {(True, False), (False, True), (True, True), (False, False)}
                        f.ForwardModeItem.Checked = mod_.Item1
                        f.RareMenuItem.Checked = mod_.Item2
@@ -69,10 +74,36 @@ Public Class SzinkronTeszt
                        Assert.True(File.Exists(hova & "/mappa/al/harom.doc"))
                        Assert.False(File.Exists(hova & "/mappa/al/negy.exe"))
                        Assert.False(File.Exists(hova & "/ot.exe"))
+                       Assert.Equal(2, f.ProgressBar2.Maximum)
                        ' files.txt lists each copied file once.
                        Dim lista = File.ReadAllText("C:/Program Files/zenmevex/files.txt")
                        Assert.Equal(1, lista.Split("|"c).Count(Function(x) x = hova & "/egy.txt"))
                    Next
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Each ticked program save adds one reset of the task bar to mithajt(4). The test pumps no
+    ''' messages until the copy ends, so the bar's timer takes none of them away meanwhile.
+    ''' </summary>
+    <Fact>
+    Public Sub AProgrammentesekEgyszerNullazzakASavot()
+        Futtat(Sub()
+                   Dim f = Ablak({}, {"Munka|False|/tmp/a.txt¤"}, {"P1|True|/nincs/a.txt¤", "P2|True|/nincs/b.txt¤", "P3|True|/nincs/c.txt¤"})
+                   f.CheckBox2.Checked = False
+                   f.RareMenuItem.Checked = False
+                   Ablakra(Tipusu("CommonDialog"), Sub(ablak)
+                                                       f.FolderBrowserDialog1.SelectedPath = Mappa
+                                                       ablak.DialogResult = DialogResult.OK
+                                                   End Sub)
+                   f.Button4.PerformClick()
+                   Dim mithajt = DirectCast(GetType(Szinkronizalas.Form1).GetField("mithajt", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), String())
+                   Dim vege = DateTime.Now.AddSeconds(20)
+                   While mithajt(0) <> "VEG" AndAlso DateTime.Now < vege
+                       Threading.Thread.Sleep(10)
+                   End While
+                   Assert.Equal("PVA0PVA0PVA0", mithajt(4))
+                   Assert.True(Var(Function() f.GroupBox1.Enabled))
                End Sub)
     End Sub
 
