@@ -168,11 +168,13 @@ Partial Public Class Form9
             _stateText1 = _stateText1.Substring(1)
         Loop
         _stateText1 = _stateText1.Substring(1)
-        ' Files from different days are decided by comparing the date pieces as text, not as
-        ' numbers.
+        ' Files from different days are decided by comparing the date pieces (year, month, day)
+        ' one after the other as text, not as numbers; each piece is read into emptied fields.
         If _sourceSide1 <> _sourceSide2 Then
             _stateText = _sourceSide1
             _stateText1 = _sourceSide2
+            _sourceSide1 = ""
+            _sourceSide2 = ""
             Do While _stateText.Substring(0, 1) <> "."
                 _sourceSide1 = _sourceSide1 & _stateText.Substring(0, 1)
                 _stateText = _stateText.Substring(1)
@@ -191,7 +193,9 @@ Partial Public Class Form9
                 _itemHeight = "J"
                 Exit Sub
             End If
-            If _sourceSide1 > _sourceSide2 Then
+            If _sourceSide1 = _sourceSide2 Then
+                _sourceSide1 = ""
+                _sourceSide2 = ""
                 Do While _stateText.Substring(0, 1) <> "."
                     _sourceSide1 = _sourceSide1 & _stateText.Substring(0, 1)
                     _stateText = _stateText.Substring(1)
@@ -210,7 +214,9 @@ Partial Public Class Form9
                     _itemHeight = "J"
                     Exit Sub
                 End If
-                If _sourceSide1 > _sourceSide2 Then
+                If _sourceSide1 = _sourceSide2 Then
+                    _sourceSide1 = ""
+                    _sourceSide2 = ""
                     Do While _stateText.Substring(0, 1) <> "."
                         _sourceSide1 = _sourceSide1 & _stateText.Substring(0, 1)
                         _stateText = _stateText.Substring(1)
