@@ -137,13 +137,13 @@ Partial Public Class Form9
         JSlotLabel25.Text = Rows(3, val + 25)
 
         ' Only when Form1.megjelen is 2 are modification times appended. Otherwise the plain names
-        ' set above stay as they are.
+        ' set above stay as they are, and so does a name whose file is gone since the compare.
+        On Error Resume Next
         If Form1.megjelen = 2 Then
             ' innentől megpróbálom kiiratni és értelmezni
 
             If (Rows(1, val + 1) <> "") Then
-                ' Left names are resolved against the folder selected in ListBox1, so each
-                ' non-empty name must exist in that folder when the page is drawn. Empty slots are
+                ' Left names are resolved against the folder selected in ListBox1. Empty slots are
                 ' skipped, so no lookup is made on the bare folder path.
                 BSlotLabel1.Text = Rows(1, val + 1) & "       Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, val + 1)).ToString
             End If
@@ -348,6 +348,7 @@ Partial Public Class Form9
 
 
         End If
+        On Error GoTo 0
 
 
         ' Column 2 picks the arrow: "J" gives jobbra, "B" gives bal and "S" gives semmi. Any other

@@ -13,8 +13,10 @@ Partial Public Class Form9
         ' Both sides hold a file, so both modification dates and both sizes are shown. The size is
         ' bytes / 1024 rounded to three decimals. For example, 1000 bytes gives 976.5625 after the
         ' multiply, which rounds to 977 and shows as 0.977 KB. Math.Round sends an exact half to
-        ' the even neighbour. Every call reads the disk, and FileDateTime raises an error when no
-        ' file exists at the joined folder + "\" + name path.
+        ' the even neighbour. Every call reads the disk. When no file exists at the joined folder +
+        ' "\" + name path (deleted or renamed since the compare, or no folder selected), the error
+        ' lands at nincs, which clears the info as leaving the slot does.
+        On Error GoTo nincs
         If Rows(1, index + val) <> "" And Rows(3, index + val) <> "" Then folyamat.Text = "Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, index + val)).ToString & "  -  " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, index + val)).ToString & "                              Méret: " & Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & Elvalaszto & Rows(1, index + val)).Length / 1024 * 1000) / 1000 & " KB  -  " & Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & Elvalaszto & Rows(3, index + val)).Length / 1024 * 1000) / 1000 & " KB"
         ' Only the right side has a file, so the left half reads "nincs fájl" in place of a date
         ' and a size.
@@ -51,6 +53,8 @@ Partial Public Class Form9
                 modpan.Visible = True
             End If
         End If
+        Exit Sub
+nincs:  HideInfoPanel()
     End Sub
 
     ''' <summary>

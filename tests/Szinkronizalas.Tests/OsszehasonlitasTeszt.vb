@@ -93,6 +93,19 @@ Public Class OsszehasonlitasTeszt
                               End Sub))
     End Sub
 
+    ''' <summary>c.txt is deleted after the compare; hovering it and showing the dates go on.</summary>
+    <Fact>
+    Public Sub AzOsszehasonlitasUtanToroltFajlAdatainakMutatasaNemAllMeg()
+        Futtat(Sub() Hasonlit(Sub(g)
+                                  File.Delete(jobb & "/c.txt")
+                                  GetType(Control).GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g.HoverLabel3, {New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0)})
+                                  Assert.Equal("", g.folyamat.Text)
+                                  g.MmmmMenuItem.PerformClick()
+                                  Assert.Equal("c.txt", g.HoverLabel3.Text)
+                                  Assert.StartsWith("a.txt       Módosítva: 2024.05.02.", g.BSlotLabel1.Text)
+                              End Sub))
+    End Sub
+
     <Fact>
     Public Sub AJobbraNyilSzuroElrejtiEsVisszahozzaASorokat()
         Futtat(Sub() Hasonlit(Sub(g)
