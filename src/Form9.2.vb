@@ -197,19 +197,20 @@ Partial Public Class Form9
 
 
         talalte = False
-        ' A path containing a dot anywhere skips the folder scan for that side.
+        ' A path containing a dot anywhere is taken for a file and not scanned, unless it is an
+        ' existing folder.
         Do Until Len(masol2) = 0
             If masol2.Substring(0, 1) = "." Then talalte = True
             masol2 = masol2.Substring(1)
         Loop
-        If talalte = False Then mappa(masol22)
+        If talalte = False Or My.Computer.FileSystem.DirectoryExists(masol22) Then mappa(masol22)
 
         talalte = False
         Do Until Len(masol3) = 0
             If masol3.Substring(0, 1) = "." Then talalte = True
             masol3 = masol3.Substring(1)
         Loop
-        If talalte = False Then mappa1(masol33)
+        If talalte = False Or My.Computer.FileSystem.DirectoryExists(masol33) Then mappa1(masol33)
 
         ' Set last, after both sides have been scanned.
         Status(0) = "VEG"
@@ -328,7 +329,7 @@ Partial Public Class Form9
             ee = ListBox5.Items.Item(_currentIndex).ToString.ToLower.Substring(0, Len(ListBox5.Items.Item(_currentIndex)) - 2)
             e1 = ee
             y = ""
-            Do Until ee.Substring(Len(ee) - 1) = "."
+            Do Until ee = "" OrElse ee.Substring(Len(ee) - 1) = "."
                 y = ee.Substring(Len(ee) - 1) & y
                 ee = ee.Substring(0, Len(ee) - 1)
 
@@ -339,7 +340,7 @@ Partial Public Class Form9
             Do Until vege(zz) = ""
                 ' An item stays only if its lowercased name ends with one of the vege entries,
                 ' which are lowercased at compare time.
-                If vege(zz).ToLower = e1.Substring(Len(e1) - Len(vege(zz))) Then
+                If vege(zz).ToLower = Strings.Right(e1, Len(vege(zz))) Then
                     talalt = True
                     Exit Do
                 End If
@@ -366,7 +367,7 @@ Partial Public Class Form9
             ee = ListBox3.Items.Item(_currentIndex).ToString.ToLower.Substring(0, Len(ListBox3.Items.Item(_currentIndex)) - 2)
             e1 = ee
             y = ""
-            Do Until ee.Substring(Len(ee) - 1) = "."
+            Do Until ee = "" OrElse ee.Substring(Len(ee) - 1) = "."
                 y = ee.Substring(Len(ee) - 1) & y
                 ee = ee.Substring(0, Len(ee) - 1)
             Loop
@@ -374,7 +375,7 @@ Partial Public Class Form9
             Dim zz As Double = 0
             Dim talalt As Boolean = False
             Do Until vege(zz) = ""
-                If vege(zz).ToLower = e1.Substring(Len(e1) - Len(vege(zz))) Then
+                If vege(zz).ToLower = Strings.Right(e1, Len(vege(zz))) Then
                     talalt = True
                     Exit Do
                 End If

@@ -8,9 +8,10 @@ Public Class OsszehasonlitasTeszt
     ''' <summary>
     ''' bal holds a newer a.txt and b.txt, jobb an older a.txt and c.txt. Form9 is opened from the
     ''' main window, its Button1 and Button2 take the folders from the folder dialog, and Button3
-    ''' compares them; the window is handed to teszt and closed afterwards.
+    ''' compares them; the window is handed to teszt and closed afterwards. With szurok the type
+    ''' filters are used.
     ''' </summary>
-    Private Sub Hasonlit(ByVal teszt As Action(Of Szinkronizalas.Form9))
+    Private Sub Hasonlit(ByVal teszt As Action(Of Szinkronizalas.Form9), Optional ByVal szurok As String() = Nothing)
         Directory.CreateDirectory(bal)
         Directory.CreateDirectory(jobb)
         File.WriteAllText(bal & "/a.txt", "uj")
@@ -19,8 +20,8 @@ Public Class OsszehasonlitasTeszt
         File.WriteAllText(jobb & "/c.txt", "c")
         File.SetLastWriteTime(bal & "/a.txt", New DateTime(2024, 5, 2, 10, 0, 0))
         File.SetLastWriteTime(jobb & "/a.txt", New DateTime(2024, 5, 1, 10, 0, 0))
-        Dim f = Ablak({}, {})
-        f.CheckBox2.Checked = False
+        Dim f = Ablak(If(szurok, {}), {})
+        f.CheckBox2.Checked = szurok IsNot Nothing
         f.Button13.PerformClick()
         Dim g = Szinkronizalas.My.MyProject.Forms.Form9
         Mappat(g, g.Button1, bal)
@@ -41,6 +42,11 @@ Public Class OsszehasonlitasTeszt
     ''' <summary>A click on a board label or arrow, which have no PerformClick.</summary>
     Private Sub Kattint(ByVal c As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    Private Sub Ujrahasonlit(ByVal g As Szinkronizalas.Form9)
+        g.Button3.PerformClick()
+        Assert.True(Var(Function() g.Button3.Enabled AndAlso Not g.Panel4.Visible))
     End Sub
 
     ''' <summary>
@@ -104,6 +110,26 @@ Public Class OsszehasonlitasTeszt
                                   Assert.Equal("c.txt", g.HoverLabel3.Text)
                                   Assert.StartsWith("a.txt       Módosítva: 2024.05.02.", g.BSlotLabel1.Text)
                               End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub PontotTartalmazoMappaIsOsszehasonlitodik()
+        Futtat(Sub() Hasonlit(Sub(g)
+                                  Directory.Move(bal, bal & ".d")
+                                  Mappat(g, g.Button1, bal & ".d")
+                                  Ujrahasonlit(g)
+                                  Assert.Equal({"a.txt->a.txt", "b.txt->", "<-c.txt"}, Tabla(g))
+                              End Sub))
+    End Sub
+
+    ''' <summary>"*.*" also lists a file name without a dot, which no filter ending keeps.</summary>
+    <Fact>
+    Public Sub PontNelkuliFajlnevTipusszurovelIsOsszehasonlitodik()
+        Futtat(Sub() Hasonlit(Sub(g)
+                                  File.WriteAllText(bal & "/Makefile", "m")
+                                  Ujrahasonlit(g)
+                                  Assert.Equal({"a.txt->a.txt", "b.txt->", "<-c.txt"}, Tabla(g))
+                              End Sub, {"*.txt|True", "*.*|True"}))
     End Sub
 
     <Fact>
