@@ -6,7 +6,8 @@ Partial Public Class Form9
     End Sub
     Private Sub VScrollBar2_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles VScrollBar2.Scroll
         ' Keeps the left bar at the same position as the right so both lists scroll together.
-        val = VScrollBar2.Value
+        ' Scroll comes before the bar takes its new value, so that value is read from e.
+        val = e.NewValue
         VScrollBar1.Value = CInt(val)
         RefreshBoard()
     End Sub
@@ -172,7 +173,7 @@ Partial Public Class Form9
 
         _currentIndex = 0
         ' A later repeat of an earlier extension is removed by shifting the rest one slot left,
-        ' and _tempName is reduced to match.
+        ' and _tempName is reduced to match; the slot is then checked again for what moved in.
         Do Until vege(_currentIndex) = ""
 
             talalt = False
@@ -190,6 +191,7 @@ Partial Public Class Form9
                     y = y + 1
                 Loop
                 vege(y) = ""
+                _currentIndex = _currentIndex - 1
             End If
 
             _currentIndex = _currentIndex + 1

@@ -226,7 +226,8 @@ hiba:
 
 
     Private Sub VScrollBar1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScrollBar1.Scroll
-        val = VScrollBar1.Value
+        ' Scroll comes before the bar takes its new value, so that value is read from e.
+        val = e.NewValue
         ' The right bar always follows the left one, so both sides show the same rows.
         VScrollBar2.Value = val
         RefreshBoard()
@@ -283,8 +284,9 @@ hiba:
         ' skipped.
         On Error Resume Next
         ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
-        ' Here Button3 depends on the two lists having equal counts, not on both selections.
-        If ListBox1.Items.Count = ListBox2.Items.Count Then Button3.Enabled = True Else Button3.Enabled = False
+        ' Here Button3 depends on the two lists having equal, non-zero counts, not on both
+        ' selections.
+        If ListBox1.Items.Count = ListBox2.Items.Count And ListBox1.Items.Count > 0 Then Button3.Enabled = True Else Button3.Enabled = False
 
         ListBox1.SelectedIndex = 0
     End Sub
@@ -292,7 +294,7 @@ hiba:
     Private Sub Button6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button6.Click
         On Error Resume Next
         ListBox2.Items.RemoveAt(ListBox2.SelectedIndex)
-        If ListBox1.Items.Count = ListBox2.Items.Count Then Button3.Enabled = True Else Button3.Enabled = False
+        If ListBox1.Items.Count = ListBox2.Items.Count And ListBox1.Items.Count > 0 Then Button3.Enabled = True Else Button3.Enabled = False
         ListBox2.SelectedIndex = 0
     End Sub
 

@@ -192,8 +192,8 @@ Hiba:
         ' errors are skipped.
         On Error Resume Next
         ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
-        ' This check compares only the counts, not the selections.
-        If ListBox1.Items.Count = ListBox2.Items.Count Then
+        ' This check compares only the counts, not the selections, and needs a folder on each side.
+        If ListBox1.Items.Count = ListBox2.Items.Count And ListBox1.Items.Count > 0 Then
             Button3.Enabled = True
         Else
             Button3.Enabled = False
@@ -233,7 +233,7 @@ Hiba:
     Private Sub TörlésToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles TörlésToolStripMenuItem1.Click
         On Error Resume Next
         ListBox2.Items.RemoveAt(ListBox2.SelectedIndex)
-        If ListBox1.Items.Count = ListBox2.Items.Count Then
+        If ListBox1.Items.Count = ListBox2.Items.Count And ListBox1.Items.Count > 0 Then
             Button3.Enabled = True
         Else
             Button3.Enabled = False
