@@ -99,6 +99,32 @@ Public Class OsszehasonlitasTeszt
                               End Sub))
     End Sub
 
+    ''' <summary>Two right-side files, the first of them kept on the left.</summary>
+    <Fact>
+    Public Sub TobbJobbOldaliFajlTorleseAMegmaradoSorUtanIsAKijeloltetTorli()
+        Futtat(Sub() Hasonlit(Sub(g)
+                                  Kattint(g.HoverLabel1)
+                                  Kattint(g.HoverLabel3)
+                                  MsgBoxValasz(DialogResult.Yes)
+                                  Kattint(g.PictureBox4)
+                                  Assert.Equal({"a.txt->", "b.txt->", ""}, Tabla(g))
+                              End Sub))
+    End Sub
+
+    ''' <summary>With the right-arrow rows hidden, c.txt is the first shown row.</summary>
+    <Fact>
+    Public Sub ElrejtettSorokMelleAKijeloltSorTorlodik()
+        Futtat(Sub() Hasonlit(Sub(g)
+                                  Kattint(g.PictureBox1)
+                                  Kattint(g.HoverLabel1)
+                                  MsgBoxValasz(DialogResult.Yes)
+                                  Kattint(g.PictureBox4)
+                                  Assert.False(File.Exists(jobb & "/c.txt"))
+                                  Kattint(g.PictureBox1)
+                                  Assert.Equal({"a.txt->a.txt", "b.txt->", ""}, Tabla(g))
+                              End Sub))
+    End Sub
+
     ''' <summary>c.txt is deleted after the compare; hovering it and showing the dates go on.</summary>
     <Fact>
     Public Sub AzOsszehasonlitasUtanToroltFajlAdatainakMutatasaNemAllMeg()
