@@ -6,7 +6,8 @@ Partial Public Class Form9
     End Sub
     Private Sub VScrollBar2_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles VScrollBar2.Scroll
         ' Keeps the left bar at the same position as the right so both lists scroll together.
-        val = VScrollBar2.Value
+        ' Scroll comes before the bar takes its new value, so that value is read from e.
+        val = e.NewValue
         VScrollBar1.Value = CInt(val)
         RefreshBoard()
     End Sub
@@ -172,7 +173,7 @@ Partial Public Class Form9
 
         _currentIndex = 0
         ' A later repeat of an earlier extension is removed by shifting the rest one slot left,
-        ' and _tempName is reduced to match.
+        ' and _tempName is reduced to match; the slot is then checked again for what moved in.
         Do Until vege(_currentIndex) = ""
 
             talalt = False
@@ -190,6 +191,7 @@ Partial Public Class Form9
                     y = y + 1
                 Loop
                 vege(y) = ""
+                _currentIndex = _currentIndex - 1
             End If
 
             _currentIndex = _currentIndex + 1
@@ -197,19 +199,20 @@ Partial Public Class Form9
 
 
         talalte = False
-        ' A path containing a dot anywhere skips the folder scan for that side.
+        ' A path containing a dot anywhere is taken for a file and not scanned, unless it is an
+        ' existing folder.
         Do Until Len(masol2) = 0
             If masol2.Substring(0, 1) = "." Then talalte = True
             masol2 = masol2.Substring(1)
         Loop
-        If talalte = False Then mappa(masol22)
+        If talalte = False Or My.Computer.FileSystem.DirectoryExists(masol22) Then mappa(masol22)
 
         talalte = False
         Do Until Len(masol3) = 0
             If masol3.Substring(0, 1) = "." Then talalte = True
             masol3 = masol3.Substring(1)
         Loop
-        If talalte = False Then mappa1(masol33)
+        If talalte = False Or My.Computer.FileSystem.DirectoryExists(masol33) Then mappa1(masol33)
 
         ' Set last, after both sides have been scanned.
         Status(0) = "VEG"
@@ -328,7 +331,7 @@ Partial Public Class Form9
             ee = ListBox5.Items.Item(_currentIndex).ToString.ToLower.Substring(0, Len(ListBox5.Items.Item(_currentIndex)) - 2)
             e1 = ee
             y = ""
-            Do Until ee.Substring(Len(ee) - 1) = "."
+            Do Until ee = "" OrElse ee.Substring(Len(ee) - 1) = "."
                 y = ee.Substring(Len(ee) - 1) & y
                 ee = ee.Substring(0, Len(ee) - 1)
 
@@ -339,7 +342,7 @@ Partial Public Class Form9
             Do Until vege(zz) = ""
                 ' An item stays only if its lowercased name ends with one of the vege entries,
                 ' which are lowercased at compare time.
-                If vege(zz).ToLower = e1.Substring(Len(e1) - Len(vege(zz))) Then
+                If vege(zz).ToLower = Strings.Right(e1, Len(vege(zz))) Then
                     talalt = True
                     Exit Do
                 End If
@@ -366,7 +369,7 @@ Partial Public Class Form9
             ee = ListBox3.Items.Item(_currentIndex).ToString.ToLower.Substring(0, Len(ListBox3.Items.Item(_currentIndex)) - 2)
             e1 = ee
             y = ""
-            Do Until ee.Substring(Len(ee) - 1) = "."
+            Do Until ee = "" OrElse ee.Substring(Len(ee) - 1) = "."
                 y = ee.Substring(Len(ee) - 1) & y
                 ee = ee.Substring(0, Len(ee) - 1)
             Loop
@@ -374,7 +377,7 @@ Partial Public Class Form9
             Dim zz As Double = 0
             Dim talalt As Boolean = False
             Do Until vege(zz) = ""
-                If vege(zz).ToLower = e1.Substring(Len(e1) - Len(vege(zz))) Then
+                If vege(zz).ToLower = Strings.Right(e1, Len(vege(zz))) Then
                     talalt = True
                     Exit Do
                 End If

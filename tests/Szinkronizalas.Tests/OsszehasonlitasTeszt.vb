@@ -8,9 +8,10 @@ Public Class OsszehasonlitasTeszt
     ''' <summary>
     ''' bal holds a newer a.txt and b.txt, jobb an older a.txt and c.txt. Form9 is opened from the
     ''' main window, its Button1 and Button2 take the folders from the folder dialog, and Button3
-    ''' compares them; the window is handed to teszt and closed afterwards.
+    ''' compares them; the window is handed to teszt and closed afterwards. With szurok the type
+    ''' filters are used.
     ''' </summary>
-    Private Sub Hasonlit(ByVal teszt As Action(Of Szinkronizalas.Form9))
+    Private Sub Hasonlit(ByVal teszt As Action(Of Szinkronizalas.Form9), Optional ByVal szurok As String() = Nothing)
         Directory.CreateDirectory(bal)
         Directory.CreateDirectory(jobb)
         File.WriteAllText(bal & "/a.txt", "uj")
@@ -19,8 +20,8 @@ Public Class OsszehasonlitasTeszt
         File.WriteAllText(jobb & "/c.txt", "c")
         File.SetLastWriteTime(bal & "/a.txt", New DateTime(2024, 5, 2, 10, 0, 0))
         File.SetLastWriteTime(jobb & "/a.txt", New DateTime(2024, 5, 1, 10, 0, 0))
-        Dim f = Ablak({}, {})
-        f.CheckBox2.Checked = False
+        Dim f = Ablak(If(szurok, {}), {})
+        f.CheckBox2.Checked = szurok IsNot Nothing
         f.Button13.PerformClick()
         Dim g = Szinkronizalas.My.MyProject.Forms.Form9
         Mappat(g, g.Button1, bal)
@@ -41,6 +42,11 @@ Public Class OsszehasonlitasTeszt
     ''' <summary>A click on a board label or arrow, which have no PerformClick.</summary>
     Private Sub Kattint(ByVal c As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    Private Sub Ujrahasonlit(ByVal g As Szinkronizalas.Form9)
+        g.Button3.PerformClick()
+        Assert.True(Var(Function() g.Button3.Enabled AndAlso Not g.Panel4.Visible))
     End Sub
 
     ''' <summary>
@@ -91,6 +97,65 @@ Public Class OsszehasonlitasTeszt
                                   g.Button4.PerformClick()
                                   Assert.True(Var(Function() g.Button3.Enabled AndAlso Not g.Panel4.Visible, 5))
                               End Sub))
+    End Sub
+
+    ''' <summary>Two right-side files, the first of them kept on the left.</summary>
+    <Fact>
+    Public Sub TobbJobbOldaliFajlTorleseAMegmaradoSorUtanIsAKijeloltetTorli()
+        Futtat(Sub() Hasonlit(Sub(g)
+                                  Kattint(g.HoverLabel1)
+                                  Kattint(g.HoverLabel3)
+                                  MsgBoxValasz(DialogResult.Yes)
+                                  Kattint(g.PictureBox4)
+                                  Assert.Equal({"a.txt->", "b.txt->", ""}, Tabla(g))
+                              End Sub))
+    End Sub
+
+    ''' <summary>With the right-arrow rows hidden, c.txt is the first shown row.</summary>
+    <Fact>
+    Public Sub ElrejtettSorokMelleAKijeloltSorTorlodik()
+        Futtat(Sub() Hasonlit(Sub(g)
+                                  Kattint(g.PictureBox1)
+                                  Kattint(g.HoverLabel1)
+                                  MsgBoxValasz(DialogResult.Yes)
+                                  Kattint(g.PictureBox4)
+                                  Assert.False(File.Exists(jobb & "/c.txt"))
+                                  Kattint(g.PictureBox1)
+                                  Assert.Equal({"a.txt->a.txt", "b.txt->", ""}, Tabla(g))
+                              End Sub))
+    End Sub
+
+    ''' <summary>c.txt is deleted after the compare; hovering it and showing the dates go on.</summary>
+    <Fact>
+    Public Sub AzOsszehasonlitasUtanToroltFajlAdatainakMutatasaNemAllMeg()
+        Futtat(Sub() Hasonlit(Sub(g)
+                                  File.Delete(jobb & "/c.txt")
+                                  GetType(Control).GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g.HoverLabel3, {New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0)})
+                                  Assert.Equal("", g.folyamat.Text)
+                                  g.MmmmMenuItem.PerformClick()
+                                  Assert.Equal("c.txt", g.HoverLabel3.Text)
+                                  Assert.StartsWith("a.txt       Módosítva: 2024.05.02.", g.BSlotLabel1.Text)
+                              End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub PontotTartalmazoMappaIsOsszehasonlitodik()
+        Futtat(Sub() Hasonlit(Sub(g)
+                                  Directory.Move(bal, bal & ".d")
+                                  Mappat(g, g.Button1, bal & ".d")
+                                  Ujrahasonlit(g)
+                                  Assert.Equal({"a.txt->a.txt", "b.txt->", "<-c.txt"}, Tabla(g))
+                              End Sub))
+    End Sub
+
+    ''' <summary>"*.*" also lists a file name without a dot, which no filter ending keeps.</summary>
+    <Fact>
+    Public Sub PontNelkuliFajlnevTipusszurovelIsOsszehasonlitodik()
+        Futtat(Sub() Hasonlit(Sub(g)
+                                  File.WriteAllText(bal & "/Makefile", "m")
+                                  Ujrahasonlit(g)
+                                  Assert.Equal({"a.txt->a.txt", "b.txt->", "<-c.txt"}, Tabla(g))
+                              End Sub, {"*.txt|True", "*.*|True"}))
     End Sub
 
     <Fact>
