@@ -300,10 +300,8 @@ vvvv:
         ' The recursive directory list covers every level, so the top directory is handled above
         ' and only its descendants are handled here.
         d = My.Computer.FileSystem.GetDirectories(directory, FileIO.SearchOption.SearchAllSubDirectories)
-        ' Nothing stops this loop at d.Count. When d.Item(i) runs past the last directory, the
-        ' error jumps to vvvvvvvvv, which ends the scan. At most 1001 subdirectories are read. A
-        ' failing GetDirectories also lands there, leaving only the top-level matches.
-        For i = 0 To 1000 Step 1
+        ' A failing GetDirectories jumps to vvvvvvvvv, leaving only the top-level matches.
+        For i = 0 To d.Count - 1 Step 1
             If IsPaused = False Then
                 For j = 0 To CopiedBytes - 1
                     storage1 = d.Item(i)

@@ -58,6 +58,11 @@ Public Class SzinkronTeszt
         Futtat(Sub()
                    Forrasfa()
                    File.WriteAllText(forras & "/ot.exe", "ot")
+                   ' More than 1001 subfolders: every one is scanned.
+                   For i = 1 To 1002
+                       Directory.CreateDirectory(forras & "/mappa/sok/" & i)
+                       File.WriteAllText(forras & "/mappa/sok/" & i & "/x.txt", "x")
+                   Next
                    Dim f = Ablak({"*.txt|True", "*.doc;*.pdf;|True", "*.exe|False"}, {"Mappa|True|" & forras & "/mappa¤", "Fájl|True|" & forras & "/egy.txt¤" & forras & "/ot.exe¤"})
                    For Each mod_ In {(True, False), (False, True), (True, True), (False, False)}
                        f.ForwardModeItem.Checked = mod_.Item1
@@ -69,6 +74,7 @@ Public Class SzinkronTeszt
                        Assert.True(File.Exists(hova & "/mappa/al/harom.doc"))
                        Assert.False(File.Exists(hova & "/mappa/al/negy.exe"))
                        Assert.False(File.Exists(hova & "/ot.exe"))
+                       Assert.Equal(1002, Directory.GetFiles(hova & "/mappa/sok", "*", SearchOption.AllDirectories).Length)
                        ' files.txt lists each copied file once.
                        Dim lista = File.ReadAllText("C:/Program Files/zenmevex/files.txt")
                        Assert.Equal(1, lista.Split("|"c).Count(Function(x) x = hova & "/egy.txt"))
