@@ -49,7 +49,7 @@ Partial Public Class Form1
         For sd1 As Integer = 1 To _fileList.Count
             RetryText = _fileList(sd1)
             ' The +1 drops the leading backslash, so the path is mymag plus the part below mit,
-            ' e.g. dir/2\a.jpg, as in smappamasolf.
+            ' e.g. dir/2\a.jpg.
             TempText = mymag & "/" & _fileList(sd1).ToString.Substring(Len(mit) + 1)
             UploadFileFtp(TempText, RetryText)
             ' Stops at the first file after which hiba is True, so later files are not sent.
@@ -72,11 +72,11 @@ Partial Public Class Form1
         ' every file is written beneath them.
         smappasit(almappa & "/" & mymag, sftp)
         For Each almappa1 As String In My.Computer.FileSystem.GetDirectories(mit, FileIO.SearchOption.SearchAllSubDirectories)
-            smappasit(almappa & "/" & mymag & "/" & almappa1.Substring(Len(mit) + 1), sftp)
+            smappasit(almappa & "/" & mymag & "/" & almappa1.Substring(Len(mit) + 1).Replace(Elvalaszto, "/"), sftp)
         Next
         For sd1 As Integer = 1 To _fileList.Count
             RetryText = _fileList(sd1)
-            TempText = _fileList(sd1).ToString.Substring(Len(mit) + 1)
+            TempText = _fileList(sd1).ToString.Substring(Len(mit) + 1).Replace(Elvalaszto, "/")
             UploadFileSftp(TempText, RetryText, mymag, sftp)
             If hiba = True Then
                 Exit Sub
