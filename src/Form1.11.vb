@@ -207,7 +207,7 @@ Partial Public Class Form1
                             kiment = kiment & targetPath & "|"
                         Case 2
                             FileCopy(targetPath, sourcePath)
-                            kiment = kiment & targetPath & "|"
+                            kiment = kiment & sourcePath & "|"
                         Case 3
                             Exit Sub
                     End Select

@@ -87,11 +87,11 @@ Public Class SzinkronTeszt
         Futtat(Sub()
                    Forrasfa()
                    File.WriteAllText(forras & "/ket.txt", "ket")
-                   Dim f = Ablak({}, {"Fájlok|True|" & forras & "/egy.txt¤" & forras & "/ket.txt¤"})
+                   Dim f = Ablak({}, {"Fájlok|True|" & forras & "/egy.txt¤" & forras & "/ket.txt¤" & forras & "/mappa¤"})
                    f.CheckBox2.Checked = False
                    f.RareMenuItem.Checked = False
                    Masol(f, cel)
-                   For Each nev In {"/egy.txt", "/ket.txt"}
+                   For Each nev In {"/egy.txt", "/ket.txt", "/mappa/ketto.pdf"}
                        File.WriteAllText(cel & nev, "uj")
                        File.SetLastWriteTime(cel & nev, DateTime.Now.AddHours(1))
                    Next
@@ -108,6 +108,9 @@ Public Class SzinkronTeszt
                    Assert.Contains("újabb", kerdes)
                    Assert.Equal("uj", File.ReadAllText(forras & "/egy.txt"))
                    Assert.Equal("uj", File.ReadAllText(forras & "/ket.txt"))
+                   ' files.txt names the file written: the source, in a folder too.
+                   Assert.Equal("uj", File.ReadAllText(forras & "/mappa/ketto.pdf"))
+                   Assert.Contains(forras & "/mappa/ketto.pdf|", File.ReadAllText("C:/Program Files/zenmevex/files.txt"))
                End Sub)
     End Sub
 
