@@ -62,6 +62,11 @@ Public Class SzinkronTeszt
         Futtat(Sub()
                    Forrasfa()
                    File.WriteAllText(forras & "/ot.exe", "ot")
+                   ' More than 1001 subfolders: every one is scanned.
+                   For i = 1 To 1002
+                       Directory.CreateDirectory(forras & "/mappa/sok/" & i)
+                       File.WriteAllText(forras & "/mappa/sok/" & i & "/x.txt", "x")
+                   Next
                    ' "*.doc" three times in a row: the folder's files are each taken once.
                    Dim f = Ablak({"*.txt|True", "*.doc|True", "*.doc|True", "*.doc;*.pdf;|True", "*.exe|False"}, {"Mappa|True|" & forras & "/mappa¤", "Fájl|True|" & forras & "/egy.txt¤" & forras & "/ot.exe¤"})
                    For Each mod_ In {(True, False), (False, True), (True, True), (False, False)}
@@ -74,7 +79,8 @@ Public Class SzinkronTeszt
                        Assert.True(File.Exists(hova & "/mappa/al/harom.doc"))
                        Assert.False(File.Exists(hova & "/mappa/al/negy.exe"))
                        Assert.False(File.Exists(hova & "/ot.exe"))
-                       Assert.Equal(2, f.ProgressBar2.Maximum)
+                       Assert.Equal(1004, f.ProgressBar2.Maximum)
+                       Assert.Equal(1002, Directory.GetFiles(hova & "/mappa/sok", "*", SearchOption.AllDirectories).Length)
                        ' files.txt lists each copied file once.
                        Dim lista = File.ReadAllText("C:/Program Files/zenmevex/files.txt")
                        Assert.Equal(1, lista.Split("|"c).Count(Function(x) x = hova & "/egy.txt"))
@@ -112,11 +118,11 @@ Public Class SzinkronTeszt
         Futtat(Sub()
                    Forrasfa()
                    File.WriteAllText(forras & "/ket.txt", "ket")
-                   Dim f = Ablak({}, {"Fájlok|True|" & forras & "/egy.txt¤" & forras & "/ket.txt¤"})
+                   Dim f = Ablak({}, {"Fájlok|True|" & forras & "/egy.txt¤" & forras & "/ket.txt¤" & forras & "/mappa¤"})
                    f.CheckBox2.Checked = False
                    f.RareMenuItem.Checked = False
                    Masol(f, cel)
-                   For Each nev In {"/egy.txt", "/ket.txt"}
+                   For Each nev In {"/egy.txt", "/ket.txt", "/mappa/ketto.pdf"}
                        File.WriteAllText(cel & nev, "uj")
                        File.SetLastWriteTime(cel & nev, DateTime.Now.AddHours(1))
                    Next
@@ -133,6 +139,9 @@ Public Class SzinkronTeszt
                    Assert.Contains("újabb", kerdes)
                    Assert.Equal("uj", File.ReadAllText(forras & "/egy.txt"))
                    Assert.Equal("uj", File.ReadAllText(forras & "/ket.txt"))
+                   ' files.txt names the file written: the source, in a folder too.
+                   Assert.Equal("uj", File.ReadAllText(forras & "/mappa/ketto.pdf"))
+                   Assert.Contains(forras & "/mappa/ketto.pdf|", File.ReadAllText("C:/Program Files/zenmevex/files.txt"))
                End Sub)
     End Sub
 
