@@ -140,7 +140,8 @@ Partial Public Class Form1
                             masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                             talalte = False
                             ' A dot in the last part of the path sets talalte, and such a path
-                            ' takes the file branch; a dot in a parent folder name does not.
+                            ' takes the file branch unless it is an existing folder; a dot in a
+                            ' parent folder name does not.
                             Do While Len(masol2) <> 0
                                 If masol2.Substring(0, 1) = "." Then
                                     talalte = True
@@ -148,7 +149,7 @@ Partial Public Class Form1
                                 masol2 = masol2.Substring(1)
 
                             Loop
-                            If talalte = True Then
+                            If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                                 masolnev = masol1
                                 ' InStr is 1-based and Substring 0-based, so each pass drops
                                 ' everything up to and including the first backslash. Example:
@@ -270,7 +271,7 @@ Partial Public Class Form1
                                 masol2 = masol2.Substring(1)
 
                             Loop
-                            If talalte = True Then
+                            If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                                 masolnev = masol1
                                 Do While InStr(masolnev, Elvalaszto) <> 0
                                     masolnev = masolnev.Substring(InStr(masolnev, Elvalaszto))
@@ -371,7 +372,7 @@ Partial Public Class Form1
                                 masol2 = masol2.Substring(1)
 
                             Loop
-                            If talalte = True Then
+                            If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                                 masolnev = masol1
                                 Do While InStr(masolnev, Elvalaszto) <> 0
                                     masolnev = masolnev.Substring(InStr(masolnev, Elvalaszto))
@@ -489,7 +490,7 @@ Partial Public Class Form1
                                 masol2 = masol2.Substring(1)
 
                             Loop
-                            If talalte = True Then
+                            If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                                 masolnev = masol1
                                 Do While InStr(masolnev, Elvalaszto) <> 0
                                     masolnev = masolnev.Substring(InStr(masolnev, Elvalaszto))

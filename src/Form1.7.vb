@@ -143,14 +143,15 @@ Partial Public Class Form1
                                 masol2 = masol1.Substring(InStrRev(masol1, Elvalaszto))
                                 talalte = False
                                 ' A dot in the last part of the path sends it down the single-file
-                                ' branch; a dot in a parent folder name does not.
+                                ' branch unless it is an existing folder; a dot in a parent folder
+                                ' name does not.
                                 Do Until Len(masol2) = 0
                                     If masol2.Substring(0, 1) = "." Then
                                         talalte = True
                                     End If
                                     masol2 = masol2.Substring(1)
                                 Loop
-                                If talalte = True Then
+                                If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                                     filen = masol1
                                     ' InStr is 1-based, so Substring(InStr(...)) drops everything
                                     ' up to and including the backslash; this repeats until no
@@ -190,9 +191,9 @@ Partial Public Class Form1
                                     ' connection per archive.
                                     feltoltfiles(filename2, sftp)
                                 Else
-                                    ' A path whose last part has no dot is packed as a folder, and
-                                    ' the archive takes the folder name plus ".zip". Example:
-                                    ' "D:\Docs" gives filename & "\Docs.zip".
+                                    ' A folder, or a path whose last part has no dot, is packed as a
+                                    ' folder, and the archive takes the folder name plus ".zip".
+                                    ' Example: "D:\Docs" gives filename & "\Docs.zip".
                                     filen = masol1
                                     Do Until InStr(filen, Elvalaszto) = 0
                                         filen = filen.Substring(InStr(filen, Elvalaszto))
@@ -240,7 +241,7 @@ Partial Public Class Form1
                                     End If
                                     masol2 = masol2.Substring(1)
                                 Loop
-                                If talalte = True Then
+                                If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                                     filen = masol1
                                     Do Until InStr(filen, Elvalaszto) = 0
                                         filen = filen.Substring(InStr(filen, Elvalaszto))
@@ -306,7 +307,7 @@ Partial Public Class Form1
                                     End If
                                     masol2 = masol2.Substring(1)
                                 Loop
-                                If talalte = True Then
+                                If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                                     filen = masol1
                                     Do Until InStr(filen, Elvalaszto) = 0
                                         filen = filen.Substring(InStr(filen, Elvalaszto))
@@ -389,7 +390,7 @@ Partial Public Class Form1
                                     End If
                                     masol2 = masol2.Substring(1)
                                 Loop
-                                If talalte = True Then
+                                If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                                     filen = masol1
                                     Do Until InStr(filen, Elvalaszto) = 0
                                         filen = filen.Substring(InStr(filen, Elvalaszto))
@@ -530,7 +531,7 @@ Partial Public Class Form1
                                 End If
                                 masol2 = masol2.Substring(1)
                             Loop
-                            If talalte = True Then
+                            If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                                 filen = masol1
                                 Do Until InStr(filen, Elvalaszto) = 0
                                     filen = filen.Substring(InStr(filen, Elvalaszto))
@@ -590,7 +591,7 @@ Partial Public Class Form1
                                 End If
                                 masol2 = masol2.Substring(1)
                             Loop
-                            If talalte = True Then
+                            If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                                 filen = masol1
                                 Do Until InStr(filen, Elvalaszto) = 0
                                     filen = filen.Substring(InStr(filen, Elvalaszto))
@@ -753,7 +754,7 @@ vege:       MsgBox(Err.Description)
                                     End If
                                     masol2 = masol2.Substring(1)
                                 Loop
-                                If talalte = True Then
+                                If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                                     filen = masol1
                                     Do Until InStr(filen, Elvalaszto) = 0
                                         filen = filen.Substring(InStr(filen, Elvalaszto))
@@ -820,7 +821,7 @@ vege:       MsgBox(Err.Description)
                                     End If
                                     masol2 = masol2.Substring(1)
                                 Loop
-                                If talalte = True Then
+                                If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                                     filen = masol1
                                     Do Until InStr(filen, Elvalaszto) = 0
                                         filen = filen.Substring(InStr(filen, Elvalaszto))
@@ -886,7 +887,7 @@ vege:       MsgBox(Err.Description)
                                     End If
                                     masol2 = masol2.Substring(1)
                                 Loop
-                                If talalte = True Then
+                                If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                                     filen = masol1
                                     Do Until InStr(filen, Elvalaszto) = 0
                                         filen = filen.Substring(InStr(filen, Elvalaszto))
@@ -963,7 +964,7 @@ vege:       MsgBox(Err.Description)
                                     End If
                                     masol2 = masol2.Substring(1)
                                 Loop
-                                If talalte = True Then
+                                If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                                     filen = masol1
                                     Do Until InStr(filen, Elvalaszto) = 0
                                         filen = filen.Substring(InStr(filen, Elvalaszto))
@@ -1099,7 +1100,7 @@ vege:       MsgBox(Err.Description)
                                 End If
                                 masol2 = masol2.Substring(1)
                             Loop
-                            If talalte = True Then
+                            If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                                 filen = masol1
                                 Do Until InStr(filen, Elvalaszto) = 0
                                     filen = filen.Substring(InStr(filen, Elvalaszto))
@@ -1159,7 +1160,7 @@ vege:       MsgBox(Err.Description)
                                 End If
                                 masol2 = masol2.Substring(1)
                             Loop
-                            If talalte = True Then
+                            If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
                                 filen = masol1
                                 Do Until InStr(filen, Elvalaszto) = 0
                                     filen = filen.Substring(InStr(filen, Elvalaszto))

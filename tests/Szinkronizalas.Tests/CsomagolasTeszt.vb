@@ -95,7 +95,7 @@ Public Class CsomagolasTeszt
                    Forrasfa()
                    Directory.CreateDirectory(forras & "/v1.0/doboz")
                    File.WriteAllText(forras & "/v1.0/doboz/negy.txt", "negy")
-                   Dim f = Ablak({}, {"Munka|True|" & forras & "/mappa¤" & forras & "/v1.0/doboz¤"})
+                   Dim f = Ablak({}, {"Munka|True|" & forras & "/mappa¤" & forras & "/v1.0/doboz¤" & forras & "/v1.0¤"})
                    f.CheckBox2.Checked = False
                    f.GzipMenuItem.PerformClick()
                    MappaValasz(f.FolderBrowserDialog1, cel)
@@ -103,6 +103,7 @@ Public Class CsomagolasTeszt
                    Assert.True(Var(Function() f.MenuStrip1.Enabled AndAlso Not f.Panel4.Visible))
                    Assert.Equal({"mappa", "mappa/al", "mappa/al/harom.doc", "mappa/ketto.txt"}, Tartalom(cel & "/mappa.tar"))
                    Assert.Equal({"doboz", "doboz/negy.txt"}, Tartalom(cel & "/doboz.tar"))
+                   Assert.Equal({"v1.0", "v1.0/doboz", "v1.0/doboz/negy.txt"}, Tartalom(cel & "/v1.0.tar"))
                End Sub)
     End Sub
 

@@ -44,6 +44,8 @@ Public Class MentesTeszt
         Assert.Null(Uzenet())
         Assert.True(f.MenuStrip1.Enabled)
         Assert.False(f.Panel5.Visible)
+        ' A user's next click comes after the worker's completion; the test waits for it too.
+        Assert.True(Var(Function() Not f.SyncWorker.IsBusy AndAlso Not f.ProcessWorker.IsBusy))
     End Sub
 
     <Fact>
