@@ -1,4 +1,4 @@
-' Stand-in for two members of the VB runtime's My.Computer.Network (GAPS 0): under Mono,
+' Stand-in for two members of the VB runtime's My.Computer.Network: under Mono,
 ' UploadFile and DownloadFile given an "ftp://user:password@host/..." address with an empty user
 ' name and password log in as anonymous. This Network hands the address's user and password on to
 ' the runtime's own members; all else is the runtime's Network.

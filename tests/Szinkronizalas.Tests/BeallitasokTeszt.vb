@@ -1,4 +1,4 @@
-''' <summary>Issue 2: the main window opens with its saved settings and saves them back.</summary>
+''' <summary>The main window opens with its saved settings and saves them back.</summary>
 Public Class BeallitasokTeszt
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>Issue 5: packing into archives with 7-Zip, and the kicsomagol unpack window.</summary>
+''' <summary>Packing into archives with 7-Zip, and the kicsomagol unpack window.</summary>
 Public Class CsomagolasTeszt
     Private ReadOnly forras As String = Path.Combine(Mappa, "forras")
     Private ReadOnly cel As String = Path.Combine(Mappa, "cel")

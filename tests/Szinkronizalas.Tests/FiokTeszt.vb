@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 8: accounts on the maker's server (ftp.example, folder /srv/zenmevex/Szinkronizalas) and
+''' Accounts on the maker's server (ftp.example, folder /srv/zenmevex/Szinkronizalas) and
 ''' on an own SFTP server (the test account, folder h7fiok in its home). A dialog is worked from a
 ''' timer that runs inside its modal loop, and a message box is read and closed the same way.
 ''' </summary>

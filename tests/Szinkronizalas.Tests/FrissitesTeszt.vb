@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Threading
 
 ''' <summary>
-''' Issue 10: first start, updates, autostart, tray, Kilépés, Backup Maker and the small menus.
+''' First start, updates, autostart, tray, Kilépés, Backup Maker and the small menus.
 ''' The first start and Kilépés end the program (End), so they run it as its own process and
 ''' answer it through the X display with xdotool.
 ''' </summary>

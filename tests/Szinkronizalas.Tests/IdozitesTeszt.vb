@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 7: the scheduled backup. Form7 sets it, Timer1's timer1ellen runs it, and at start a
+''' The scheduled backup. Form7 sets it, Timer1's timer1ellen runs it, and at start a
 ''' missed backup is offered by Form8 (from the STARTING worker).
 ''' </summary>
 Public Class IdozitesTeszt

@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' Issue 9: sending files to other users and receiving them. The maker's server is the stand-in
+''' Sending files to other users and receiving them. The maker's server is the stand-in
 ''' FTP account zenmevex (folder /srv/zenmevex/Szinkronizalas); the own SFTP account is szinkteszt.
 ''' User and file names carry the test process's id, so other runs do not meet them there.
 ''' </summary>

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Issue 4: the FTP and SFTP backups to the stand-in servers (account szinkteszt).</summary>
+''' <summary>The FTP and SFTP backups to the stand-in servers (account szinkteszt).</summary>
 Public Class MentesTeszt
     Private Const Otthon As String = "/srv/szinkteszt"
     Private ReadOnly forras As String = Path.Combine(Mappa, "forras")

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Issue 6: the two-folder compare window (Form9), opened by the main window's Button13.</summary>
+''' <summary>The two-folder compare window (Form9), opened by the main window's Button13.</summary>
 Public Class OsszehasonlitasTeszt
     Private ReadOnly bal As String = Path.Combine(Mappa, "bal")
     Private ReadOnly jobb As String = Path.Combine(Mappa, "jobb")

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Issue 3: the three lists, copying into a folder in the four modes, and Form5.</summary>
+''' <summary>The three lists, copying into a folder in the four modes, and Form5.</summary>
 Public Class SzinkronTeszt
     Private ReadOnly forras As String = Path.Combine(Mappa, "forras")
     Private ReadOnly cel As String = Path.Combine(Mappa, "cel")
