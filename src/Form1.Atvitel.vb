@@ -305,14 +305,14 @@ hibs:
             Hide()
             timer2enabled = False
         End If
-        If ForwardWorker.IsBusy = False And ReverseWorker.IsBusy = False And CombinedWorker.IsBusy = False And DefaultWorker.IsBusy = False And Worker5.IsBusy = False And UpdateWorker.IsBusy = False And Worker7.IsBusy = False Then
+        If NewerWorker.IsBusy = False And OlderWorker.IsBusy = False And CombinedWorker.IsBusy = False And DefaultWorker.IsBusy = False And Worker5.IsBusy = False And UpdateWorker.IsBusy = False And Worker7.IsBusy = False Then
             If BWale.IsBusy = False And Form9.SyncWorker.IsBusy = False And Form9.SecondWorker.IsBusy = False And kapfile.BW1.IsBusy = False And kapfile.BW2.IsBusy = False And kicsomagol.BW1.IsBusy = False Then
 
                 ' Counts only ticks where no worker is busy; after 200 such ticks timer1ellen runs
                 ' and the count restarts.
-                tttimer1 = tttimer1 + 1
-                If tttimer1 >= 200 Then
-                    tttimer1 = 0
+                IdleTicks = IdleTicks + 1
+                If IdleTicks >= 200 Then
+                    IdleTicks = 0
                     timer1ellen()
                 End If
             End If
@@ -337,7 +337,7 @@ hibs:
             ' Subtracting instead of zeroing keeps the 60000-tick period. If a worker is busy, the
             ' icon waits for the next period.
             WorkTicks = WorkTicks - 60000
-            If ForwardWorker.IsBusy = False And ReverseWorker.IsBusy = False And CombinedWorker.IsBusy = False And DefaultWorker.IsBusy = False And Worker5.IsBusy = False And UpdateWorker.IsBusy = False And Worker7.IsBusy = False Then
+            If NewerWorker.IsBusy = False And OlderWorker.IsBusy = False And CombinedWorker.IsBusy = False And DefaultWorker.IsBusy = False And Worker5.IsBusy = False And UpdateWorker.IsBusy = False And Worker7.IsBusy = False Then
                 If BWale.IsBusy = False And Form9.SyncWorker.IsBusy = False And Form9.SecondWorker.IsBusy = False And kapfile.BW1.IsBusy = False And kapfile.BW2.IsBusy = False And kicsomagol.BW1.IsBusy = False Then
 
                     Icon = My.Resources.PD50

@@ -117,7 +117,7 @@ lepated:
             buffer = buffer & jobbot(i) & "<>"
         Next i
 
-        buffer = buffer & ForwardModeItem.Checked & "<>" & RareMenuItem.Checked & "<>" & DeleteToolStripMenuItem.Checked & "<>"
+        buffer = buffer & NewerMenuItem.Checked & "<>" & OlderMenuItem.Checked & "<>" & DeleteToolStripMenuItem.Checked & "<>"
         buffer = buffer & TextBox2.Text & "<>"
         buffer = buffer & TextBox3.Text & "<>"
         buffer = buffer & TextBox4.Text & "<>"
@@ -258,8 +258,8 @@ lepated:
             jobbot(i) = NextToken()
         Next i
 
-        ForwardModeItem.Checked = NextToken()
-        RareMenuItem.Checked = NextToken()
+        NewerMenuItem.Checked = NextToken()
+        OlderMenuItem.Checked = NextToken()
         DeleteToolStripMenuItem.Checked = NextToken()
         TextBox2.Text = NextToken()
         TextBox3.Text = NextToken()

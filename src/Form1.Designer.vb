@@ -1,8 +1,8 @@
 Partial Class Form1
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents ForwardModeItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RareMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewerMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OlderMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FelülírásMegerősítéseToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HcuMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HcrMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -101,8 +101,8 @@ Partial Class Form1
         Me.autostart = New System.Windows.Forms.ToolStripMenuItem()
         Me.DeleteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FelülírásMegerősítéseToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ForwardModeItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.RareMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NewerMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OlderMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BecsomagolásToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ZipMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SevenZipMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -327,8 +327,8 @@ Partial Class Form1
         Me.ProcessWorker = New System.ComponentModel.BackgroundWorker()
         Me.SyncWorker = New System.ComponentModel.BackgroundWorker()
         Me.STARTING = New System.ComponentModel.BackgroundWorker()
-        Me.ForwardWorker = New System.ComponentModel.BackgroundWorker()
-        Me.ReverseWorker = New System.ComponentModel.BackgroundWorker()
+        Me.NewerWorker = New System.ComponentModel.BackgroundWorker()
+        Me.OlderWorker = New System.ComponentModel.BackgroundWorker()
         Me.CombinedWorker = New System.ComponentModel.BackgroundWorker()
         Me.DefaultWorker = New System.ComponentModel.BackgroundWorker()
         Me.Worker5 = New System.ComponentModel.BackgroundWorker()
@@ -535,26 +535,26 @@ Partial Class Form1
         '
         'FelülírásMegerősítéseToolStripMenuItem
         '
-        Me.FelülírásMegerősítéseToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ForwardModeItem, Me.RareMenuItem})
+        Me.FelülírásMegerősítéseToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewerMenuItem, Me.OlderMenuItem})
         Me.FelülírásMegerősítéseToolStripMenuItem.Name = "FelülírásMegerősítéseToolStripMenuItem"
         Me.FelülírásMegerősítéseToolStripMenuItem.Size = New System.Drawing.Size(290, 22)
         Me.FelülírásMegerősítéseToolStripMenuItem.Text = "Felülírás megerősítése"
         '
-        'ForwardModeItem
+        'NewerMenuItem
         '
-        Me.ForwardModeItem.Checked = True
-        Me.ForwardModeItem.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.ForwardModeItem.Name = "ForwardModeItem"
-        Me.ForwardModeItem.Size = New System.Drawing.Size(290, 22)
-        Me.ForwardModeItem.Text = "Ha a célhelyen újabb a fájl"
+        Me.NewerMenuItem.Checked = True
+        Me.NewerMenuItem.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.NewerMenuItem.Name = "NewerMenuItem"
+        Me.NewerMenuItem.Size = New System.Drawing.Size(290, 22)
+        Me.NewerMenuItem.Text = "Ha a célhelyen újabb a fájl"
         '
-        'RareMenuItem
+        'OlderMenuItem
         '
-        Me.RareMenuItem.Checked = True
-        Me.RareMenuItem.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.RareMenuItem.Name = "RareMenuItem"
-        Me.RareMenuItem.Size = New System.Drawing.Size(290, 22)
-        Me.RareMenuItem.Text = "Ha a célhelyen régebbi a fájl"
+        Me.OlderMenuItem.Checked = True
+        Me.OlderMenuItem.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.OlderMenuItem.Name = "OlderMenuItem"
+        Me.OlderMenuItem.Size = New System.Drawing.Size(290, 22)
+        Me.OlderMenuItem.Text = "Ha a célhelyen régebbi a fájl"
         '
         'BecsomagolásToolStripMenuItem
         '

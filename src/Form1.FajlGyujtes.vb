@@ -64,12 +64,12 @@ Partial Public Class Form1
                     ' count as equal and are not copied. For example, 10:15:03 is 36903 s and
                     ' 10:15:06 is 36906 s; the gap of 3 skips the copy. Files on different days
                     ' never get this tolerance.
-                    If (_targetSeconds - _sourceSeconds < 5) And (_targetSeconds - _sourceSeconds > -5) Then GoTo vvvvvvvvv1
+                    If (_targetSeconds - _sourceSeconds < 5) And (_targetSeconds - _sourceSeconds > -5) Then GoTo kihagy
                 End If
                 If FileDateTime(sourceFile) < FileDateTime(targetFile) Then
-                    ' When mindigeeee is True the dialog is skipped and the eredmeny left by an
+                    ' When mindigUjabbnal is True the dialog is skipped and the eredmeny left by an
                     ' earlier answer is applied again.
-                    If mindigeeee = False Then
+                    If mindigUjabbnal = False Then
                         Form5.Label2.Text = "(" & sourceFile & ")"
                         Form5.Label1.Text = "A célhelyen újabb fájlt találtam, mint a forráshelyen. Mit tegyek?"
                         form5m = True
@@ -90,7 +90,7 @@ Partial Public Class Form1
                             Exit Sub
                     End Select
                 ElseIf FileDateTime(sourceFile) > FileDateTime(targetFile) Then
-                    If mindigeeee1 = False Then
+                    If mindigRegebbinel = False Then
                         Form5.Label2.Text = "(" & sourceFile & ")"
                         Form5.Label1.Text = "A célhelyen régebbi fájlt találtam, mint a forráshelyen. Mit tegyek?"
                         form5m = False
@@ -114,7 +114,7 @@ Partial Public Class Form1
                 FileCopy(sourceFile, targetFile)
                 kiment = kiment & targetFile & "|"
             End If
-vvvvvvvvv1:
+kihagy:
 
             ' Both branches set mithajt(6) to "UPD". Only the token appended to mithajt(4) depends
             ' on whether the bar has reached its maximum.
@@ -185,12 +185,12 @@ vvvvvvvvv1:
                     _targetSeconds = _targetSeconds + CDbl(_targetTimePart) * 60 + CDbl(_targetTimeText)
                     ' The tolerance test is symmetric, so swapping the operands compared with
                     ' SyncFilePair changes nothing.
-                    If (_sourceSeconds - _targetSeconds < 5) And (_sourceSeconds - _targetSeconds > -5) Then GoTo vvvvvvvvv1
+                    If (_sourceSeconds - _targetSeconds < 5) And (_sourceSeconds - _targetSeconds > -5) Then GoTo kihagy
                 End If
                 ' Only a newer source asks the user. A newer or equal target is overwritten by the
                 ' source without a prompt.
                 If FileDateTime(sourceFile) > FileDateTime(targetFile) Then
-                    If mindigeeee1 = False Then
+                    If mindigRegebbinel = False Then
                         Form5.Label2.Text = "(" & sourceFile & ")"
                         Form5.Label1.Text = "A célhelyen régebbi fájlt találtam, mint a forráshelyen. Mit tegyek?"
                         form5m = False
@@ -214,7 +214,7 @@ vvvvvvvvv1:
                 FileCopy(sourceFile, targetFile)
                 kiment = kiment & targetFile & "|"
             End If
-vvvvvvvvv1:
+kihagy:
 
             If ProgressBar2.Value < ProgressBar2.Maximum Then
                 mithajt(4) = mithajt(4) & "PVAL"
@@ -250,7 +250,7 @@ vvvvvvvvv1:
     Private Sub CollectFiles(ByVal directory As String)
         IsPaused = False
         Dim i, j As Double
-        Dim otherthing As String
+        Dim fajlnev As String
 
         If mindene = True Then
             IsPaused = True
@@ -272,62 +272,62 @@ vvvvvvvvv1:
             ' drained with Dir() before the next Dir(pattern) call, because a new pattern restarts
             ' Dir's enumeration.
             For j = 0 To CopiedBytes - 1
-                otherthing = Dir(directory & Elvalaszto & "*." & vege(j))
-vv:
-                If otherthing <> "" Then
+                fajlnev = Dir(directory & Elvalaszto & "*." & vege(j))
+szurtFajl:
+                If fajlnev <> "" Then
                     ' Collection.Add without a key keeps duplicates. An extension listed twice in
                     ' vege adds its files twice.
-                    _fileList.Add(directory & Elvalaszto & otherthing)
-                    otherthing = Dir()
-                    GoTo vv
+                    _fileList.Add(directory & Elvalaszto & fajlnev)
+                    fajlnev = Dir()
+                    GoTo szurtFajl
                 End If
             Next
 
         Else
-            otherthing = Dir(directory & Elvalaszto)
-vvvv:
-            If otherthing <> "" Then
-                _fileList.Add(directory & Elvalaszto & otherthing)
-                otherthing = Dir()
-                GoTo vvvv
+            fajlnev = Dir(directory & Elvalaszto)
+mindenFajl:
+            If fajlnev <> "" Then
+                _fileList.Add(directory & Elvalaszto & fajlnev)
+                fajlnev = Dir()
+                GoTo mindenFajl
             End If
         End If
 
         Dim d As System.Collections.ObjectModel.ReadOnlyCollection(Of String)
-        Dim storage1 As String
+        Dim alkonyvtar As String
 
-        On Error GoTo vvvvvvvvv
+        On Error GoTo kesz
         ' The recursive directory list covers every level, so the top directory is handled above
         ' and only its descendants are handled here.
         d = My.Computer.FileSystem.GetDirectories(directory, FileIO.SearchOption.SearchAllSubDirectories)
-        ' A failing GetDirectories jumps to vvvvvvvvv, leaving only the top-level matches.
+        ' A failing GetDirectories jumps to kesz, leaving only the top-level matches.
         For i = 0 To d.Count - 1 Step 1
             If IsPaused = False Then
                 For j = 0 To CopiedBytes - 1
-                    storage1 = d.Item(i)
-                    otherthing = Dir(storage1 & Elvalaszto & "*." & vege(j))
-                    While otherthing <> ""
-                        _fileList.Add(storage1 & Elvalaszto & otherthing)
-                        otherthing = Dir()
+                    alkonyvtar = d.Item(i)
+                    fajlnev = Dir(alkonyvtar & Elvalaszto & "*." & vege(j))
+                    While fajlnev <> ""
+                        _fileList.Add(alkonyvtar & Elvalaszto & fajlnev)
+                        fajlnev = Dir()
                     End While
                 Next
             Else
-                storage1 = d.Item(i) & Elvalaszto
-                otherthing = Dir(storage1)
+                alkonyvtar = d.Item(i) & Elvalaszto
+                fajlnev = Dir(alkonyvtar)
 
-                While otherthing <> ""
-                    _fileList.Add(storage1 & otherthing)
-                    otherthing = Dir()
+                While fajlnev <> ""
+                    _fileList.Add(alkonyvtar & fajlnev)
+                    fajlnev = Dir()
                 End While
             End If
         Next
-vvvvvvvvv:
+kesz:
     End Sub
 
 
     Public Sub betolt1()
         filename = ""
-        On Error GoTo alma
+        On Error GoTo hiba
         ' D:\ is preselected. Leaving it unchanged, cancelling, or choosing D:\ itself all give an
         ' empty filename, which means no choice was made.
         FolderBrowserDialog1.SelectedPath = "D:\"
@@ -337,7 +337,7 @@ vvvvvvvvv:
         ' The path is reset so the next call starts from D:\ again.
         FolderBrowserDialog1.SelectedPath = "D:\"
         Exit Sub
-alma:
+hiba:
         MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
 
     End Sub

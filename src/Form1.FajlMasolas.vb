@@ -79,7 +79,7 @@ Partial Public Class Form1
                 ' depend only on the timestamps.
                 If mindene Then
                     If FileDateTime(honnan) < FileDateTime(MirrorPath) Then
-                        If mindigeeee = False Then
+                        If mindigUjabbnal = False Then
 
                             Form5.Label2.Text = "(" & honnan & ")"
                             form5m = True
@@ -102,7 +102,7 @@ Partial Public Class Form1
                         Exit Sub
                     End If
                     If FileDateTime(honnan) > FileDateTime(MirrorPath) Then
-                        If mindigeeee1 = False Then
+                        If mindigRegebbinel = False Then
 
                             Form5.Label2.Text = "(" & honnan & ")"
                             form5m = False
@@ -135,7 +135,7 @@ Partial Public Class Form1
             If mindene = False Then
                 If My.Computer.FileSystem.FileExists(MirrorPath) Then
                     If FileDateTime(honnan) < FileDateTime(MirrorPath) Then
-                        If mindigeeee = False Then
+                        If mindigUjabbnal = False Then
                             mostigennem = False
                             ' The filter runs before the dialog, so the user is never asked about
                             ' a file type that would be skipped.
@@ -153,7 +153,7 @@ Partial Public Class Form1
                         Select Case eredmeny
                             Case 1
                                 mostigennem = False
-                                ' The filter is checked again here because with mindigeeee True
+                                ' The filter is checked again here because with mindigUjabbnal True
                                 ' the check above is skipped, and this one is then the only
                                 ' filter.
                                 szabademasolni(MirrorPath)
@@ -174,7 +174,7 @@ Partial Public Class Form1
                         Exit Sub
                     End If
                     If FileDateTime(honnan) > FileDateTime(MirrorPath) Then
-                        If mindigeeee1 = False Then
+                        If mindigRegebbinel = False Then
                             mostigennem = False
                             szabademasolni(MirrorPath)
                             If mostigennem = True Then
@@ -291,7 +291,7 @@ Partial Public Class Form1
                     ' A source older than the target falls through to the unconditional copy
                     ' below, so the source always wins.
                     If FileDateTime(honnan) > FileDateTime(MirrorPath) Then
-                        If mindigeeee1 = False Then
+                        If mindigRegebbinel = False Then
                             Form5.Label2.Text = "(" & honnan & ")"
                             form5m = False
                             Form5.Label1.Text = "A célhelyen régebbi fájlt találtam, mint a forráshelyen. Mit tegyek?"
@@ -321,7 +321,7 @@ Partial Public Class Form1
             If mindene = False Then
                 If My.Computer.FileSystem.FileExists(MirrorPath) Then
                     If FileDateTime(honnan) > FileDateTime(MirrorPath) Then
-                        If mindigeeee1 = False Then
+                        If mindigRegebbinel = False Then
                             mostigennem = False
                             szabademasolni(MirrorPath)
                             If mostigennem = True Then

@@ -2,13 +2,13 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Packs and uploads in up to two passes. aaaa runs the pass over the checked data folders and
-    ''' program folders, with CheckBox2 choosing the file-type filter. bbbb runs the pass over
-    ''' PendingItems, with cccc choosing the filter. When Message is "SFTP" every archive goes over
+    ''' Packs and uploads in up to two passes. kijeloltFeladatok runs the pass over the checked data folders and
+    ''' program folders, with CheckBox2 choosing the file-type filter. egyebFajlok runs the pass over
+    ''' PendingItems, with szurokkel choosing the filter. When Message is "SFTP" every archive goes over
     ''' one shared session; otherwise each archive goes to feltoltfile. Each archive is written
     ''' under the folder in filename and named after the last part of its source path.
     ''' </summary>
-    Public Sub becsomagol1(ByVal aaaa, ByVal bbbb, ByVal cccc)
+    Public Sub becsomagol1(ByVal kijeloltFeladatok, ByVal egyebFajlok, ByVal szurokkel)
         ' Any runtime error jumps to the handler and stops the whole run, whether it comes from
         ' connecting, splitting a path list, deleting an old archive, the archiver or an upload.
         ' Items after the failing one are not packed.
@@ -28,7 +28,7 @@ Partial Public Class Form1
             Dim bu As Boolean
             Dim filen, filen2, filename2 As String
             filen = ""
-            If aaaa Then
+            If kijeloltFeladatok Then
                 ' An unchecked CheckBox2 means no type filter, so vege is not rebuilt and whole
                 ' files and folders are packed.
                 If CheckBox2.Checked <> True Then
@@ -438,15 +438,15 @@ Partial Public Class Form1
                     End If
                 End If
             End If
-            ' Second pass, over PendingItems. Here cccc plays the part that CheckBox2 played in
+            ' Second pass, over PendingItems. Here szurokkel plays the part that CheckBox2 played in
             ' the first pass.
-            If bbbb = True Then
+            If egyebFajlok = True Then
                 Dim sok As New Collection
                 filen = ""
                 filen2 = ""
                 filename2 = ""
-                ' With cccc False, vege is left as it is, possibly as built by the first pass.
-                If cccc = False Then
+                ' With szurokkel False, vege is left as it is, possibly as built by the first pass.
+                If szurokkel = False Then
                     mindene = True
                 Else
                     mindene = False
@@ -666,7 +666,7 @@ vege:       MsgBox(Err.Description)
             Dim bu As Boolean
             Dim filen, filen2, filename2 As String
             filen = ""
-            If aaaa Then
+            If kijeloltFeladatok Then
                 ' As in the SFTP branch, an unchecked CheckBox2 leaves vege untouched and packs
                 ' whole paths.
                 If CheckBox2.Checked <> True Then
@@ -1012,14 +1012,14 @@ vege:       MsgBox(Err.Description)
                     End If
                 End If
             End If
-            If bbbb = True Then
+            If egyebFajlok = True Then
                 Dim sok As New Collection
                 filen = ""
                 filen2 = ""
                 filename2 = ""
-                ' cccc chooses the filter for PendingItems in this branch too. When it is False,
+                ' szurokkel chooses the filter for PendingItems in this branch too. When it is False,
                 ' vege keeps whatever the first pass left in it.
-                If cccc = False Then
+                If szurokkel = False Then
                     mindene = True
                 Else
                     mindene = False
@@ -1221,7 +1221,7 @@ vege:       MsgBox(Err.Description)
         If FirstToken = "" Then
             My.Computer.Network.UploadFile(archiv, "ftp://zenmevex:<PASSWORD>@ftp.example/Szinkronizalas/" & nev, "", "", False, 100000)
         Else
-            My.Computer.Network.UploadFile(archiv, "ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & alma & "/" & nev, "", "", False, 100000)
+            My.Computer.Network.UploadFile(archiv, "ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & FtpPathPart & "/" & nev, "", "", False, 100000)
         End If
     End Sub
 
@@ -1229,7 +1229,7 @@ vege:       MsgBox(Err.Description)
     ''' Uploads one archive under its own name into the account's folder over the open SFTP session.
     ''' </summary>
     Private Sub feltoltfiles(ByVal archiv As String, ByRef sftp As Jscape.Sftp.Sftp)
-        sftp.Upload(archiv, alma & "/" & archiv.Substring(InStrRev(archiv, Elvalaszto)))
+        sftp.Upload(archiv, FtpPathPart & "/" & archiv.Substring(InStrRev(archiv, Elvalaszto)))
     End Sub
 
 End Class

@@ -143,25 +143,25 @@ Partial Public Class Form1
     If mithajt(42) = "VVV" Then
         ProgressTimer.Enabled = False
         mithajt(42) = ""
-        Dim kf22 As Integer
-        Dim lo As Integer = 0
-        For kf22 = 1 To JiiValue
-            If KeepFlags(kf22) = True Then
-                KeepFolder = KeepFolder & kapfile.filek1(kf22) & ", "
+        Dim k As Integer
+        Dim torolt As Integer = 0
+        For k = 1 To ReceivedCount
+            If KeepFlags(k) = True Then
+                KeepFolder = KeepFolder & kapfile.filek1(k) & ", "
             End If
-        Next kf22
+        Next k
         If KeepFolder <> "" Then
             KeepFolder = KeepFolder.Substring(0, Len(KeepFolder) - 2)
         End If
         If KeepFolder <> "" And jelez < 3 Then
             lfmutat("A szinkronizálás a következő fájlokat töltötte le: " & KeepFolder)
         End If
-        For kf22 = 1 To JiiValue
-            If KeepFlags(kf22) = True Then
-                kapfile.filek1.Remove(kf22 - lo)
-                lo = lo + 1
+        For k = 1 To ReceivedCount
+            If KeepFlags(k) = True Then
+                kapfile.filek1.Remove(k - torolt)
+                torolt = torolt + 1
             End If
-        Next kf22
+        Next k
         If kapfile.filek1.Count > 0 Then
             kapfile.ListBox1.Items.Clear()
             kapfile.CheckBox2.Checked = False
@@ -208,7 +208,7 @@ End Sub
                 If Message = "FTP" Then
                     For i = 1 To fajlkuld.ListBox1.SelectedItems.Count
                         'LETÖLTÉS
-                        My.Computer.Network.DownloadFile("ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & alma & "/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "", "", False, 100000, True)
+                        My.Computer.Network.DownloadFile("ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & FtpPathPart & "/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "", "", False, 100000, True)
 
                         'KIÍRÁS
                         filename = "C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr"
@@ -224,7 +224,7 @@ End Sub
                         FileClose(filenum)
 On Error GoTo L0
                         'FEL
-                        My.Computer.Network.UploadFile("C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & alma & "/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "", "", False, 100000)
+                        My.Computer.Network.UploadFile("C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & FtpPathPart & "/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", "", "", False, 100000)
 
                         'TÖRLÉS
                         My.Computer.FileSystem.DeleteFile("C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr")
@@ -238,7 +238,7 @@ On Error GoTo L0
                     For i = 1 To fajlkuld.ListBox1.SelectedItems.Count
 
                         'LETÖLTÉS, fileok letoltese a megfelelo konyvtarakba
-                        sftpClient.Download("C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", alma & "/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr")
+                        sftpClient.Download("C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", FtpPathPart & "/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr")
 
 
                         'KIÍRÁS
@@ -257,7 +257,7 @@ On Error GoTo L0
                         FileClose(filenum)
 On Error GoTo L0
                         'FEL
-                        sftpClient.Upload("C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", alma & "/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr")
+                        sftpClient.Upload("C:/Program Files/zenmevex/Szinkronizalas/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr", FtpPathPart & "/kuldve" & fajlkuld.ListBox1.SelectedItems(i - 1) & ".skr")
 
 
                         'TÖRLÉS

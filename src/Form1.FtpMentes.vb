@@ -540,7 +540,7 @@ hibakez:
 
                 If mindene Then
                     If FileDateTime(honnan) < FileDateTime(MirrorPath) Then
-                        If mindigeeee = False Then
+                        If mindigUjabbnal = False Then
 
                             Form5.Label2.Text = "(" & honnan & ")"
                             form5m = True
@@ -549,7 +549,7 @@ hibakez:
                         End If
                         ' Case 1 copies the source over the target, case 2 copies the newer target
                         ' back over the source, and case 3 leaves both files alone. When
-                        ' mindigeeee is True the dialog is skipped and the last eredmeny is reused
+                        ' mindigUjabbnal is True the dialog is skipped and the last eredmeny is reused
                         ' for every file.
                         Select Case eredmeny
                             Case 1
@@ -587,7 +587,7 @@ hibakez:
                         ' With mindene False, szabademasolni must leave mostigennem True before
                         ' anything happens, otherwise the method exits without asking. mostigennem
                         ' is reset first so a value left from an earlier file cannot carry over.
-                        If mindigeeee = False Then
+                        If mindigUjabbnal = False Then
                             mostigennem = False
                             szabademasolni(MirrorPath)
 

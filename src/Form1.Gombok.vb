@@ -193,11 +193,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ShowFtpLocation()
-        On Error GoTo Felrobbanhat2
+        On Error GoTo hiba
         MsgBox("ftp://" & TextBox3.Text & ":" & TextBox4.Text & "@" & TextBox2.Text)
         Shell("explorer /n, /e, ftp://" & TextBox3.Text & ":" & TextBox4.Text & "@" & TextBox2.Text, AppWinStyle.MaximizedFocus)
         Exit Sub
-Felrobbanhat2:
+hiba:
         MsgBox("A program nem tudja megjeleníteni a kívánt ftp helyet.", MsgBoxStyle.Critical)
         Exit Sub
     End Sub
@@ -227,7 +227,7 @@ Felrobbanhat2:
 
         ' Any error in the duplicate pass jumps straight to showing the form. The rest of the pass
         ' is skipped.
-        On Error GoTo futofasz0
+        On Error GoTo megjelenites
         ' The upper bound is fixed from the original count while the list shrinks. Subtracting
         ' igen keeps the pair indexes inside the shorter list. Only neighbouring duplicates are
         ' removed. Example: [a, a, b] drops one a at i=0, then i=1 compares items 0 and 1 of [a,
@@ -241,7 +241,7 @@ Felrobbanhat2:
         If fajlkuld.ListBox1.Items.Count > 0 Then
             fajlkuld.ListBox1.SelectedIndex = 0
         End If
-futofasz0:
+megjelenites:
         fajlkuldmentesit()
         fajlkuld.Visible = True
         fajlkuld.Focus()
@@ -467,22 +467,22 @@ futofasz0:
     ''' "VEG" is written only after the sync call returns, so it marks completion. An exception in
     ''' the call skips it. mithajt must already hold at least one element.
     ''' </summary>
-    Private Sub BW1_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles ForwardWorker.DoWork
+    Private Sub NewerWorker_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles NewerWorker.DoWork
         SyncAllFiles()
         mithajt(0) = "VEG"
     End Sub
 
-    Private Sub Bw2_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles ReverseWorker.DoWork
-        snkq()
+    Private Sub OlderWorker_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles OlderWorker.DoWork
+        SyncAllFilesOlder()
         mithajt(0) = "VEG"
     End Sub
 
-    Private Sub BW3_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles CombinedWorker.DoWork
-        snkw()
+    Private Sub CombinedWorker_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles CombinedWorker.DoWork
+        SyncAllFilesCombined()
         mithajt(0) = "VEG"
     End Sub
 
-    Private Sub BW4_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles DefaultWorker.DoWork
+    Private Sub DefaultWorker_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles DefaultWorker.DoWork
         SyncAllFilesEx()
         mithajt(0) = "VEG"
     End Sub

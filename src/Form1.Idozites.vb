@@ -93,7 +93,7 @@ Partial Public Class Form1
         idozmasol(hovamentritka)
     End Sub
     Private Sub idozmasol(ByVal hova As String)
-        mindigeeee = True
+        mindigUjabbnal = True
         eredmeny = 1
         Me.Icon = My.Resources.PD52
         NotifyIcon1.Icon = My.Resources.PD52
@@ -125,30 +125,30 @@ Partial Public Class Form1
 
 
             Dim col, col1 As Collection
-            Dim fajllll, regimasol As String
+            Dim maradek, regimasol As String
             Dim k As Double
             col = New Collection
             k = 0
 
-            fajllll = feladat
-            Do Until fajllll = ""
-                Do Until fajllll.Substring(0, 1) = ";"
-                    fajllll = fajllll.Substring(1)
+            maradek = feladat
+            Do Until maradek = ""
+                Do Until maradek.Substring(0, 1) = ";"
+                    maradek = maradek.Substring(1)
                 Loop
-                fajllll = fajllll.Substring(1)
+                maradek = maradek.Substring(1)
                 k += 1
             Loop
             Dim i As Integer
             If k > 0 Then
 
-                fajllll = feladat
-                Do Until fajllll = ""
+                maradek = feladat
+                Do Until maradek = ""
                     regimasol = ""
-                    Do Until fajllll.Substring(0, 1) = ";"
-                        regimasol &= fajllll.Substring(0, 1)
-                        fajllll = fajllll.Substring(1)
+                    Do Until maradek.Substring(0, 1) = ";"
+                        regimasol &= maradek.Substring(0, 1)
+                        maradek = maradek.Substring(1)
                     Loop
-                    fajllll = fajllll.Substring(1)
+                    maradek = maradek.Substring(1)
                     col.Add(regimasol)
                 Loop
                 For i = 1 To col.Count
@@ -180,26 +180,26 @@ Partial Public Class Form1
 
             k = 0
 
-            fajllll = program
-            Do Until fajllll = ""
-                Do Until fajllll.Substring(0, 1) = ";"
-                    fajllll = fajllll.Substring(1)
+            maradek = program
+            Do Until maradek = ""
+                Do Until maradek.Substring(0, 1) = ";"
+                    maradek = maradek.Substring(1)
                 Loop
-                fajllll = fajllll.Substring(1)
+                maradek = maradek.Substring(1)
                 k += 1
             Loop
 
             col1 = New Collection
             If k > 0 Then
 
-                fajllll = program
-                Do Until fajllll = ""
+                maradek = program
+                Do Until maradek = ""
                     regimasol = ""
-                    Do Until fajllll.Substring(0, 1) = ";"
-                        regimasol &= fajllll.Substring(0, 1)
-                        fajllll = fajllll.Substring(1)
+                    Do Until maradek.Substring(0, 1) = ";"
+                        regimasol &= maradek.Substring(0, 1)
+                        maradek = maradek.Substring(1)
                     Loop
-                    fajllll = fajllll.Substring(1)
+                    maradek = maradek.Substring(1)
                     col1.Add(regimasol)
                 Loop
                 For i = 1 To col1.Count
@@ -290,9 +290,9 @@ Partial Public Class Form1
     Private Sub RemoveDuplicateItemsList1()
         Dim hol As Double
         hol = 1
-        Dim piky As Double
-        piky = Form9.ListBox1.Items.Count - 1
-        Do Until hol > piky
+        Dim utolso As Double
+        utolso = Form9.ListBox1.Items.Count - 1
+        Do Until hol > utolso
             If Form9.ListBox1.Items.Item(hol) = Form9.ListBox1.Items.Item(hol - 1) Then
                 Form9.ListBox1.Items.RemoveAt(hol)
                 RemoveDuplicateItemsList1()
@@ -305,9 +305,9 @@ Partial Public Class Form1
     Private Sub RemoveDuplicateItemsList2()
         Dim hol As Double
         hol = 1
-        Dim piky As Double
-        piky = Form9.ListBox2.Items.Count - 1
-        Do Until hol > piky
+        Dim utolso As Double
+        utolso = Form9.ListBox2.Items.Count - 1
+        Do Until hol > utolso
             If Form9.ListBox2.Items.Item(hol) = Form9.ListBox2.Items.Item(hol - 1) Then
                 Form9.ListBox2.Items.RemoveAt(hol)
                 RemoveDuplicateItemsList2()
@@ -440,8 +440,8 @@ Partial Public Class Form1
         ToolStripMenuItem7.Checked = AubejMenuItem.Checked
         RemoveToolStripMenuItem.Checked = DeleteToolStripMenuItem.Checked
         StartToolStripMenuItem.Checked = CheckBox1.Checked
-        HcuMenuItem.Checked = ForwardModeItem.Checked
-        HcrMenuItem.Checked = RareMenuItem.Checked
+        HcuMenuItem.Checked = NewerMenuItem.Checked
+        HcrMenuItem.Checked = OlderMenuItem.Checked
     End Sub
 
     Private Sub aind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartToolStripMenuItem.Click
@@ -495,8 +495,8 @@ Partial Public Class Form1
         RemoveToolStripMenuItem.Checked = DeleteToolStripMenuItem.Checked
         StartToolStripMenuItem.Checked = CheckBox1.Checked
 
-        HcuMenuItem.Checked = ForwardModeItem.Checked
-        HcrMenuItem.Checked = RareMenuItem.Checked
+        HcuMenuItem.Checked = NewerMenuItem.Checked
+        HcrMenuItem.Checked = OlderMenuItem.Checked
     End Sub
 
     Private Sub BeállításokToolStripMenuItem_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BeállításokToolStripMenuItem.MouseMove
@@ -522,7 +522,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub FTPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FTPToolStripMenuItem.Click
-        mindigeeee = False
+        mindigUjabbnal = False
         If Not TextBox6.Text = "" Then
             almappa = TextBox6.Text
         Else

@@ -339,13 +339,13 @@ Partial Public Class Form1
         Me.NotifyIcon1.Text = "Szinkronizálás"
         Me.NotifyIcon1.ContextMenuStrip = Me.ContextMenuStrip1
 
-        On Error GoTo aaa
+        On Error GoTo hiba
         betolt("C:/Program Files/zenmevex/Szinkronizalas/szinkronizal.skr")
-        Me.mindigeeee = False
+        Me.mindigUjabbnal = False
         Me.STARTING.RunWorkerAsync()
         Exit Sub
 
-aaa:
+hiba:
 
 
         If My.Computer.FileSystem.DirectoryExists("C:/Program Files/zenmevex/Szinkronizalas") = False Then
@@ -366,7 +366,7 @@ aaa:
 
         End If
         betolt("C:/Program Files/zenmevex/Szinkronizalas/szinkronizal.skr")
-        Me.mindigeeee = False
+        Me.mindigUjabbnal = False
         If felhasznalonev <> "" Then
             Me.Text = "Szinkronizálás  -  " & "Bejelentkezve: " & felhasznalonev
         Else
@@ -378,10 +378,10 @@ aaa:
         Me.FirstToken = NextToken()
         Me.FtpPassword = NextToken()
         Me.FtpUser = NextToken()
-        Me.alma = NextToken()
-        On Error GoTo aaa
+        Me.FtpPathPart = NextToken()
+        On Error GoTo hiba
 
-        My.Computer.Network.DownloadFile("ftp://" + FtpUser + ":" + FtpPassword + "@" + FirstToken + alma + "/" + EnteredUserName + ".skr", "C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr", "", "", False, 100000, True)
+        My.Computer.Network.DownloadFile("ftp://" + FtpUser + ":" + FtpPassword + "@" + FirstToken + FtpPathPart + "/" + EnteredUserName + ".skr", "C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr", "", "", False, 100000, True)
 
         Dim filename As String
         filename = "C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr"
@@ -416,7 +416,7 @@ aaa:
 
 
         Exit Sub
-aaa:
+hiba:
 
         If Err.Description = "A távoli kiszolgáló a következő hibát küldte vissza: (550) Nem használható a fájl (pl. nem található a fájl, nem férhető hozzá)." Then
             Me.star(1) = "kettes"
@@ -447,7 +447,7 @@ aaa:
     ''' Any failure to fetch it is taken as an unknown user.
     ''' </summary>
     Private Sub VerifyRemoteLogin()
-        On Error GoTo aaa
+        On Error GoTo hiba
 
         My.Computer.Network.DownloadFile("ftp://zenmevex:<PASSWORD>@ftp.example/Szinkronizalas/" + EnteredUserName + ".skr", "C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr", "", "", False, 100000, True)
 
@@ -484,7 +484,7 @@ aaa:
 
 
         Exit Sub
-aaa:
+hiba:
 
         Me.star(1) = "kettes"
         Dim filenum2 As Double
@@ -498,17 +498,17 @@ aaa:
     End Sub
 
     ''' <summary>
-    ''' The SFTP twin of FetchRemoteSettings: the account's file lies in the folder alma on the
+    ''' The SFTP twin of FetchRemoteSettings: the account's file lies in the folder FtpPathPart on the
     ''' user's own SFTP server.
     ''' </summary>
     Private Sub VerifyLocalLogin()
         Me.FirstToken = NextToken()
         Me.FtpPassword = NextToken()
         Me.FtpUser = NextToken()
-        Me.alma = NextToken()
-        On Error GoTo aaa
+        Me.FtpPathPart = NextToken()
+        On Error GoTo hiba
 
-        sleltolt(FirstToken, FtpUser, FtpPassword, alma + "/" + EnteredUserName + ".skr", "C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr")
+        sleltolt(FirstToken, FtpUser, FtpPassword, FtpPathPart + "/" + EnteredUserName + ".skr", "C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr")
 
         Dim filename As String
         filename = "C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr"
@@ -543,7 +543,7 @@ aaa:
 
 
         Exit Sub
-aaa:
+hiba:
 
         If My.Computer.FileSystem.FileExists("C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr") Then
             My.Computer.FileSystem.DeleteFile("C:/Program Files/zenmevex/Szinkronizalas/" + EnteredUserName + ".skr")

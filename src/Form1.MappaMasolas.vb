@@ -189,10 +189,10 @@ Partial Public Class Form1
                         GoTo hatra
                     End If
                 End If
-                ' When the target is newer, Form5 asks the user unless mindigeeee is set. In that
+                ' When the target is newer, Form5 asks the user unless mindigUjabbnal is set. In that
                 ' case the eredmeny from the last answer is reused.
                 If FileDateTime(sourcePath) < FileDateTime(targetPath) Then
-                    If mindigeeee = False Then
+                    If mindigUjabbnal = False Then
                         Form5.Label2.Text = "(" & sourcePath & ")"
                         Form5.Label1.Text = "A célhelyen újabb fájlt találtam, mint a forráshelyen. Mit tegyek?"
                         form5m = True

@@ -151,14 +151,14 @@ Partial Public Class Form1
             vege(c) = ""
             c += 1
         End While
-        mindigeeee = False
-        mindigeeee1 = False
+        mindigUjabbnal = False
+        mindigRegebbinel = False
         ' filename is cleared so the check after betolt1 shows whether a file was actually chosen.
         ' When it stays empty, no run starts.
         filename = ""
         ' The four branches cover every combination of the two menu checks, so exactly one worker
         ' is chosen.
-        If ForwardModeItem.Checked = True And RareMenuItem.Checked = False Then
+        If NewerMenuItem.Checked = True And OlderMenuItem.Checked = False Then
             betolt1()
             If filename <> "" Then
                 MenuStrip1.Enabled = False
@@ -179,10 +179,10 @@ Partial Public Class Form1
                 ProgressTimer.Enabled = True
                 ' RunWorkerAsync throws if this worker is still busy. It returns at once, so the
                 ' handler carries on while the copy runs.
-                ForwardWorker.RunWorkerAsync()
+                NewerWorker.RunWorkerAsync()
             End If
         End If
-        If ForwardModeItem.Checked = False And RareMenuItem.Checked = True Then
+        If NewerMenuItem.Checked = False And OlderMenuItem.Checked = True Then
             betolt1()
             If filename <> "" Then
                 MenuStrip1.Enabled = False
@@ -199,11 +199,11 @@ Partial Public Class Form1
                 Panel5.Visible = True
 
                 ProgressTimer.Enabled = True
-                ReverseWorker.RunWorkerAsync()
+                OlderWorker.RunWorkerAsync()
             End If
 
         End If
-        If ForwardModeItem.Checked = True And RareMenuItem.Checked = True Then
+        If NewerMenuItem.Checked = True And OlderMenuItem.Checked = True Then
             betolt1()
             If filename <> "" Then
                 MenuStrip1.Enabled = False
@@ -224,7 +224,7 @@ Partial Public Class Form1
             End If
 
         End If
-        If ForwardModeItem.Checked = False And RareMenuItem.Checked = False Then
+        If NewerMenuItem.Checked = False And OlderMenuItem.Checked = False Then
             betolt1()
             If filename <> "" Then
                 MenuStrip1.Enabled = False

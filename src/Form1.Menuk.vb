@@ -11,35 +11,35 @@ Partial Public Class Form1
 HIBA:
         MsgBox("A Biztonsági Másoló indítása során hiba lépett fel.", MsgBoxStyle.Critical)
     End Sub
-    Private Sub uf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ForwardModeItem.Click
-        If ForwardModeItem.Checked = True Then
-            ForwardModeItem.Checked = False
+    Private Sub uf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewerMenuItem.Click
+        If NewerMenuItem.Checked = True Then
+            NewerMenuItem.Checked = False
             Exit Sub
         End If
-        ForwardModeItem.Checked = True
+        NewerMenuItem.Checked = True
     End Sub
-    Private Sub rf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RareMenuItem.Click
-        If RareMenuItem.Checked = True Then
-            RareMenuItem.Checked = False
+    Private Sub rf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OlderMenuItem.Click
+        If OlderMenuItem.Checked = True Then
+            OlderMenuItem.Checked = False
             Exit Sub
         End If
-        RareMenuItem.Checked = True
+        OlderMenuItem.Checked = True
     End Sub
     Private Sub hcu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HcuMenuItem.Click
-        If ForwardModeItem.Checked = True Then
-            ForwardModeItem.Checked = False
+        If NewerMenuItem.Checked = True Then
+            NewerMenuItem.Checked = False
             HcuMenuItem.Checked = False
         Else
-            ForwardModeItem.Checked = True
+            NewerMenuItem.Checked = True
             HcuMenuItem.Checked = True
         End If
     End Sub
     Private Sub hcr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HcrMenuItem.Click
-        If RareMenuItem.Checked = True Then
-            RareMenuItem.Checked = False
+        If OlderMenuItem.Checked = True Then
+            OlderMenuItem.Checked = False
             HcrMenuItem.Checked = False
         Else
-            RareMenuItem.Checked = True
+            OlderMenuItem.Checked = True
             HcrMenuItem.Checked = True
         End If
     End Sub

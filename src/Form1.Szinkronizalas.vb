@@ -388,7 +388,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Same steps as SyncAllFiles, but items go to masolasq and mappamasolq.
     ''' </summary>
-    Private Sub snkq()
+    Private Sub SyncAllFilesOlder()
         kiment = ""
         If filename <> "" Then
             If Not CheckBox2.Checked Then
@@ -563,7 +563,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Same steps as SyncAllFiles, but items go to masolasw and mappamasolw.
     ''' </summary>
-    Private Sub snkw()
+    Private Sub SyncAllFilesCombined()
         kiment = ""
         If filename <> "" Then
             If Not CheckBox2.Checked Then

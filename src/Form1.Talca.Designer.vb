@@ -14,8 +14,8 @@ Partial Class Form1
     Friend WithEvents ToolStripMenuItem18 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Jelmod As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents JelszóMódosításaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ForwardWorker As System.ComponentModel.BackgroundWorker
-    Friend WithEvents ReverseWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents NewerWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents OlderWorker As System.ComponentModel.BackgroundWorker
     Friend WithEvents CombinedWorker As System.ComponentModel.BackgroundWorker
     Friend WithEvents DefaultWorker As System.ComponentModel.BackgroundWorker
     Friend WithEvents ProgressTimer As System.Windows.Forms.Timer

@@ -9,7 +9,7 @@ Partial Public Class Form1
 
     Private Sub SFTPMentésToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SFTPMentésToolStripMenuItem.Click
 
-        mindigeeee = False
+        mindigUjabbnal = False
         If TextBox6.Text <> "" Then
             almappa = TextBox6.Text
         Else
@@ -101,7 +101,7 @@ Partial Public Class Form1
                 If FirstToken = "" Then
                     PrintLine(c, felhasznalonev & "<>" & Password & "<>" & "normal" & "<>")
                 Else
-                    PrintLine(c, felhasznalonev & "<>" & Password & "<>" & Message & "<>" & FirstToken & "<>" & FtpPassword & "<>" & FtpUser & "<>" & alma & "<>")
+                    PrintLine(c, felhasznalonev & "<>" & Password & "<>" & Message & "<>" & FirstToken & "<>" & FtpPassword & "<>" & FtpUser & "<>" & FtpPathPart & "<>")
                 End If
                 FileClose(c)
             Else
@@ -291,9 +291,9 @@ Partial Public Class Form1
         If FirstToken = "" Then
             feltolt(m, "ftp://zenmevex:<PASSWORD>@ftp.example/Szinkronizalas/" & felhasznalonev & ".skr")
         ElseIf Message = "FTP" Then
-            feltolt(m, "ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & alma & "/" & felhasznalonev & ".skr")
+            feltolt(m, "ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & FtpPathPart & "/" & felhasznalonev & ".skr")
         Else
-            sfeltolt(FirstToken, FtpUser, FtpPassword, m, alma & "/" & felhasznalonev & ".skr")
+            sfeltolt(FirstToken, FtpUser, FtpPassword, m, FtpPathPart & "/" & felhasznalonev & ".skr")
         End If
         My.Computer.FileSystem.DeleteFile(m)
         If hiba = True Then Exit Sub
@@ -304,7 +304,7 @@ Partial Public Class Form1
             If FirstToken = "" Then
                 PrintLine(c, felhasznalonev & "<>" & Password & "<>" & "normal" & "<>")
             Else
-                PrintLine(c, felhasznalonev & "<>" & Password & "<>" & Message & "<>" & FirstToken & "<>" & FtpPassword & "<>" & FtpUser & "<>" & alma & "<>")
+                PrintLine(c, felhasznalonev & "<>" & Password & "<>" & Message & "<>" & FirstToken & "<>" & FtpPassword & "<>" & FtpUser & "<>" & FtpPathPart & "<>")
             End If
             FileClose(c)
         End If
@@ -435,19 +435,19 @@ hibs:
         Dim hely As String = "C:/Program Files/zenmevex/Szinkronizalas/kuldve" & felhasznalonev & ".skr"
         Dim cim, sor, rekord, resz As String
         Dim fn, i, f As Integer
-        JiiValue = 0
+        ReceivedCount = 0
         kf.filek1.Clear()
         On Error GoTo vege
         If FirstToken = "" Then
             cim = "ftp://zenmevex:<PASSWORD>@ftp.example/Szinkronizalas/kuldve" & felhasznalonev & ".skr"
         Else
-            cim = "ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & alma & "/kuldve" & felhasznalonev & ".skr"
+            cim = "ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & FtpPathPart & "/kuldve" & felhasznalonev & ".skr"
         End If
         'LETÖLTÉS
         If FirstToken = "" Or Message = "FTP" Then
             My.Computer.Network.DownloadFile(cim, hely, "", "", False, 100000, True)
         Else
-            sleltolt(FirstToken, FtpUser, FtpPassword, alma & "/kuldve" & felhasznalonev & ".skr", hely)
+            sleltolt(FirstToken, FtpUser, FtpPassword, FtpPathPart & "/kuldve" & felhasznalonev & ".skr", hely)
         End If
         fn = FreeFile()
         FileOpen(fn, hely, OpenMode.Input)
@@ -461,7 +461,7 @@ hibs:
         If FirstToken = "" Or Message = "FTP" Then
             My.Computer.Network.UploadFile(hely, cim, "", "", False, 100000)
         Else
-            sfeltolt(FirstToken, FtpUser, FtpPassword, hely, alma & "/kuldve" & felhasznalonev & ".skr")
+            sfeltolt(FirstToken, FtpUser, FtpPassword, hely, FtpPathPart & "/kuldve" & felhasznalonev & ".skr")
         End If
         My.Computer.FileSystem.DeleteFile(hely)
 
@@ -471,11 +471,11 @@ hibs:
                 If resz <> "" Then kf.filek1.Add(resz)
             Next
         Next
-        JiiValue = kf.filek1.Count
-        For i = 1 To JiiValue
+        ReceivedCount = kf.filek1.Count
+        For i = 1 To ReceivedCount
             KeepFlags(i) = False
         Next
-        For i = 1 To JiiValue
+        For i = 1 To ReceivedCount
             f = 1
             Do While autle(f) <> "" And KeepFlags(i) = False
                 If autle(f) = kf.filek1(i) And autlech(f) = True Then
@@ -505,9 +505,9 @@ vege:
         If FirstToken = "" Then
             My.Computer.Network.DownloadFile("ftp://zenmevex:<PASSWORD>@ftp.example/Szinkronizalas/" & nev, helyi, "", "", False, 100000, True)
         ElseIf Message = "FTP" Then
-            My.Computer.Network.DownloadFile("ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & alma & "/" & nev, helyi, "", "", False, 100000, True)
+            My.Computer.Network.DownloadFile("ftp://" & FtpUser & ":" & FtpPassword & "@" & FirstToken & FtpPathPart & "/" & nev, helyi, "", "", False, 100000, True)
         Else
-            sleltolt(FirstToken, FtpUser, FtpPassword, alma & "/" & nev, helyi)
+            sleltolt(FirstToken, FtpUser, FtpPassword, FtpPathPart & "/" & nev, helyi)
         End If
         Shell(Chr(34) & "C:/Program Files/zenmevex/7za" & Chr(34) & " x -y -ao" & IIf(felulir, "a", "s") & " " & Chr(34) & "-o" & hova & Chr(34) & " " & Chr(34) & helyi & Chr(34), vbHide, True)
         My.Computer.FileSystem.DeleteFile(helyi)

@@ -124,7 +124,6 @@ Partial Public Class Form1
     Public Message As String
     Public hovamentgyakori As String
     Public ablakmerety As Double
-    Public alma As String
     Private almappa As String
     Public eredmeny1 As Integer
     ''' <summary>
@@ -135,8 +134,8 @@ Partial Public Class Form1
     Private IsPaused As Boolean
     Private CurrentLine As String
     Private ItemOffset As Double
-    Public mindigeeee As Boolean
-    Public mindigeeee1 As Boolean
+    Public mindigUjabbnal As Boolean
+    Public mindigRegebbinel As Boolean
     Private CurrentEntryPart As String
     Public mittoltfel As String
     Private utperc As Integer
@@ -209,7 +208,7 @@ Partial Public Class Form1
     Private kiment As String
     Private AddToList As Boolean
     Private timer2enabled As Boolean
-    Private tttimer1 As Double
+    Private IdleTicks As Double
     Private TimerThreeValue As Double
     Public felhasznalonev As String
     Public fajlkuldment As String
@@ -222,10 +221,7 @@ Partial Public Class Form1
     Public WidthValue As Double
     Public merre As Integer
     Public jelez As Integer
-    Private SixSixText As String
-    Private FiveFiveText As String
-    Private FourFourText As String
-    Private JiiValue As Double
+    Private ReceivedCount As Double
     Private KeepFolder As String
     Private FirstIndex As Integer
     Private ContentBuffer As String

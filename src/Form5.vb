@@ -10,10 +10,10 @@ Public Class Form5
         Dim fo As Form1 = foablak()
         If fo.form5m = True Then
             fo.eredmeny = mit
-            If CheckBox1.Checked = True Then fo.mindigeeee = True
+            If CheckBox1.Checked = True Then fo.mindigUjabbnal = True
         Else
             fo.eredmeny1 = mit
-            If CheckBox1.Checked = True Then fo.mindigeeee1 = True
+            If CheckBox1.Checked = True Then fo.mindigRegebbinel = True
         End If
         ' Form1 clears the box before each run only on its own thread's instance, so the box is
         ' cleared here once its answer has been handed over.

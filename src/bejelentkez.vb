@@ -52,7 +52,7 @@ Public Class bejelentkez
         End If
         fo.FtpUser = TextBox5.Text
         fo.FtpPassword = TextBox4.Text
-        fo.alma = TextBox6.Text
+        fo.FtpPathPart = TextBox6.Text
 
         c = FreeFile()
         FileOpen(c, "C:/Program Files/zenmevex/Szinkronizalas/sajatfelhasznalo.skr", OpenMode.Output)
@@ -61,7 +61,7 @@ Public Class bejelentkez
         ElseIf uzenet = "" Then
             PrintLine(c, fo.felhasznalonev & "<>" & fo.Password & "<>" & "normal" & "<>")
         Else
-            PrintLine(c, fo.felhasznalonev & "<>" & fo.Password & "<>" & fo.Message & "<>" & fo.FirstToken & "<>" & fo.FtpPassword & "<>" & fo.FtpUser & "<>" & fo.alma & "<>")
+            PrintLine(c, fo.felhasznalonev & "<>" & fo.Password & "<>" & fo.Message & "<>" & fo.FirstToken & "<>" & fo.FtpPassword & "<>" & fo.FtpUser & "<>" & fo.FtpPathPart & "<>")
         End If
         FileClose(c)
 

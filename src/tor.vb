@@ -21,11 +21,11 @@ Public Class tor
             ftptorol("ftp.example/Szinkronizalas/" & fo.felhasznalonev & ".skr", "zenmevex", "<PASSWORD>")
             ftptorol("ftp.example/Szinkronizalas/kuldve" & fo.felhasznalonev & ".skr", "zenmevex", "<PASSWORD>")
         ElseIf fo.Message = "FTP" Then
-            ftptorol(fo.FirstToken & fo.alma & "/" & fo.felhasznalonev & ".skr", fo.FtpUser, fo.FtpPassword)
-            ftptorol(fo.FirstToken & fo.alma & "/kuldve" & fo.felhasznalonev & ".skr", fo.FtpUser, fo.FtpPassword)
+            ftptorol(fo.FirstToken & fo.FtpPathPart & "/" & fo.felhasznalonev & ".skr", fo.FtpUser, fo.FtpPassword)
+            ftptorol(fo.FirstToken & fo.FtpPathPart & "/kuldve" & fo.felhasznalonev & ".skr", fo.FtpUser, fo.FtpPassword)
         Else
-            fo.storol(fo.FirstToken, fo.FtpUser, fo.FtpPassword, fo.alma & "/" & fo.felhasznalonev & ".skr")
-            fo.storol(fo.FirstToken, fo.FtpUser, fo.FtpPassword, fo.alma & "/kuldve" & fo.felhasznalonev & ".skr")
+            fo.storol(fo.FirstToken, fo.FtpUser, fo.FtpPassword, fo.FtpPathPart & "/" & fo.felhasznalonev & ".skr")
+            fo.storol(fo.FirstToken, fo.FtpUser, fo.FtpPassword, fo.FtpPathPart & "/kuldve" & fo.felhasznalonev & ".skr")
         End If
         On Error GoTo 0
 

@@ -165,7 +165,7 @@ Public Class FiokTeszt
                    Var(Function() f.Text.Contains("Bejelentkezve"))
                    File.Delete(SftpMappa & u & ".skr")
                    Assert.Equal("Szinkronizálás  -  Bejelentkezve: " & u, f.Text)
-                   Assert.Equal({"SFTP", "127.0.0.1", "szinkteszt", "h7fiok"}, {f.Message, f.FirstToken, f.FtpUser, f.alma})
+                   Assert.Equal({"SFTP", "127.0.0.1", "szinkteszt", "h7fiok"}, {f.Message, f.FirstToken, f.FtpUser, f.FtpPathPart})
                End Sub)
     End Sub
 

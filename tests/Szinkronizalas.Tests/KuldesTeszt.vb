@@ -17,7 +17,7 @@ Public Class KuldesTeszt
         f.Message = ""
         f.FtpUser = ""
         f.FtpPassword = ""
-        f.alma = ""
+        f.FtpPathPart = ""
     End Sub
 
     ''' <summary>A folder with a file in a subfolder, and a file beside it, below the working folder.</summary>
@@ -277,7 +277,7 @@ Public Class KuldesTeszt
                       f.FirstToken = "127.0.0.1"
                       f.FtpUser = "szinkteszt"
                       f.FtpPassword = "teszt123"
-                      f.alma = hely
+                      f.FtpPathPart = hely
                       f.fajlkuldment = "1<>" & id & "b<>"
                       f.Button6.PerformClick()
                       Dim k = Szinkronizalas.My.MyProject.Forms.fajlkuld

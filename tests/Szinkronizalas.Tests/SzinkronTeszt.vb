@@ -41,8 +41,8 @@ Public Class SzinkronTeszt
                    Dim f = Ablak({}, {"Két elem|True|" & forras & "/egy.txt¤" & forras & "/mappa¤" & forras & "/v1.2¤", "Fájl|True|" & forras & "/ot.txt¤"})
                    f.CheckBox2.Checked = False
                    For Each mod_ In {(True, False), (False, True), (True, True), (False, False)}
-                       f.ForwardModeItem.Checked = mod_.Item1
-                       f.RareMenuItem.Checked = mod_.Item2
+                       f.NewerMenuItem.Checked = mod_.Item1
+                       f.OlderMenuItem.Checked = mod_.Item2
                        Dim hova = cel & mod_.Item1 & mod_.Item2
                        Masol(f, hova)
                        Assert.Equal("egy", File.ReadAllText(hova & "/egy.txt"))
@@ -70,8 +70,8 @@ Public Class SzinkronTeszt
                    ' "*.doc" three times in a row: the folder's files are each taken once.
                    Dim f = Ablak({"*.txt|True", "*.doc|True", "*.doc|True", "*.doc;*.pdf;|True", "*.exe|False"}, {"Mappa|True|" & forras & "/mappa¤", "Fájl|True|" & forras & "/egy.txt¤" & forras & "/ot.exe¤"})
                    For Each mod_ In {(True, False), (False, True), (True, True), (False, False)}
-                       f.ForwardModeItem.Checked = mod_.Item1
-                       f.RareMenuItem.Checked = mod_.Item2
+                       f.NewerMenuItem.Checked = mod_.Item1
+                       f.OlderMenuItem.Checked = mod_.Item2
                        Dim hova = cel & mod_.Item1 & mod_.Item2
                        Masol(f, hova)
                        Assert.True(File.Exists(hova & "/egy.txt"))
@@ -97,7 +97,7 @@ Public Class SzinkronTeszt
         Futtat(Sub()
                    Dim f = Ablak({}, {"Munka|False|/tmp/a.txt¤"}, {"P1|True|/nincs/a.txt¤", "P2|True|/nincs/b.txt¤", "P3|True|/nincs/c.txt¤"})
                    f.CheckBox2.Checked = False
-                   f.RareMenuItem.Checked = False
+                   f.OlderMenuItem.Checked = False
                    Ablakra(Tipusu("CommonDialog"), Sub(ablak)
                                                        f.FolderBrowserDialog1.SelectedPath = Mappa
                                                        ablak.DialogResult = DialogResult.OK
@@ -120,7 +120,7 @@ Public Class SzinkronTeszt
                    File.WriteAllText(forras & "/ket.txt", "ket")
                    Dim f = Ablak({}, {"Fájlok|True|" & forras & "/egy.txt¤" & forras & "/ket.txt¤" & forras & "/mappa¤"})
                    f.CheckBox2.Checked = False
-                   f.RareMenuItem.Checked = False
+                   f.OlderMenuItem.Checked = False
                    Masol(f, cel)
                    For Each nev In {"/egy.txt", "/ket.txt", "/mappa/ketto.pdf"}
                        File.WriteAllText(cel & nev, "uj")
