@@ -116,13 +116,11 @@ Partial Public Class Form1
                         End If
                         k2 = k2 + 1
                     Loop
-                    Dim sdkk As Double = 1
                     Dim masolnev, tomamasol As String
 
-                    Dim sdp As Double = coll.Count
                     ' Collection is 1-based, so k2 runs from 1 to Count; an empty collection skips
                     ' the loop.
-                    For k2 = sdkk To sdp Step 1
+                    For k2 = 1 To coll.Count Step 1
 
                         masol = coll(k2)
                         Do While Len(masol) <> 0
@@ -247,11 +245,9 @@ Partial Public Class Form1
                         End If
                         k2 = k2 + 1
                     Loop
-                    Dim sdkk As Double = 1
                     Dim masolnev, tomamasol As String
 
-                    Dim sdp As Double = coll3.Count
-                    For k2 = sdkk To sdp Step 1
+                    For k2 = 1 To coll3.Count Step 1
 
                         masol = coll3(k2)
                         Do While Len(masol) <> 0
@@ -337,7 +333,6 @@ Partial Public Class Form1
                     Next
                 End If
             Else
-                Dim sdkk As Double = 1
                 Dim masolnev, tomamasol As String
 
 
@@ -350,8 +345,7 @@ Partial Public Class Form1
                         End If
                         k2 = k2 + 1
                     Loop
-                    Dim sdp As Double = coll.Count
-                    For k2 = sdkk To sdp Step 1
+                    For k2 = 1 To coll.Count Step 1
 
                         masol = coll(k2)
                         Do While Len(masol) <> 0
@@ -469,8 +463,7 @@ Partial Public Class Form1
                         End If
                         k2 = k2 + 1
                     Loop
-                    Dim sdp As Double = coll3.Count
-                    For k2 = sdkk To sdp Step 1
+                    For k2 = 1 To coll3.Count Step 1
 
                         masol = coll3(k2)
                         Do While Len(masol) <> 0

@@ -8,7 +8,7 @@ Partial Public Class Form1
     ''' Two-way sync of one file into folder hova. The user is asked whether the target is newer or
     ''' older, and the answer can copy in either direction.
     ''' </summary>
-    Private Sub masolasw(ByVal honnan As String, ByVal hova As String)
+    Private Sub masolasMindkettonel(ByVal honnan As String, ByVal hova As String)
         Dim newfile As String = honnan
         ' InStr is 1-based, so Substring(InStr) drops everything up to and including the first
         ' backslash. "C:\a\b.txt" becomes "a\b.txt", then "b.txt".
@@ -228,7 +228,7 @@ Partial Public Class Form1
     ''' One-way variant. Only an older target brings up the dialog. A newer target is overwritten by
     ''' the source without asking.
     ''' </summary>
-    Private Sub masolasq(ByVal honnan As String, ByVal hova As String)
+    Private Sub masolasRegebbinel(ByVal honnan As String, ByVal hova As String)
         Dim newfile As String = honnan
         While InStr(newfile, Elvalaszto) <> 0
             newfile = newfile.Substring(InStr(newfile, Elvalaszto))
@@ -281,7 +281,7 @@ Partial Public Class Form1
                     _targetTimeText = _targetTimeText.Substring(1)
                     _sourceSeconds = _sourceSeconds + _sourceTimePart * 60 + _sourceTimeText
                     _targetSeconds = _targetSeconds + _targetTimePart * 60 + _targetTimeText
-                    ' Same 5-second tolerance as in masolasw, with the sign flipped. The test is
+                    ' Same 5-second tolerance as in masolasMindkettonel, with the sign flipped. The test is
                     ' symmetric, so the result is the same.
                     If _sourceSeconds - _targetSeconds < 5 And _sourceSeconds - _targetSeconds > -5 Then
                         Exit Sub
@@ -404,8 +404,8 @@ Partial Public Class Form1
                 End If
             End If
         Else
-            ' A missing local file stops with a message. In the folder copies, masolasw and
-            ' masolasq skip it silently instead.
+            ' A missing local file stops with a message. In the folder copies, masolasMindkettonel and
+            ' masolasRegebbinel skip it silently instead.
             MsgBox("Nem létezik ilyen nevű fájl", vbCritical)
         End If
     End Sub
@@ -489,7 +489,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Same as mappamasol, but each file goes through SyncFileOneWay.
     ''' </summary>
-    Private Sub mappamasoluuu(ByVal mit As String, ByVal hova As String)
+    Private Sub mappamasolIdozitve(ByVal mit As String, ByVal hova As String)
         mithajt(4) = mithajt(4) & "PVA0"
         _fileList.Clear()
         CollectFiles(mit)
@@ -513,7 +513,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' One-way folder copy. Unlike the other folder copies, it leaves mithajt(6) unchanged.
     ''' </summary>
-    Private Sub mappamasole(ByVal mit As String, ByVal hova As String)
+    Private Sub mappamasolKerdesNelkul(ByVal mit As String, ByVal hova As String)
         _fileList.Clear()
         mithajt(4) = mithajt(4) & "PVA0"
         CollectFiles(mit)
@@ -536,7 +536,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Same folder walk as mappamasol, but each file goes through SyncFilePair.
     ''' </summary>
-    Private Sub mappamasolw(ByVal mit As String, ByVal hova As String)
+    Private Sub mappamasolMindkettonel(ByVal mit As String, ByVal hova As String)
         mithajt(4) = mithajt(4) & "PVA0"
         _fileList.Clear()
         CollectFiles(mit)

@@ -21,11 +21,11 @@ Partial Public Class Form1
             ' One connection serves every upload in both passes. It is closed at the end of the
             ' run and in the error handler.
             sftp.Connect()
-            Dim ss, ssk As New Collection
+            Dim feladatLista As New Collection
             Dim l As Double
             Dim p As Double
             Dim q As Double
-            Dim bu As Boolean
+            Dim ismetlodik As Boolean
             Dim filen, filen2, filename2 As String
             filen = ""
             If kijeloltFeladatok Then
@@ -83,17 +83,17 @@ Partial Public Class Form1
                 ' Removes repeated extensions and keeps the first occurrence, so the same type is
                 ' not added twice to one archive. It runs even when vege was not rebuilt above.
                 Do Until vege(l) = ""
-                    bu = False
+                    ismetlodik = False
                     Dim x As Double
                     x = 0
                     ' With l = 0 this loop does not run, so the first entry is never removed.
                     For x = 0 To l - 1
                         If vege(l) = vege(x) Then
-                            bu = True
+                            ismetlodik = True
                             Exit For
                         End If
                     Next
-                    If bu = True Then
+                    If ismetlodik = True Then
                         CopiedBytes = CopiedBytes - 1
                         x = l
                         ' Shifts the later entries one slot to the left. The copy reads vege(x +
@@ -119,15 +119,14 @@ Partial Public Class Form1
                         ' at the first empty FileItems entry.
                         Do Until FileItems(l) = ""
                             If fich(l) = True Then
-                                ss.Add(szink(l))
-                                ssk.Add(l)
+                                feladatLista.Add(szink(l))
                             End If
                             l = l + 1
                         Loop
                         Dim x As Double
-                        ' Collection indices start at 1, so x runs from 1 to ss.Count.
-                        For x = 1 To ss.Count
-                            masol = ss(x)
+                        ' Collection indices start at 1, so x runs from 1 to feladatLista.Count.
+                        For x = 1 To feladatLista.Count
+                            masol = feladatLista(x)
                             ' Each szink entry is a list of paths, each one closed by "¤".
                             ' Example: "C:\Data\a.txt¤D:\Docs¤" gives two passes, one for
                             ' "C:\Data\a.txt" and one for "D:\Docs". A last path without a closing
@@ -214,18 +213,18 @@ Partial Public Class Form1
                     End If
                     ' Same packing for the checked program folders. These come from szinkprogram,
                     ' with pich and PathItems in place of szink, fich and FileItems.
-                    Dim rr As New Collection
+                    Dim programLista As New Collection
                     If AnyPathItemChecked() = True Then
                         l = 1
                         Do Until PathItems(l) = ""
                             If pich(l) = True Then
-                                rr.Add(szinkprogram(l))
+                                programLista.Add(szinkprogram(l))
                             End If
                             l = l + 1
                         Loop
                         Dim x As Double
-                        For x = 1 To rr.Count
-                            masol = rr(x)
+                        For x = 1 To programLista.Count
+                            masol = programLista(x)
                             Do Until Len(masol) = 0
                                 masol1 = ""
                                 Do Until masol.Substring(0, 1) = "¤"
@@ -284,14 +283,13 @@ Partial Public Class Form1
                         l = 1
                         Do Until FileItems(l) = ""
                             If fich(l) = True Then
-                                ss.Add(szink(l))
-                                ssk.Add(l)
+                                feladatLista.Add(szink(l))
                             End If
                             l = l + 1
                         Loop
                         Dim x As Double
-                        For x = 1 To ss.Count
-                            masol = ss(x)
+                        For x = 1 To feladatLista.Count
+                            masol = feladatLista(x)
                             Do Until Len(masol) = 0
                                 masol1 = ""
                                 Do Until masol.Substring(0, 1) = "¤"
@@ -363,18 +361,18 @@ Partial Public Class Form1
                             Loop
                         Next
                     End If
-                    Dim rr As New Collection
+                    Dim programLista As New Collection
                     If AnyPathItemChecked() = True Then
                         l = 1
                         Do Until PathItems(l) = ""
                             If pich(l) = True Then
-                                rr.Add(szinkprogram(l))
+                                programLista.Add(szinkprogram(l))
                             End If
                             l = l + 1
                         Loop
                         Dim x As Double
-                        For x = 1 To rr.Count
-                            masol = rr(x)
+                        For x = 1 To programLista.Count
+                            masol = programLista(x)
                             Do Until Len(masol) = 0
                                 masol1 = ""
                                 Do Until masol.Substring(0, 1) = "¤"
@@ -441,7 +439,7 @@ Partial Public Class Form1
             ' Second pass, over PendingItems. Here szurokkel plays the part that CheckBox2 played in
             ' the first pass.
             If egyebFajlok = True Then
-                Dim sok As New Collection
+                Dim egyebLista As New Collection
                 filen = ""
                 filen2 = ""
                 filename2 = ""
@@ -480,21 +478,21 @@ Partial Public Class Form1
                     CopiedBytes = p + ItemOffset
                 End If
                 q = 0
-                bu = False
+                ismetlodik = False
                 l = 0
                 ' Same duplicate removal as in the first pass; it again needs an empty slot after
                 ' the last entry.
                 Do Until vege(l) = ""
-                    bu = False
+                    ismetlodik = False
                     Dim x As Double
                     x = 0
                     For x = 0 To l - 1
                         If vege(l) = vege(x) Then
-                            bu = True
+                            ismetlodik = True
                             Exit For
                         End If
                     Next
-                    If bu = True Then
+                    If ismetlodik = True Then
                         CopiedBytes = CopiedBytes - 1
                         x = l
                         Do Until vege(x) = ""
@@ -511,11 +509,11 @@ Partial Public Class Form1
                     ' PendingItems is read from index 0, unlike the 1-based FileItems. Each item
                     ' gets a closing "¤" so the path splitting below sees a one-path list.
                     For l = 0 To PendingItems.Count - 1
-                        sok.Add(PendingItems(l) & "¤")
+                        egyebLista.Add(PendingItems(l) & "¤")
                     Next
                     Dim x As Double
-                    For x = 1 To sok.Count
-                        masol = sok(x)
+                    For x = 1 To egyebLista.Count
+                        masol = egyebLista(x)
                         Do Until Len(masol) = 0
                             masol1 = ""
                             Do Until masol.Substring(0, 1) = "¤"
@@ -571,11 +569,11 @@ Partial Public Class Form1
                 Else
                     'tobb terv van, vagy csak nem minden van benne a listában!
                     For l = 0 To PendingItems.Count - 1
-                        sok.Add(PendingItems(l) & "¤")
+                        egyebLista.Add(PendingItems(l) & "¤")
                     Next
                     Dim x As Double
-                    For x = 1 To sok.Count
-                        masol = sok(x)
+                    For x = 1 To egyebLista.Count
+                        masol = egyebLista(x)
                         Do Until Len(masol) = 0
                             masol1 = ""
                             Do Until masol.Substring(0, 1) = "¤"
@@ -659,11 +657,11 @@ vege:       MsgBox(Err.Description)
         Else
             ' FTP branch: the same two passes, step for step, with each archive handed to
             ' feltoltfile on its own instead of over a shared session.
-            Dim ss, ssk As New Collection
+            Dim feladatLista As New Collection
             Dim l As Double
             Dim p As Double
             Dim q As Double
-            Dim bu As Boolean
+            Dim ismetlodik As Boolean
             Dim filen, filen2, filename2 As String
             filen = ""
             If kijeloltFeladatok Then
@@ -704,16 +702,16 @@ vege:       MsgBox(Err.Description)
                 ' Keeps the first occurrence of each extension; the shift needs an empty slot past
                 ' the last entry.
                 Do Until vege(l) = ""
-                    bu = False
+                    ismetlodik = False
                     Dim x As Double
                     x = 0
                     For x = 0 To l - 1
                         If vege(l) = vege(x) Then
-                            bu = True
+                            ismetlodik = True
                             Exit For
                         End If
                     Next
-                    If bu = True Then
+                    If ismetlodik = True Then
                         CopiedBytes = CopiedBytes - 1
                         x = l
                         Do Until vege(x) = ""
@@ -731,14 +729,13 @@ vege:       MsgBox(Err.Description)
                         l = 1
                         Do Until FileItems(l) = ""
                             If fich(l) = True Then
-                                ss.Add(szink(l))
-                                ssk.Add(l)
+                                feladatLista.Add(szink(l))
                             End If
                             l = l + 1
                         Loop
                         Dim x As Double
-                        For x = 1 To ss.Count
-                            masol = ss(x)
+                        For x = 1 To feladatLista.Count
+                            masol = feladatLista(x)
                             Do Until Len(masol) = 0
                                 masol1 = ""
                                 Do Until masol.Substring(0, 1) = "¤"
@@ -794,18 +791,18 @@ vege:       MsgBox(Err.Description)
                             Loop
                         Next
                     End If
-                    Dim rr As New Collection
+                    Dim programLista As New Collection
                     If AnyPathItemChecked() = True Then
                         l = 1
                         Do Until PathItems(l) = ""
                             If pich(l) = True Then
-                                rr.Add(szinkprogram(l))
+                                programLista.Add(szinkprogram(l))
                             End If
                             l = l + 1
                         Loop
                         Dim x As Double
-                        For x = 1 To rr.Count
-                            masol = rr(x)
+                        For x = 1 To programLista.Count
+                            masol = programLista(x)
                             Do Until Len(masol) = 0
                                 masol1 = ""
                                 Do Until masol.Substring(0, 1) = "¤"
@@ -864,14 +861,13 @@ vege:       MsgBox(Err.Description)
                         l = 1
                         Do Until FileItems(l) = ""
                             If fich(l) = True Then
-                                ss.Add(szink(l))
-                                ssk.Add(l)
+                                feladatLista.Add(szink(l))
                             End If
                             l = l + 1
                         Loop
                         Dim x As Double
-                        For x = 1 To ss.Count
-                            masol = ss(x)
+                        For x = 1 To feladatLista.Count
+                            masol = feladatLista(x)
                             Do Until Len(masol) = 0
                                 masol1 = ""
                                 Do Until masol.Substring(0, 1) = "¤"
@@ -937,18 +933,18 @@ vege:       MsgBox(Err.Description)
                             Loop
                         Next
                     End If
-                    Dim rr As New Collection
+                    Dim programLista As New Collection
                     If AnyPathItemChecked() = True Then
                         l = 1
                         Do Until PathItems(l) = ""
                             If pich(l) = True Then
-                                rr.Add(szinkprogram(l))
+                                programLista.Add(szinkprogram(l))
                             End If
                             l = l + 1
                         Loop
                         Dim x As Double
-                        For x = 1 To rr.Count
-                            masol = rr(x)
+                        For x = 1 To programLista.Count
+                            masol = programLista(x)
                             Do Until Len(masol) = 0
                                 masol1 = ""
                                 Do Until masol.Substring(0, 1) = "¤"
@@ -1013,7 +1009,7 @@ vege:       MsgBox(Err.Description)
                 End If
             End If
             If egyebFajlok = True Then
-                Dim sok As New Collection
+                Dim egyebLista As New Collection
                 filen = ""
                 filen2 = ""
                 filename2 = ""
@@ -1051,19 +1047,19 @@ vege:       MsgBox(Err.Description)
                     CopiedBytes = p + ItemOffset
                 End If
                 q = 0
-                bu = False
+                ismetlodik = False
                 l = 0
                 Do Until vege(l) = ""
-                    bu = False
+                    ismetlodik = False
                     Dim x As Double
                     x = 0
                     For x = 0 To l - 1
                         If vege(l) = vege(x) Then
-                            bu = True
+                            ismetlodik = True
                             Exit For
                         End If
                     Next
-                    If bu = True Then
+                    If ismetlodik = True Then
                         CopiedBytes = CopiedBytes - 1
                         x = l
                         Do Until vege(x) = ""
@@ -1080,11 +1076,11 @@ vege:       MsgBox(Err.Description)
                     For l = 0 To PendingItems.Count - 1
                         ' Each PendingItems entry, read from index 0, is closed with "¤" to form a
                         ' one-path list.
-                        sok.Add(PendingItems(l) & "¤")
+                        egyebLista.Add(PendingItems(l) & "¤")
                     Next
                     Dim x As Double
-                    For x = 1 To sok.Count
-                        masol = sok(x)
+                    For x = 1 To egyebLista.Count
+                        masol = egyebLista(x)
                         Do Until Len(masol) = 0
                             masol1 = ""
                             Do Until masol.Substring(0, 1) = "¤"
@@ -1140,11 +1136,11 @@ vege:       MsgBox(Err.Description)
                 Else
                     'tobb terv van, vagy csak nem minden van benne a listában!
                     For l = 0 To PendingItems.Count - 1
-                        sok.Add(PendingItems(l) & "¤")
+                        egyebLista.Add(PendingItems(l) & "¤")
                     Next
                     Dim x As Double
-                    For x = 1 To sok.Count
-                        masol = sok(x)
+                    For x = 1 To egyebLista.Count
+                        masol = egyebLista(x)
                         Do Until Len(masol) = 0
                             masol1 = ""
                             Do Until masol.Substring(0, 1) = "¤"

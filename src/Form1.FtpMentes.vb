@@ -647,7 +647,7 @@ hibakez:
     ''' Uses the same timestamp test as masolas. With mindene True, though, an existing target is
     ''' overwritten even when it is newer, and no dialog is shown.
     ''' </summary>
-    Private Sub masolase(ByVal honnan As String, ByVal hova As String)
+    Private Sub masolasKerdesNelkul(ByVal honnan As String, ByVal hova As String)
         Dim fajlnev As String = honnan
         Do While InStr(fajlnev, Elvalaszto) <> 0
             fajlnev = fajlnev.Substring(InStr(fajlnev, Elvalaszto))

@@ -167,9 +167,9 @@ Partial Public Class Form1
                             masol2 = masol2.Substring(1)
                         Loop
                         If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
-                            masolase(masol1, hovament)
+                            masolasKerdesNelkul(masol1, hovament)
                         Else
-                            mappamasoluuu(masol1, hovament)
+                            mappamasolIdozitve(masol1, hovament)
                         End If
                     Loop
                 Next
@@ -218,9 +218,9 @@ Partial Public Class Form1
                             masol2 = masol2.Substring(1)
                         Loop
                         If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
-                            masolase(masol1, hovament)
+                            masolasKerdesNelkul(masol1, hovament)
                         Else
-                            mappamasoluuu(masol1, hovament)
+                            mappamasolIdozitve(masol1, hovament)
                         End If
                     Loop
                 Next

@@ -65,52 +65,50 @@ Partial Public Class Form1
     Private Sub ellenoriz()
         Dim ido As Double
         If lastmentdate <> "" Then
-            Dim valami As String
-            Dim metric As String
-            valami = lastmentdate
-            metric = ""
-            While valami.Substring(0, 1) <> "."
-                metric = metric + valami.Substring(0, 1)
-                valami = valami.Substring(1)
+            Dim hatralevo As String
+            Dim resz As String
+            hatralevo = lastmentdate
+            resz = ""
+            While hatralevo.Substring(0, 1) <> "."
+                resz = resz + hatralevo.Substring(0, 1)
+                hatralevo = hatralevo.Substring(1)
             End While
-            valami = valami.Substring(1)
-            YearValue = metric
-            metric = ""
-            While valami.Substring(0, 1) <> "."
-                metric = metric + valami.Substring(0, 1)
-                valami = valami.Substring(1)
+            hatralevo = hatralevo.Substring(1)
+            YearValue = resz
+            resz = ""
+            While hatralevo.Substring(0, 1) <> "."
+                resz = resz + hatralevo.Substring(0, 1)
+                hatralevo = hatralevo.Substring(1)
             End While
-            valami = valami.Substring(1)
-            MonthValue = metric
-            metric = ""
-            While valami.Substring(0, 1) <> "."
-                metric = metric + valami.Substring(0, 1)
-                valami = valami.Substring(1)
+            hatralevo = hatralevo.Substring(1)
+            MonthValue = resz
+            resz = ""
+            While hatralevo.Substring(0, 1) <> "."
+                resz = resz + hatralevo.Substring(0, 1)
+                hatralevo = hatralevo.Substring(1)
             End While
-            valami = valami.Substring(1)
+            hatralevo = hatralevo.Substring(1)
 
-            valami = valami.Substring(1)
-            DayValue = metric
-            metric = ""
-            While valami.Substring(0, 1) <> ":"
-                metric = metric + valami.Substring(0, 1)
-                valami = valami.Substring(1)
+            hatralevo = hatralevo.Substring(1)
+            DayValue = resz
+            resz = ""
+            While hatralevo.Substring(0, 1) <> ":"
+                resz = resz + hatralevo.Substring(0, 1)
+                hatralevo = hatralevo.Substring(1)
             End While
-            valami = valami.Substring(1)
-            Hour = metric
-            Pause = valami
+            hatralevo = hatralevo.Substring(1)
+            Hour = resz
+            Pause = hatralevo
 
 
-            Dim vmi As String
-            vmi = Me.idozit
 
             ' The last due day is today once today's Hours:perc has passed, else yesterday.
-            If vmi = "Naponta" Then
+            If idozit = "Naponta" Then
                 If DateTime.Now.Hour < Hours Then ido = 1
                 If DateTime.Now.Hour = Hours Then If DateTime.Now.Minute < perc Then ido = 1 Else ido = 0
                 If DateTime.Now.Hour > Hours Then ido = 0
             End If
-            If vmi = "Hétfőnként" Then
+            If idozit = "Hétfőnként" Then
                 Select Case DateTime.Now.DayOfWeek
                     Case 1 : ido = 7
                     Case 2 : ido = 1
@@ -121,7 +119,7 @@ Partial Public Class Form1
                     Case 0 : ido = 6
                 End Select
             End If
-            If vmi = "Keddenként" Then
+            If idozit = "Keddenként" Then
                 Select Case DateTime.Now.DayOfWeek
                     Case 1 : ido = 6
                     Case 2 : ido = 7
@@ -132,7 +130,7 @@ Partial Public Class Form1
                     Case 0 : ido = 5
                 End Select
             End If
-            If vmi = "Szerdánként" Then
+            If idozit = "Szerdánként" Then
                 Select Case DateTime.Now.DayOfWeek
                     Case 1 : ido = 5
                     Case 2 : ido = 6
@@ -143,7 +141,7 @@ Partial Public Class Form1
                     Case 0 : ido = 4
                 End Select
             End If
-            If vmi = "Csütörtökönként" Then
+            If idozit = "Csütörtökönként" Then
                 Select Case DateTime.Now.DayOfWeek
                     Case 1 : ido = 4
                     Case 2 : ido = 5
@@ -154,7 +152,7 @@ Partial Public Class Form1
                     Case 0 : ido = 3
                 End Select
             End If
-            If vmi = "Péntekenként" Then
+            If idozit = "Péntekenként" Then
                 Select Case DateTime.Now.DayOfWeek
                     Case 1 : ido = 3
                     Case 2 : ido = 4
@@ -165,7 +163,7 @@ Partial Public Class Form1
                     Case 0 : ido = 2
                 End Select
             End If
-            If vmi = "Szombatonként" Then
+            If idozit = "Szombatonként" Then
                 Select Case DateTime.Now.DayOfWeek
                     Case 1 : ido = 2
                     Case 2 : ido = 3
@@ -176,7 +174,7 @@ Partial Public Class Form1
                     Case 0 : ido = 1
                 End Select
             End If
-            If vmi = "Vasárnaponként" Then
+            If idozit = "Vasárnaponként" Then
                 Select Case DateTime.Now.DayOfWeek
                     Case 1 : ido = 1
                     Case 2 : ido = 2
@@ -188,29 +186,29 @@ Partial Public Class Form1
                 End Select
             End If
 
-            valami = DateTime.Now.AddDays(-ido)
-            metric = ""
-            While valami.Substring(0, 1) <> "."
-                metric = metric + valami.Substring(0, 1)
-                valami = valami.Substring(1)
+            hatralevo = DateTime.Now.AddDays(-ido)
+            resz = ""
+            While hatralevo.Substring(0, 1) <> "."
+                resz = resz + hatralevo.Substring(0, 1)
+                hatralevo = hatralevo.Substring(1)
             End While
-            valami = valami.Substring(1)
-            YearValueSecond = metric
-            metric = ""
-            While valami.Substring(0, 1) <> "."
-                metric = metric + valami.Substring(0, 1)
-                valami = valami.Substring(1)
+            hatralevo = hatralevo.Substring(1)
+            YearValueSecond = resz
+            resz = ""
+            While hatralevo.Substring(0, 1) <> "."
+                resz = resz + hatralevo.Substring(0, 1)
+                hatralevo = hatralevo.Substring(1)
             End While
-            valami = valami.Substring(1)
-            MonthValueSecond = metric
-            metric = ""
-            While valami.Substring(0, 1) <> "."
-                metric = metric + valami.Substring(0, 1)
-                valami = valami.Substring(1)
+            hatralevo = hatralevo.Substring(1)
+            MonthValueSecond = resz
+            resz = ""
+            While hatralevo.Substring(0, 1) <> "."
+                resz = resz + hatralevo.Substring(0, 1)
+                hatralevo = hatralevo.Substring(1)
             End While
-            valami = valami.Substring(1)
-            valami = valami.Substring(1)
-            DayValueSecond = metric
+            hatralevo = hatralevo.Substring(1)
+            hatralevo = hatralevo.Substring(1)
+            DayValueSecond = resz
 
             If YearValueSecond <> YearValue Or MonthValueSecond <> MonthValue Or DayValueSecond <> DayValue Then
 
@@ -236,15 +234,13 @@ Partial Public Class Form1
 
     Private Sub UpdateLastRunDate()
         Dim ido As Double
-        Dim vmi As String
-        vmi = Me.idozit
 
-        If vmi = "Naponta" Then
+        If idozit = "Naponta" Then
             If DateTime.Now.Hour < Hours Then ido = 1
             If DateTime.Now.Hour = Hours Then If DateTime.Now.Minute < perc Then ido = 1 Else ido = 0
             If DateTime.Now.Hour > Hours Then ido = 0
         End If
-        If vmi = "Hétfőnként" Then
+        If idozit = "Hétfőnként" Then
             Select Case DateTime.Now.DayOfWeek
                 Case 1 : ido = 7
                 Case 2 : ido = 1
@@ -255,7 +251,7 @@ Partial Public Class Form1
                 Case 0 : ido = 6
             End Select
         End If
-        If vmi = "Keddenként" Then
+        If idozit = "Keddenként" Then
             Select Case DateTime.Now.DayOfWeek
                 Case 1 : ido = 6
                 Case 2 : ido = 7
@@ -267,7 +263,7 @@ Partial Public Class Form1
                 Case 0 : ido = 5
             End Select
         End If
-        If vmi = "Szerdánként" Then
+        If idozit = "Szerdánként" Then
             Select Case DateTime.Now.DayOfWeek
                 Case 1 : ido = 5
                 Case 2 : ido = 6
@@ -278,7 +274,7 @@ Partial Public Class Form1
                 Case 0 : ido = 4
             End Select
         End If
-        If vmi = "Csütörtökönként" Then
+        If idozit = "Csütörtökönként" Then
             Select Case DateTime.Now.DayOfWeek
                 Case 1 : ido = 4
                 Case 2 : ido = 5
@@ -289,7 +285,7 @@ Partial Public Class Form1
                 Case 0 : ido = 3
             End Select
         End If
-        If vmi = "Péntekenként" Then
+        If idozit = "Péntekenként" Then
             Select Case DateTime.Now.DayOfWeek
                 Case 1 : ido = 3
                 Case 2 : ido = 4
@@ -300,7 +296,7 @@ Partial Public Class Form1
                 Case 0 : ido = 2
             End Select
         End If
-        If vmi = "Szombatonként" Then
+        If idozit = "Szombatonként" Then
             Select Case DateTime.Now.DayOfWeek
                 Case 1 : ido = 2
                 Case 2 : ido = 3
@@ -311,7 +307,7 @@ Partial Public Class Form1
                 Case 0 : ido = 1
             End Select
         End If
-        If vmi = "Vasárnaponként" Then
+        If idozit = "Vasárnaponként" Then
             Select Case DateTime.Now.DayOfWeek
                 Case 1 : ido = 1
                 Case 2 : ido = 2

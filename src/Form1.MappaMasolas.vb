@@ -5,7 +5,7 @@ Imports Jscape.Ssh
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub mappamasolq(ByVal mit As String, ByVal hova As String)
+    Private Sub mappamasolRegebbinel(ByVal mit As String, ByVal hova As String)
         ' Appends PVA0, then records the file count in mithajt(3) as PM|count before any file is
         ' handled.
         mithajt(4) += "PVA0"

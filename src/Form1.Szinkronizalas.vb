@@ -211,7 +211,7 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Same steps as SyncAllFiles, but items go to masolase and mappamasole.
+    ''' Same steps as SyncAllFiles, but items go to masolasKerdesNelkul and mappamasolKerdesNelkul.
     ''' </summary>
     Private Sub SyncAllFilesEx()
         kiment = ""
@@ -310,9 +310,9 @@ Partial Public Class Form1
                             masol2 = masol2.Substring(1)
                         End While
                         If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
-                            masolase(masol1, filename)
+                            masolasKerdesNelkul(masol1, filename)
                         Else
-                            mappamasole(masol1, filename)
+                            mappamasolKerdesNelkul(masol1, filename)
                         End If
                         If ProgressBar1.Value < ProgressBar1.Maximum Then
                             mithajt(5) = mithajt(5) & "PVAL"
@@ -368,9 +368,9 @@ Partial Public Class Form1
                             masol2 = masol2.Substring(1)
                         End While
                         If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
-                            masolase(masol1, filename)
+                            masolasKerdesNelkul(masol1, filename)
                         Else
-                            mappamasole(masol1, filename)
+                            mappamasolKerdesNelkul(masol1, filename)
                         End If
                         If ProgressBar1.Value < ProgressBar1.Maximum Then
                             mithajt(5) = mithajt(5) & "PVAL"
@@ -386,7 +386,7 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' Same steps as SyncAllFiles, but items go to masolasq and mappamasolq.
+    ''' Same steps as SyncAllFiles, but items go to masolasRegebbinel and mappamasolRegebbinel.
     ''' </summary>
     Private Sub SyncAllFilesOlder()
         kiment = ""
@@ -485,9 +485,9 @@ Partial Public Class Form1
                             masol2 = masol2.Substring(1)
                         End While
                         If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
-                            masolasq(masol1, filename)
+                            masolasRegebbinel(masol1, filename)
                         Else
-                            mappamasolq(masol1, filename)
+                            mappamasolRegebbinel(masol1, filename)
                         End If
                         If ProgressBar1.Value < ProgressBar1.Maximum Then
                             mithajt(5) = mithajt(5) & "PVAL"
@@ -543,9 +543,9 @@ Partial Public Class Form1
                             masol2 = masol2.Substring(1)
                         End While
                         If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
-                            masolasq(masol1, filename)
+                            masolasRegebbinel(masol1, filename)
                         Else
-                            mappamasolq(masol1, filename)
+                            mappamasolRegebbinel(masol1, filename)
                         End If
                         If ProgressBar1.Value < ProgressBar1.Maximum Then
                             mithajt(5) = mithajt(5) & "PVAL"
@@ -561,7 +561,7 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' Same steps as SyncAllFiles, but items go to masolasw and mappamasolw.
+    ''' Same steps as SyncAllFiles, but items go to masolasMindkettonel and mappamasolMindkettonel.
     ''' </summary>
     Private Sub SyncAllFilesCombined()
         kiment = ""
@@ -660,9 +660,9 @@ Partial Public Class Form1
                             masol2 = masol2.Substring(1)
                         End While
                         If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
-                            masolasw(masol1, filename)
+                            masolasMindkettonel(masol1, filename)
                         Else
-                            mappamasolw(masol1, filename)
+                            mappamasolMindkettonel(masol1, filename)
                         End If
                         If ProgressBar1.Value < ProgressBar1.Maximum Then
                             mithajt(5) = mithajt(5) & "PVAL"
@@ -718,9 +718,9 @@ Partial Public Class Form1
                             masol2 = masol2.Substring(1)
                         End While
                         If talalte = True And Not My.Computer.FileSystem.DirectoryExists(masol1) Then
-                            masolasw(masol1, filename)
+                            masolasMindkettonel(masol1, filename)
                         Else
-                            mappamasolw(masol1, filename)
+                            mappamasolMindkettonel(masol1, filename)
                         End If
                         If ProgressBar1.Value < ProgressBar1.Maximum Then
                             mithajt(5) = mithajt(5) & "PVAL"
