@@ -65,7 +65,7 @@ Partial Public Class Form1
                     ElementIndex = ElementIndex + 1
                 Loop
                 ' Number of filled slots; the duplicate removal below lowers it.
-                CopiedBytes = k + ItemOffset
+                ExtensionCount = k + ItemOffset
             End If
 
             'kettes
@@ -74,7 +74,7 @@ Partial Public Class Form1
             Dim l As Boolean = False
             i = 0
             ' Removes a later copy of an extension already seen and shifts the rest left, keeping
-            ' the first occurrence and lowering CopiedBytes. This also runs when CheckBox2 is
+            ' the first occurrence and lowering ExtensionCount. This also runs when CheckBox2 is
             ' unchecked, on whatever vege still holds.
             Do While vege(i) <> ""
                 l = False
@@ -85,7 +85,7 @@ Partial Public Class Form1
                     End If
                 Next
                 If (l = True) Then
-                    CopiedBytes = CopiedBytes - 1
+                    ExtensionCount = ExtensionCount - 1
                     i1 = i
                     Do While vege(i1) <> ""
                         ' Reads one slot past the current one, so vege needs a spare slot after

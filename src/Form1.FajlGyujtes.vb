@@ -248,12 +248,12 @@ kihagy:
     ''' extensions are in vege.
     ''' </summary>
     Private Sub CollectFiles(ByVal directory As String)
-        IsPaused = False
+        osszesFajl = False
         Dim i, j As Double
         Dim fajlnev As String
 
         If mindene = True Then
-            IsPaused = True
+            osszesFajl = True
             Entries = Nothing
             ' In "everything" mode all files in the whole tree are taken in one call, and the
             ' extension filter below is never reached.
@@ -264,32 +264,32 @@ kihagy:
             Exit Sub
         End If
 
-        ' IsPaused is forced False here, so the extension-filtered branches below are the ones
+        ' osszesFajl is forced False here, so the extension-filtered branches below are the ones
         ' that run.
-        IsPaused = False
-        If IsPaused = False Then
-            ' CopiedBytes is used as the number of extensions held in vege. Each pattern is
+        osszesFajl = False
+        If osszesFajl = False Then
+            ' ExtensionCount is the number of extensions held in vege. Each pattern is
             ' drained with Dir() before the next Dir(pattern) call, because a new pattern restarts
             ' Dir's enumeration.
-            For j = 0 To CopiedBytes - 1
+            For j = 0 To ExtensionCount - 1
                 fajlnev = Dir(directory & Elvalaszto & "*." & vege(j))
-szurtFajl:
+kovetkezoSzurt:
                 If fajlnev <> "" Then
                     ' Collection.Add without a key keeps duplicates. An extension listed twice in
                     ' vege adds its files twice.
                     _fileList.Add(directory & Elvalaszto & fajlnev)
                     fajlnev = Dir()
-                    GoTo szurtFajl
+                    GoTo kovetkezoSzurt
                 End If
             Next
 
         Else
             fajlnev = Dir(directory & Elvalaszto)
-mindenFajl:
+kovetkezoFajl:
             If fajlnev <> "" Then
                 _fileList.Add(directory & Elvalaszto & fajlnev)
                 fajlnev = Dir()
-                GoTo mindenFajl
+                GoTo kovetkezoFajl
             End If
         End If
 
@@ -302,8 +302,8 @@ mindenFajl:
         d = My.Computer.FileSystem.GetDirectories(directory, FileIO.SearchOption.SearchAllSubDirectories)
         ' A failing GetDirectories jumps to kesz, leaving only the top-level matches.
         For i = 0 To d.Count - 1 Step 1
-            If IsPaused = False Then
-                For j = 0 To CopiedBytes - 1
+            If osszesFajl = False Then
+                For j = 0 To ExtensionCount - 1
                     alkonyvtar = d.Item(i)
                     fajlnev = Dir(alkonyvtar & Elvalaszto & "*." & vege(j))
                     While fajlnev <> ""

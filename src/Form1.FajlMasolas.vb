@@ -442,13 +442,13 @@ Partial Public Class Form1
     End Sub
     ''' <summary>
     ''' Sets mostigennem to True when the last Len(entry) characters of a equal an entry of vege. It
-    ''' checks entries 0 to CopiedBytes-1. An empty entry matches every path.
+    ''' checks entries 0 to ExtensionCount-1. An empty entry matches every path.
     ''' </summary>
     Private Sub szabademasolni(ByVal a As String)
         ElementIndex = 0
-        ' The loop ends only on exact equality, so CopiedBytes must be a whole number no larger
+        ' The loop ends only on exact equality, so ExtensionCount must be a whole number no larger
         ' than the length of vege.
-        While ElementIndex <> CopiedBytes
+        While ElementIndex <> ExtensionCount
             If a.Substring(Len(a) - Len(vege(ElementIndex))) = vege(ElementIndex) Then
                 mostigennem = True
             End If

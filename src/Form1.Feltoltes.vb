@@ -75,9 +75,9 @@ Partial Public Class Form1
                         End If
                         ElementIndex = ElementIndex + 1
                     Loop
-                    ' CopiedBytes is set to the number of filled vege slots. The duplicate removal
+                    ' ExtensionCount is set to the number of filled vege slots. The duplicate removal
                     ' below subtracts one for each entry it drops.
-                    CopiedBytes = p + ItemOffset
+                    ExtensionCount = p + ItemOffset
                 End If
                 l = 0
                 ' Removes repeated extensions and keeps the first occurrence, so the same type is
@@ -94,7 +94,7 @@ Partial Public Class Form1
                         End If
                     Next
                     If ismetlodik = True Then
-                        CopiedBytes = CopiedBytes - 1
+                        ExtensionCount = ExtensionCount - 1
                         x = l
                         ' Shifts the later entries one slot to the left. The copy reads vege(x +
                         ' 1), so there must be an empty slot past the last entry, and the line
@@ -475,7 +475,7 @@ Partial Public Class Form1
                         End If
                         ElementIndex = ElementIndex + 1
                     Loop
-                    CopiedBytes = p + ItemOffset
+                    ExtensionCount = p + ItemOffset
                 End If
                 q = 0
                 ismetlodik = False
@@ -493,7 +493,7 @@ Partial Public Class Form1
                         End If
                     Next
                     If ismetlodik = True Then
-                        CopiedBytes = CopiedBytes - 1
+                        ExtensionCount = ExtensionCount - 1
                         x = l
                         Do Until vege(x) = ""
                             vege(x) = vege(x + 1)
@@ -696,7 +696,7 @@ vege:       MsgBox(Err.Description)
                         End If
                         ElementIndex = ElementIndex + 1
                     Loop
-                    CopiedBytes = p + ItemOffset
+                    ExtensionCount = p + ItemOffset
                 End If
                 l = 0
                 ' Keeps the first occurrence of each extension; the shift needs an empty slot past
@@ -712,7 +712,7 @@ vege:       MsgBox(Err.Description)
                         End If
                     Next
                     If ismetlodik = True Then
-                        CopiedBytes = CopiedBytes - 1
+                        ExtensionCount = ExtensionCount - 1
                         x = l
                         Do Until vege(x) = ""
                             vege(x) = vege(x + 1)
@@ -1044,7 +1044,7 @@ vege:       MsgBox(Err.Description)
                         End If
                         ElementIndex = ElementIndex + 1
                     Loop
-                    CopiedBytes = p + ItemOffset
+                    ExtensionCount = p + ItemOffset
                 End If
                 q = 0
                 ismetlodik = False
@@ -1060,7 +1060,7 @@ vege:       MsgBox(Err.Description)
                         End If
                     Next
                     If ismetlodik = True Then
-                        CopiedBytes = CopiedBytes - 1
+                        ExtensionCount = ExtensionCount - 1
                         x = l
                         Do Until vege(x) = ""
                             vege(x) = vege(x + 1)

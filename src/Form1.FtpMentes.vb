@@ -63,8 +63,8 @@ Partial Public Class Form1
                 ElementIndex += 1
             Loop
 
-            ' CopiedBytes holds the number of slots used here, not a byte count.
-            CopiedBytes = nm + ItemOffset
+            ' ExtensionCount holds the number of slots used here.
+            ExtensionCount = nm + ItemOffset
 
         End If
         Dim o As Double = 0
@@ -72,7 +72,7 @@ Partial Public Class Form1
         Dim q As Boolean
         hiba = False
         ' vege is read up to the first empty string. Each duplicate is removed by shifting the
-        ' later items left one place and blanking the old last slot, and CopiedBytes drops by one;
+        ' later items left one place and blanking the old last slot, and ExtensionCount drops by one;
         ' slot o is then checked again. vege needs a slot past the last item for the shift.
         Do While vege(o) <> ""
             q = False
@@ -83,7 +83,7 @@ Partial Public Class Form1
                 End If
             Next p
             If q = True Then
-                CopiedBytes = CopiedBytes - 1
+                ExtensionCount = ExtensionCount - 1
                 p = o
                 Do While vege(p) <> ""
                     vege(p) = vege(p + 1)
@@ -295,7 +295,7 @@ hibakez:
                 ElementIndex += 1
             Loop
 
-            CopiedBytes = nm + ItemOffset
+            ExtensionCount = nm + ItemOffset
 
         End If
         Dim o As Double = 0
@@ -311,7 +311,7 @@ hibakez:
                 End If
             Next p
             If q = True Then
-                CopiedBytes = CopiedBytes - 1
+                ExtensionCount = ExtensionCount - 1
                 p = o
                 Do While vege(p) <> ""
                     vege(p) = vege(p + 1)

@@ -119,7 +119,7 @@ Partial Public Class Form1
                     ItemOffset += 1
                 Loop
             End If
-            CopiedBytes = ElementIndex + ItemOffset
+            ExtensionCount = ElementIndex + ItemOffset
 
             If vege(0) = "*" Then mindene = True Else mindene = False
 

@@ -50,7 +50,7 @@ Partial Public Class Form1
                     ElementIndex = ElementIndex + 1
                 End While
                 ' Equals the number of vege slots filled from index 0 upward.
-                CopiedBytes = pos + ItemOffset
+                ExtensionCount = pos + ItemOffset
             End If
             Dim i, j As Double
             i = 0
@@ -66,10 +66,10 @@ Partial Public Class Form1
                     End If
                 Next
                 ' Removes the later copy by shifting the rest left one place, and checks slot i
-                ' again for the entry shifted into it. CopiedBytes drops by one so it still equals
+                ' again for the entry shifted into it. ExtensionCount drops by one so it still equals
                 ' the entry count.
                 If duplicate = True Then
-                    CopiedBytes = CopiedBytes - 1
+                    ExtensionCount = ExtensionCount - 1
                     j = i
                     While vege(j) <> ""
                         vege(j) = vege(j + 1)
@@ -241,7 +241,7 @@ Partial Public Class Form1
                     End If
                     ElementIndex = ElementIndex + 1
                 End While
-                CopiedBytes = pos + ItemOffset
+                ExtensionCount = pos + ItemOffset
             End If
             Dim i, j As Double
             i = 0
@@ -255,7 +255,7 @@ Partial Public Class Form1
                     End If
                 Next
                 If duplicate = True Then
-                    CopiedBytes = CopiedBytes - 1
+                    ExtensionCount = ExtensionCount - 1
                     j = i
                     While vege(j) <> ""
                         vege(j) = vege(j + 1)
@@ -416,7 +416,7 @@ Partial Public Class Form1
                     End If
                     ElementIndex = ElementIndex + 1
                 End While
-                CopiedBytes = pos + ItemOffset
+                ExtensionCount = pos + ItemOffset
             End If
             Dim i, j As Double
             i = 0
@@ -430,7 +430,7 @@ Partial Public Class Form1
                     End If
                 Next
                 If duplicate = True Then
-                    CopiedBytes = CopiedBytes - 1
+                    ExtensionCount = ExtensionCount - 1
                     j = i
                     While vege(j) <> ""
                         vege(j) = vege(j + 1)
@@ -591,7 +591,7 @@ Partial Public Class Form1
                     End If
                     ElementIndex = ElementIndex + 1
                 End While
-                CopiedBytes = pos + ItemOffset
+                ExtensionCount = pos + ItemOffset
             End If
             Dim i, j As Double
             i = 0
@@ -605,7 +605,7 @@ Partial Public Class Form1
                     End If
                 Next
                 If duplicate = True Then
-                    CopiedBytes = CopiedBytes - 1
+                    ExtensionCount = ExtensionCount - 1
                     j = i
                     While vege(j) <> ""
                         vege(j) = vege(j + 1)

@@ -109,7 +109,7 @@ Partial Public Class Form1
     ''' A Double holds whole numbers exactly only up to 9,007,199,254,740,992 (2^53). Byte totals
     ''' below that add up without rounding.
     ''' </summary>
-    Private CopiedBytes As Double
+    Private ExtensionCount As Double
     Private startList() As String
     ''' <summary>
     ''' Because these credential fields are Public and have no property wrapper, any code holding a
@@ -131,7 +131,7 @@ Partial Public Class Form1
     ''' the list it wraps still show through it.
     ''' </summary>
     Private Entries As ReadOnlyCollection(Of String)
-    Private IsPaused As Boolean
+    Private osszesFajl As Boolean
     Private CurrentLine As String
     Private ItemOffset As Double
     Public mindigUjabbnal As Boolean
@@ -158,14 +158,10 @@ Partial Public Class Form1
     Private MirrorPath As String
     Private buffer2 As String
     Private ParsedToken As String
-    Private ItemCount As Double
-    Private HadChanges As String
     Private masol As String
     Private masol1 As String
     Private masol2 As String
     Private talalte As Boolean
-    Private FilterText As String
-    Private FilterFolder As String
     Private CopyCount As Double
     Private ExtraText As String
     ''' <summary>
@@ -215,8 +211,6 @@ Partial Public Class Form1
     Private PlkText As String
     Public FrequencyValue As Double
     Public gyakoritimer As Double
-    Private BufferOne As String
-    Private buf As String
     Public HeightValue As Double
     Public WidthValue As Double
     Public merre As Integer
@@ -232,7 +226,6 @@ Partial Public Class Form1
     ''' </summary>
     Public Password As String
     Private OtherText As String
-    Private WhereText As String
     Private csekolhate As Boolean
     Private IsMs As Boolean
     Private gorgetettLista As Object
