@@ -317,20 +317,20 @@ hibs:
                 End If
             End If
         End If
-        If TimerThreeValue < 25000 Then
-            TimerThreeValue = TimerThreeValue + 1
+        If StartUpdateTicks < 25000 Then
+            StartUpdateTicks = StartUpdateTicks + 1
         End If
         ' Jumping to 50000 makes the update check at tick 25000 happen once, since neither test
         ' can match again.
-        If TimerThreeValue = 25000 Then
+        If StartUpdateTicks = 25000 Then
             CheckForUpdates()
-            TimerThreeValue = 50000
+            StartUpdateTicks = 50000
         End If
-        ElapsedFourth = ElapsedFourth + 1
+        UpdateTicks = UpdateTicks + 1
         ' Checks for updates again every 600001 ticks.
-        If ElapsedFourth > 600000 Then
+        If UpdateTicks > 600000 Then
             CheckForUpdates()
-            ElapsedFourth = 0
+            UpdateTicks = 0
         End If
         WorkTicks = WorkTicks + 1
         If WorkTicks > 60000 Then

@@ -9,14 +9,14 @@ Partial Public Class Form1
         If MsgBox("Biztos benne, törli ezt az elemet?", MsgBoxStyle.YesNo) = vbYes Then
             ' The index must be a whole number no greater than 500. Above 500 the loop never meets
             ' 500 and runs off the end of the arrays.
-            SecondsLeft = a
+            ShiftIndex = a
             ' Each entry moves down one slot. For a = 3, slots 3 to 499 take the values of 4 to
             ' 500, which is 497 copies, and slot 500 keeps its old value.
-            While SecondsLeft <> 500
-                szink(SecondsLeft) = szink(SecondsLeft + 1)
-                FileItems(SecondsLeft) = FileItems(SecondsLeft + 1)
-                fich(SecondsLeft) = fich(SecondsLeft + 1)
-                SecondsLeft += 1
+            While ShiftIndex <> 500
+                szink(ShiftIndex) = szink(ShiftIndex + 1)
+                FileItems(ShiftIndex) = FileItems(ShiftIndex + 1)
+                fich(ShiftIndex) = fich(ShiftIndex + 1)
+                ShiftIndex += 1
             End While
             ' The list is now one entry shorter, so the scroll position moves back one but never
             ' below zero.
@@ -82,12 +82,12 @@ Partial Public Class Form1
     Private Sub DeleteProgramItem(ByVal a As Object)
         If MsgBox("Biztos benne, törli ezt az elemet?", MsgBoxStyle.YesNo) = vbYes Then
             ' The same 0 to 500 index rule applies as in DeleteSyncItem.
-            SecondsLeft = a
-            While SecondsLeft <> 500
-                szinkprogram(SecondsLeft) = szinkprogram(SecondsLeft + 1)
-                PathItems(SecondsLeft) = PathItems(SecondsLeft + 1)
-                pich(SecondsLeft) = pich(SecondsLeft + 1)
-                SecondsLeft += 1
+            ShiftIndex = a
+            While ShiftIndex <> 500
+                szinkprogram(ShiftIndex) = szinkprogram(ShiftIndex + 1)
+                PathItems(ShiftIndex) = PathItems(ShiftIndex + 1)
+                pich(ShiftIndex) = pich(ShiftIndex + 1)
+                ShiftIndex += 1
             End While
             If ScrollBarThree.Value > 0 Then
                 ScrollBarThree.Value = ScrollBarThree.Value - 1

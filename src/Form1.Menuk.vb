@@ -54,7 +54,7 @@ HIBA:
         folyamat.Text = "Frissítések keresése az interneten"
         Me.Update()
         On Error GoTo HIBA
-        ElapsedFourth = 0
+        UpdateTicks = 0
         If My.Computer.Network.IsAvailable = True Then
             letolt("http://updates.example/Szinkronizalas/version.txt", "C:/Program Files/zenmevex/Szinkronizalas/version1.txt")
             buffer1 = ""

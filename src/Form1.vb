@@ -104,7 +104,7 @@ Partial Public Class Form1
     Private filename As String
     Private CopyCommand As String
     Private WorkTicks As Double
-    Private ElapsedFourth As Double
+    Private UpdateTicks As Double
     ''' <summary>
     ''' A Double holds whole numbers exactly only up to 9,007,199,254,740,992 (2^53). Byte totals
     ''' below that add up without rounding.
@@ -139,7 +139,7 @@ Partial Public Class Form1
     Private CurrentEntryPart As String
     Public mittoltfel As String
     Private utperc As Integer
-    Private SecondsLeft As Double
+    Private ShiftIndex As Double
     Private hiba As Boolean
     Private buffer As String
     ''' <summary>
@@ -205,7 +205,7 @@ Partial Public Class Form1
     Private AddToList As Boolean
     Private timer2enabled As Boolean
     Private IdleTicks As Double
-    Private TimerThreeValue As Double
+    Private StartUpdateTicks As Double
     Public felhasznalonev As String
     Public fajlkuldment As String
     Private PlkText As String

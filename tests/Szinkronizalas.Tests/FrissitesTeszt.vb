@@ -33,7 +33,7 @@ Public Class FrissitesTeszt
                    Assert.Equal("0" & vbCrLf, File.ReadAllText(Sajat & "version.txt"))
                    Assert.False(File.Exists(Sajat & "Update.exe"))
                    ' Timer1 looks once, at its 25000th tick.
-                   Dim tick = GetType(Szinkronizalas.Form1).GetField("TimerThreeValue", BindingFlags.NonPublic Or BindingFlags.Instance)
+                   Dim tick = GetType(Szinkronizalas.Form1).GetField("StartUpdateTicks", BindingFlags.NonPublic Or BindingFlags.Instance)
                    Assert.Equal(1, Uzenetek(Sub()
                                                 tick.SetValue(f, 24999.0)
                                                 Var(Function() CDbl(tick.GetValue(f)) = 50000, 10)
