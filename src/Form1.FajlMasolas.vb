@@ -281,8 +281,8 @@ Partial Public Class Form1
                     _targetTimeText = _targetTimeText.Substring(1)
                     _sourceSeconds = _sourceSeconds + _sourceTimePart * 60 + _sourceTimeText
                     _targetSeconds = _targetSeconds + _targetTimePart * 60 + _targetTimeText
-                    ' Same 5-second tolerance as in masolasMindkettonel, with the sign flipped. The test is
-                    ' symmetric, so the result is the same.
+                    ' Same 5-second tolerance as in masolasMindkettonel, with the sign flipped. The
+                    ' test is symmetric, so the result is the same.
                     If _sourceSeconds - _targetSeconds < 5 And _sourceSeconds - _targetSeconds > -5 Then
                         Exit Sub
                     End If
@@ -404,8 +404,8 @@ Partial Public Class Form1
                 End If
             End If
         Else
-            ' A missing local file stops with a message. In the folder copies, masolasMindkettonel and
-            ' masolasRegebbinel skip it silently instead.
+            ' A missing local file stops with a message. In the folder copies,
+            ' masolasMindkettonel and masolasRegebbinel skip it silently instead.
             MsgBox("Nem létezik ilyen nevű fájl", vbCritical)
         End If
     End Sub

@@ -2,9 +2,9 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Packs and uploads in up to two passes. kijeloltFeladatok runs the pass over the checked data folders and
-    ''' program folders, with CheckBox2 choosing the file-type filter. egyebFajlok runs the pass over
-    ''' PendingItems, with szurokkel choosing the filter. When Message is "SFTP" every archive goes over
+    ''' Packs and uploads in up to two passes. kijeloltFeladatok runs the pass over the checked data
+    ''' folders and program folders, with CheckBox2 choosing the file-type filter. egyebFajlok runs
+    ''' the pass over PendingItems, with szurokkel choosing the filter. When Message is "SFTP" every archive goes over
     ''' one shared session; otherwise each archive goes to feltoltfile. Each archive is written
     ''' under the folder in filename and named after the last part of its source path.
     ''' </summary>
