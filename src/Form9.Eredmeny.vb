@@ -82,9 +82,9 @@ Partial Public Class Form9
                     j = j + 1
                 End If
             Else
-                ' datum leaves its verdict in _itemHeight. "E" means the two times are within 20
+                ' datum leaves its verdict in _newerSide. "E" means the two times are within 20
                 ' seconds of each other, and such a pair adds no row at all.
-                Select Case _itemHeight
+                Select Case _newerSide
                     Case "B"
                         Entries(1, j) = ListBox3.Items(_currentIndex + 1).ToString.Substring(0, Len(ListBox3.Items(_currentIndex + 1)) - 2)
                         Entries(2, j) = "J"
@@ -127,7 +127,7 @@ Partial Public Class Form9
                     j = j + 1
                 End If
             Else
-                Select Case _itemHeight
+                Select Case _newerSide
                     Case "B"
                         Entries(1, j) = ListBox5.Items(_currentIndex + 1).ToString.Substring(0, Len(ListBox5.Items(_currentIndex + 1)) - 2)
                         Entries(2, j) = "J"
@@ -146,16 +146,16 @@ Partial Public Class Form9
     End Sub
 
     ''' <summary>
-    ''' Decides which of two files with the same relative path is newer. aaa is looked up under the
-    ''' folder selected in ListBox1, bbb under the folder selected in ListBox2. The result is "B"
+    ''' Decides which of two files with the same relative path is newer. balFajl is read from the
+    ''' folder selected in ListBox1, jobbFajl from the one selected in ListBox2. The result is "B"
     ''' when the first is newer, "J" when the second is, and "E" when they are within 20 seconds.
     ''' </summary>
-    Private Sub datum(ByVal aaa, ByVal bbb)
+    Private Sub datum(ByVal balFajl, ByVal jobbFajl)
         ' The date text is parsed by position, so it relies on its string format: date and time
         ' separated by a space, date parts ending in ".", and time parts separated by ":". If a
         ' separator is missing, Substring(0, 1) on an empty string raises an error.
-        _stateText = FileDateTime(ListBox1.SelectedItem & Elvalaszto & aaa).ToString
-        _stateText1 = FileDateTime(ListBox2.SelectedItem & Elvalaszto & bbb).ToString
+        _stateText = FileDateTime(ListBox1.SelectedItem & Elvalaszto & balFajl).ToString
+        _stateText1 = FileDateTime(ListBox2.SelectedItem & Elvalaszto & jobbFajl).ToString
         _sourceSide1 = ""
         _sourceSide2 = ""
         Do While _stateText.Substring(0, 1) <> " "
@@ -186,11 +186,11 @@ Partial Public Class Form9
             Loop
             _stateText1 = _stateText1.Substring(1)
             If _sourceSide1 > _sourceSide2 Then
-                _itemHeight = "B"
+                _newerSide = "B"
                 Exit Sub
             End If
             If _sourceSide1 < _sourceSide2 Then
-                _itemHeight = "J"
+                _newerSide = "J"
                 Exit Sub
             End If
             If _sourceSide1 = _sourceSide2 Then
@@ -207,11 +207,11 @@ Partial Public Class Form9
                 Loop
                 _stateText1 = _stateText1.Substring(1)
                 If _sourceSide1 > _sourceSide2 Then
-                    _itemHeight = "B"
+                    _newerSide = "B"
                     Exit Sub
                 End If
                 If _sourceSide1 < _sourceSide2 Then
-                    _itemHeight = "J"
+                    _newerSide = "J"
                     Exit Sub
                 End If
                 If _sourceSide1 = _sourceSide2 Then
@@ -228,11 +228,11 @@ Partial Public Class Form9
                     Loop
                     _stateText1 = _stateText1.Substring(1)
                     If _sourceSide1 > _sourceSide2 Then
-                        _itemHeight = "B"
+                        _newerSide = "B"
                         Exit Sub
                     End If
                     If _sourceSide1 < _sourceSide2 Then
-                        _itemHeight = "J"
+                        _newerSide = "J"
                         Exit Sub
                     End If
                 End If
@@ -252,8 +252,8 @@ Partial Public Class Form9
             _stateText1 = _stateText1.Substring(1)
             ' Files from the same day have their time turned into seconds since midnight, e.g.
             ' "14:05:30" gives 14*3600 + 5*60 + 30 = 50730.
-            _mousePos1 = _sourceSide1 * 3600
-            _mousePos2 = _sourceSide2 * 3600
+            _seconds1 = _sourceSide1 * 3600
+            _seconds2 = _sourceSide2 * 3600
             _sourceSide1 = ""
             _sourceSide2 = ""
             Do While _stateText.Substring(0, 1) <> ":"
@@ -266,15 +266,15 @@ Partial Public Class Form9
                 _stateText1 = _stateText1.Substring(1)
             Loop
             _stateText1 = _stateText1.Substring(1)
-            _mousePos1 = _mousePos1 + (CDbl(_sourceSide1) * 60) + _stateText
-            _mousePos2 = _mousePos2 + (CDbl(_sourceSide2) * 60) + _stateText1
+            _seconds1 = _seconds1 + (CDbl(_sourceSide1) * 60) + _stateText
+            _seconds2 = _seconds2 + (CDbl(_sourceSide2) * 60) + _stateText1
             ' Differences under 20 seconds either way count as equal, and WriteResults adds no row
             ' for such a pair.
-            If _mousePos2 - _mousePos1 < 20 And _mousePos2 - _mousePos1 > -20 Then
-                _itemHeight = "E"
+            If _seconds2 - _seconds1 < 20 And _seconds2 - _seconds1 > -20 Then
+                _newerSide = "E"
             Else
-                If _mousePos1 > _mousePos2 Then _itemHeight = "B"
-                If _mousePos2 > _mousePos1 Then _itemHeight = "J"
+                If _seconds1 > _seconds2 Then _newerSide = "B"
+                If _seconds2 > _seconds1 Then _newerSide = "J"
             End If
         End If
     End Sub
@@ -300,8 +300,8 @@ Partial Public Class Form9
         Else
             filehit = False
             If filehit = False Then
-                ' Only files whose extension is one of vege(0) to vege(_tempName - 1) are listed.
-                For j = 0 To _tempName - 1
+                ' Only files with an extension in vege(0) to vege(_extensionCount - 1) are listed.
+                For j = 0 To _extensionCount - 1
                     nic = Dir(directory & Elvalaszto & "*." & vege(j))
                     Do While nic <> ""
                         If InStr(nic, Elvalaszto) > 0 Then
@@ -333,11 +333,11 @@ Partial Public Class Form9
         ' added.
         On Error GoTo 10
         alldir = My.Computer.FileSystem.GetDirectories(directory, FileIO.SearchOption.SearchAllSubDirectories)
-        ' If _tempName is 0, the inner loop never reads alldir(i), so no error is raised and this
+        ' If _extensionCount is 0, the inner loop never reads alldir(i), nothing is raised and this
         ' loop runs all its passes without adding anything.
         For i = 0 To 1000000
             If filehit = False Then
-                For j = 0 To _tempName - 1
+                For j = 0 To _extensionCount - 1
                     ktar = alldir(i)
                     nic = Dir(ktar & Elvalaszto & "*." & vege(j))
                     Do While nic <> ""
@@ -386,7 +386,7 @@ Partial Public Class Form9
         Else
             filehit = False
             If filehit = False Then
-                For j = 0 To _tempName - 1
+                For j = 0 To _extensionCount - 1
                     nic = Dir(directory & Elvalaszto & "*." & vege(j))
                     Do While nic <> ""
                         If InStr(nic, Elvalaszto) > 0 Then
@@ -418,7 +418,7 @@ Partial Public Class Form9
         alldir = My.Computer.FileSystem.GetDirectories(directory, FileIO.SearchOption.SearchAllSubDirectories)
         For i = 0 To 1000000
             If filehit = False Then
-                For j = 0 To _tempName - 1
+                For j = 0 To _extensionCount - 1
                     ktar = alldir(i)
                     nic = Dir(ktar & Elvalaszto & "*." & vege(j))
                     Do While nic <> ""

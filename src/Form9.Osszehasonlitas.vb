@@ -93,12 +93,12 @@ Partial Public Class Form9
 
         ListBox5.Items.Clear()
         ListBox3.Items.Clear()
-        ' masol2 and masol3 are consumed character by character in osszhas, so masol22 and masol33
+        ' balMaradek and jobbMaradek are used up char by char in osszhas, so balMappa and jobbMappa
         ' keep the untouched paths passed to mappa and mappa1.
-        masol2 = ListBox1.Items(ListBox1.SelectedIndex)
-        masol22 = ListBox1.Items(ListBox1.SelectedIndex)
-        masol3 = ListBox2.Items(ListBox2.SelectedIndex)
-        masol33 = ListBox2.Items(ListBox2.SelectedIndex)
+        balMaradek = ListBox1.Items(ListBox1.SelectedIndex)
+        balMappa = ListBox1.Items(ListBox1.SelectedIndex)
+        jobbMaradek = ListBox2.Items(ListBox2.SelectedIndex)
+        jobbMappa = ListBox2.Items(ListBox2.SelectedIndex)
         foablak = Form1
 
 
@@ -133,38 +133,38 @@ Partial Public Class Form9
 
         If foablak.CheckBox2.Checked = True Then
             mindene = False
-            _lineLength = 1
-            _numValue = 0
+            _elementIndex = 1
+            _extraTokens = 0
             c = 0
 
 
             ' Runs for indices 1 to CountElements - 1, and only checked entries contribute.
-            Do Until _lineLength = foablak.CountElements
-                If foablak.elemekch(_lineLength) = True Then
+            Do Until _elementIndex = foablak.CountElements
+                If foablak.elemekch(_elementIndex) = True Then
 
 
-                    If InStr(foablak.elemek(_lineLength), ";") <> 0 Then
-                        _remainingText = foablak.elemek(_lineLength)
+                    If InStr(foablak.elemek(_elementIndex), ";") <> 0 Then
+                        _remainingText = foablak.elemek(_elementIndex)
                         Do Until _remainingText = ""
-                            ' Write position is c + _numValue, where c counts entries and
-                            ' _numValue counts extra tokens. For example, an entry yielding three
-                            ' tokens fills slots 0, 1 and 2. _numValue then ends at 2 and c at 1,
+                            ' Write position is c + _extraTokens, where c counts entries and
+                            ' _extraTokens counts the extras. For example, an entry yielding three
+                            ' tokens fills slots 0, 1 and 2. _extraTokens then ends at 2, c at 1,
                             ' so the next entry writes slot 3.
-                            vege(c + _numValue) = ReadNextToken()
-                            _numValue = _numValue + 1
+                            vege(c + _extraTokens) = ReadNextToken()
+                            _extraTokens = _extraTokens + 1
                         Loop
-                        _numValue = _numValue - 1
+                        _extraTokens = _extraTokens - 1
                         c = c + 1
                     Else
                         ' Entries without a semicolon lose their first two characters.
-                        vege(c + _numValue) = foablak.elemek(_lineLength).Substring(2)
+                        vege(c + _extraTokens) = foablak.elemek(_elementIndex).Substring(2)
                         c = c + 1
                     End If
                 End If
-                _lineLength = _lineLength + 1
+                _elementIndex = _elementIndex + 1
             Loop
-            ' _tempName holds the number of extensions written.
-            _tempName = c + _numValue
+            ' _extensionCount holds the number of extensions written.
+            _extensionCount = c + _extraTokens
         Else
             ' With no type filter, vege stays empty, so the duplicate pass below does nothing.
             mindene = True
@@ -173,18 +173,18 @@ Partial Public Class Form9
 
         _currentIndex = 0
         ' A later repeat of an earlier extension is removed by shifting the rest one slot left,
-        ' and _tempName is reduced to match; the slot is then checked again for what moved in.
+        ' and _extensionCount is reduced to match; the slot is checked again for what moved in.
         Do Until vege(_currentIndex) = ""
 
             talalt = False
-            For y = 0 To CDbl(_currentIndex - 1)
+            For y = 0 To _currentIndex - 1
                 If vege(_currentIndex) = vege(y) Then
                     talalt = True
                     Exit For
                 End If
             Next
             If talalt = True Then
-                _tempName = CDbl(_tempName) - 1
+                _extensionCount = _extensionCount - 1
                 y = _currentIndex
                 Do Until vege(y) = ""
                     vege(y) = vege(y + 1)
@@ -201,18 +201,18 @@ Partial Public Class Form9
         talalte = False
         ' A path containing a dot anywhere is taken for a file and not scanned, unless it is an
         ' existing folder.
-        Do Until Len(masol2) = 0
-            If masol2.Substring(0, 1) = "." Then talalte = True
-            masol2 = masol2.Substring(1)
+        Do Until Len(balMaradek) = 0
+            If balMaradek.Substring(0, 1) = "." Then talalte = True
+            balMaradek = balMaradek.Substring(1)
         Loop
-        If talalte = False Or My.Computer.FileSystem.DirectoryExists(masol22) Then mappa(masol22)
+        If talalte = False Or My.Computer.FileSystem.DirectoryExists(balMappa) Then mappa(balMappa)
 
         talalte = False
-        Do Until Len(masol3) = 0
-            If masol3.Substring(0, 1) = "." Then talalte = True
-            masol3 = masol3.Substring(1)
+        Do Until Len(jobbMaradek) = 0
+            If jobbMaradek.Substring(0, 1) = "." Then talalte = True
+            jobbMaradek = jobbMaradek.Substring(1)
         Loop
-        If talalte = False Or My.Computer.FileSystem.DirectoryExists(masol33) Then mappa1(masol33)
+        If talalte = False Or My.Computer.FileSystem.DirectoryExists(jobbMappa) Then mappa1(jobbMappa)
 
         ' Set last, after both sides have been scanned.
         Status(0) = "VEG"
@@ -324,29 +324,29 @@ Partial Public Class Form9
     End Sub
 
     Private Sub ellenkellorizni()
-        Dim ee, e1, y As String
+        Dim eleje, nev, kiterjesztes As String
 
         For _currentIndex = 0 To ListBox5.Items.Count - 1
             ' The last two characters of each item are left out of the comparison.
-            ee = ListBox5.Items.Item(_currentIndex).ToString.ToLower.Substring(0, Len(ListBox5.Items.Item(_currentIndex)) - 2)
-            e1 = ee
-            y = ""
-            Do Until ee = "" OrElse ee.Substring(Len(ee) - 1) = "."
-                y = ee.Substring(Len(ee) - 1) & y
-                ee = ee.Substring(0, Len(ee) - 1)
+            eleje = ListBox5.Items.Item(_currentIndex).ToString.ToLower.Substring(0, Len(ListBox5.Items.Item(_currentIndex)) - 2)
+            nev = eleje
+            kiterjesztes = ""
+            Do Until eleje = "" OrElse eleje.Substring(Len(eleje) - 1) = "."
+                kiterjesztes = eleje.Substring(Len(eleje) - 1) & kiterjesztes
+                eleje = eleje.Substring(0, Len(eleje) - 1)
 
             Loop
 
-            Dim zz As Double = 0
+            Dim k As Double = 0
             Dim talalt As Boolean = False
-            Do Until vege(zz) = ""
+            Do Until vege(k) = ""
                 ' An item stays only if its lowercased name ends with one of the vege entries,
                 ' which are lowercased at compare time.
-                If vege(zz).ToLower = Strings.Right(e1, Len(vege(zz))) Then
+                If vege(k).ToLower = Strings.Right(nev, Len(vege(k))) Then
                     talalt = True
                     Exit Do
                 End If
-                zz = zz + 1
+                k = k + 1
             Loop
 
 
@@ -362,26 +362,26 @@ Partial Public Class Form9
 
     End Sub
     Private Sub ellenkellorizni1()
-        Dim ee, e1, y As String
+        Dim eleje, nev, kiterjesztes As String
 
         ' Same filter as ellenkellorizni, applied to ListBox3.
         For _currentIndex = 0 To ListBox3.Items.Count - 1
-            ee = ListBox3.Items.Item(_currentIndex).ToString.ToLower.Substring(0, Len(ListBox3.Items.Item(_currentIndex)) - 2)
-            e1 = ee
-            y = ""
-            Do Until ee = "" OrElse ee.Substring(Len(ee) - 1) = "."
-                y = ee.Substring(Len(ee) - 1) & y
-                ee = ee.Substring(0, Len(ee) - 1)
+            eleje = ListBox3.Items.Item(_currentIndex).ToString.ToLower.Substring(0, Len(ListBox3.Items.Item(_currentIndex)) - 2)
+            nev = eleje
+            kiterjesztes = ""
+            Do Until eleje = "" OrElse eleje.Substring(Len(eleje) - 1) = "."
+                kiterjesztes = eleje.Substring(Len(eleje) - 1) & kiterjesztes
+                eleje = eleje.Substring(0, Len(eleje) - 1)
             Loop
 
-            Dim zz As Double = 0
+            Dim k As Double = 0
             Dim talalt As Boolean = False
-            Do Until vege(zz) = ""
-                If vege(zz).ToLower = Strings.Right(e1, Len(vege(zz))) Then
+            Do Until vege(k) = ""
+                If vege(k).ToLower = Strings.Right(nev, Len(vege(k))) Then
                     talalt = True
                     Exit Do
                 End If
-                zz = zz + 1
+                k = k + 1
             Loop
 
 

@@ -84,15 +84,15 @@ Partial Public Class Form9
     ''' </summary>
     Friend WithEvents SecondWorker As System.ComponentModel.BackgroundWorker
 
-    Private _lineLength As Double
+    Private _elementIndex As Double
     Private _remainingText As String
-    Private _numValue As Double
+    Private _extraTokens As Double
     ''' <summary>
     ''' This has 10001 slots (0..10000), all Nothing until assigned.
     ''' </summary>
     Private vege(10000) As String
     Private kiment As String
-    Private _tempName As String
+    Private _extensionCount As String
     Private _currentToken As String
     ''' <summary>
     ''' VB array bounds give the highest index, not the length. This is 4 by 100002 slots (0..3,
@@ -109,10 +109,10 @@ Partial Public Class Form9
     Private masol As String
     Private _currentIndex As Integer
     Private masol1 As String
-    Private masol2 As String
-    Private masol22 As String
-    Private masol3 As String
-    Private masol33 As String
+    Private balMaradek As String
+    Private balMappa As String
+    Private jobbMaradek As String
+    Private jobbMappa As String
     Private talalte As Boolean
     ''' <summary>
     ''' This is a Microsoft.VisualBasic.Collection, which is 1-based, so the first item is segit(1),
@@ -123,9 +123,9 @@ Partial Public Class Form9
     Private _stateText1 As String
     Private _sourceSide1 As String
     Private _sourceSide2 As String
-    Private _mousePos1 As Double
-    Private _mousePos2 As Double
-    Private _itemHeight As String
+    Private _seconds1 As Double
+    Private _seconds2 As Double
+    Private _newerSide As String
     Private val As Double
     Private hollenyom As Double
     Private holfelenged As Double
