@@ -4,12 +4,12 @@ Partial Public Class Form9
     ''' <summary>
     ''' Shows the modification dates and sizes for board row index + val in the folyamat text. In
     ''' display mode 1 it also shows a pop-up with the hovered side's date. side is "B" for the left
-    ''' folder (ListBox1, Rows column 1) or "J" for the right folder (ListBox2, Rows column 3). xxx
-    ''' and yyy are the label's Location plus the mouse offset inside it, so they are in the
+    ''' folder (ListBox1, Rows column 1) or "J" for the right folder (ListBox2, Rows column 3). x
+    ''' and y are the label's Location plus the mouse offset inside it, so they are in the
     ''' coordinates of the label's parent, not of the label itself. The parameters have no type, so
     ''' they arrive as Object and are compared late-bound.
     ''' </summary>
-    Private Sub ShowFileInfo(ByVal index, ByVal side, ByVal xxx, ByVal yyy)
+    Private Sub ShowFileInfo(ByVal index, ByVal side, ByVal x, ByVal y)
         ' Both sides hold a file, so both modification dates and both sizes are shown. The size is
         ' bytes / 1024 rounded to three decimals. For example, 1000 bytes gives 976.5625 after the
         ' multiply, which rounds to 977 and shows as 0.977 KB. Math.Round sends an exact half to
@@ -34,10 +34,10 @@ Partial Public Class Form9
             If side = "B" And Rows(1, index + val) <> "" Then
                 modositva.Text = "Módosítva: " & FileDateTime(ListBox1.SelectedItem & Elvalaszto & Rows(1, index + val)).ToString
                 ' On the left side the panel opens 210 px left of the pointer and is clamped at 0.
-                ' For example, xxx = 150 gives Left = 0 and xxx = 400 gives Left = 190.
-                If xxx - 210 > 0 Then modpan.Left = xxx - 210 Else modpan.Left = 0
+                ' For example, x = 150 gives Left = 0 and x = 400 gives Left = 190.
+                If x - 210 > 0 Then modpan.Left = x - 210 Else modpan.Left = 0
                 ' The panel sits 130 px below the pointer position, the same offset on both sides.
-                modpan.Top = yyy + 130
+                modpan.Top = y + 130
                 modpan.Visible = True
             End If
             ' This is the right-hand counterpart: it reads column 3 against the folder selected in
@@ -46,10 +46,10 @@ Partial Public Class Form9
                 modositva.Text = "Módosítva: " & FileDateTime(ListBox2.SelectedItem & Elvalaszto & Rows(3, index + val)).ToString
                 ' On the right side the panel opens 510 px right of the pointer, but its left edge
                 ' never goes past Me.Width minus the panel width. For example, with Me.Width =
-                ' 1280 and a panel 300 wide, xxx = 400 gives 910 and xxx = 600 gives 980. Me.Width
+                ' 1280 and a panel 300 wide, x = 400 gives 910 and x = 600 gives 980. Me.Width
                 ' is the outer width of the form, border included.
-                If xxx + 510 < Me.Width - modpan.Size.Width Then modpan.Left = xxx + 510 Else modpan.Left = Me.Width - modpan.Size.Width
-                modpan.Top = yyy + 130
+                If x + 510 < Me.Width - modpan.Size.Width Then modpan.Left = x + 510 Else modpan.Left = Me.Width - modpan.Size.Width
+                modpan.Top = y + 130
                 modpan.Visible = True
             End If
         End If
@@ -501,18 +501,18 @@ nincs:  HideInfoPanel()
         If Form1.megjelen = 2 Then RrrrMenuItem.Checked = False : MmmmMenuItem.Checked = True : SssMenuItem.Checked = False
     End Sub
 
-    Private Sub ssss_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SssMenuItem.Click
+    Private Sub Soha_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SssMenuItem.Click
         ' The mode is stored before RefreshBoard so the redraw uses the new value. The check marks
         ' follow the next time the menu is clicked or hovered.
         Form1.megjelen = 0 : RefreshBoard()
     End Sub
 
-    Private Sub rrrr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RrrrMenuItem.Click
+    Private Sub Ramutatasnal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RrrrMenuItem.Click
         ' Mode 1 is the only mode in which ShowFileInfo opens the pop-up panel.
         Form1.megjelen = 1 : RefreshBoard()
     End Sub
 
-    Private Sub mmmm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MmmmMenuItem.Click
+    Private Sub Mindig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MmmmMenuItem.Click
         ' As above, the mode is set first and the board is redrawn afterwards.
         Form1.megjelen = 2 : RefreshBoard()
     End Sub

@@ -163,15 +163,15 @@ Partial Public Class Form9
     End Sub
 
     Private Sub TallózásToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TallózásToolStripMenuItem.Click
-        Dim hjello As String = ""
+        Dim ujMappa As String = ""
         On Error GoTo Hiba
         ' The DialogResult is not checked, so clearing the path first makes an empty result
         ' mean the dialog was cancelled.
         Form1.FolderBrowserDialog1.SelectedPath = ""
         Form1.FolderBrowserDialog1.ShowDialog()
-        hjello = Form1.FolderBrowserDialog1.SelectedPath
-        If hjello = "" Then Exit Sub
-        ListBox1.Items.Add(hjello)
+        ujMappa = Form1.FolderBrowserDialog1.SelectedPath
+        If ujMappa = "" Then Exit Sub
+        ListBox1.Items.Add(ujMappa)
         ' Selects the first item, not the one just added.
         ListBox1.SelectedIndex = 0
         ' Button3 is enabled only when both lists are equally long and each side has a
@@ -212,13 +212,13 @@ Hiba:
     End Sub
 
     Private Sub TallózásToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles TallózásToolStripMenuItem1.Click
-        Dim hjello As String = ""
+        Dim ujMappa As String = ""
         On Error GoTo Hiba
         Form1.FolderBrowserDialog1.SelectedPath = ""
         Form1.FolderBrowserDialog1.ShowDialog()
-        hjello = Form1.FolderBrowserDialog1.SelectedPath
-        If hjello = "" Then Exit Sub
-        ListBox2.Items.Add(hjello)
+        ujMappa = Form1.FolderBrowserDialog1.SelectedPath
+        If ujMappa = "" Then Exit Sub
+        ListBox2.Items.Add(ujMappa)
         ListBox2.SelectedIndex = 0
         If ListBox1.Items.Count = ListBox2.Items.Count And ListBox1.SelectedItem <> "" And ListBox2.SelectedItem <> "" Then
             Button3.Enabled = True
