@@ -2,17 +2,17 @@ Imports Jscape.Ssh
 Public Class kicsomagol
     Dim i As Integer
     Dim filen As String
-    Dim f As String
+    Dim archivum As String
     Dim j As Integer
     Dim hova As String
     Dim k As String
     Dim l As String
-    Dim ico As Double
+    Dim kijeloltDb As Double
     ''' <summary>
     ''' These hold slots 0 to 1000 and are refilled from Form1 before each run.
     ''' </summary>
     Public _archivePaths(1000), felnev(1000) As String
-    Dim citem As New Collection
+    Dim kijeloltNevek As New Collection
     Dim veg As Boolean
 
 
@@ -96,14 +96,14 @@ Public Class kicsomagol
         If CheckedListBox1.SelectedItem <> "" Then
             filen = Form1.feladatok(CheckedListBox1.SelectedIndex)
             While filen <> ""
-                f = ""
+                archivum = ""
                 ' Every entry must end with "¤", or Substring fails at the end of the string.
                 While filen.Substring(0, 1) <> "¤"
-                    f = f + filen.Substring(0, 1)
+                    archivum = archivum + filen.Substring(0, 1)
                     filen = filen.Substring(1)
                 End While
                 filen = filen.Substring(1)
-                ListBox1.Items.Add(f)
+                ListBox1.Items.Add(archivum)
             End While
         End If
 
@@ -232,12 +232,12 @@ uzenet:
     End Sub
 
     ''' <summary>
-    ''' The worker reads only these copies and citem, never the controls or Form1, while it runs.
+    ''' The worker reads only these copies and kijeloltNevek, not the controls or Form1, as it runs.
     ''' </summary>
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         outbet()
         If hova <> "" Then
-            ico = CheckedListBox1.CheckedItems.Count
+            kijeloltDb = CheckedListBox1.CheckedItems.Count
             For i = 0 To 1000
                 _archivePaths(i) = ""
             Next
@@ -255,9 +255,9 @@ uzenet:
                 i = i + 1
             End While
 
-            citem.Clear()
+            kijeloltNevek.Clear()
             For i = 0 To CheckedListBox1.CheckedItems.Count - 1
-                citem.Add(CheckedListBox1.CheckedItems(i))
+                kijeloltNevek.Add(CheckedListBox1.CheckedItems(i))
             Next
             GroupBox1.Enabled = False
             GroupBox2.Enabled = False
@@ -268,19 +268,19 @@ uzenet:
     End Sub
 
     Sub out()
-        For i = 0 To ico - 1
+        For i = 0 To kijeloltDb - 1
             j = 0
             While felnev(j) <> ""
                 ' Collection indexes start at 1. With duplicate job names, the first match wins.
-                If felnev(j) = citem(i + 1) Then Exit While
+                If felnev(j) = kijeloltNevek(i + 1) Then Exit While
                 j = j + 1
             End While
             ' If no name matches, j points at the empty end slot, so nothing is unpacked.
             filen = _archivePaths(j)
             While filen <> ""
-                f = ""
+                archivum = ""
                 While filen.Substring(0, 1) <> "¤"
-                    f = f + filen.Substring(0, 1)
+                    archivum = archivum + filen.Substring(0, 1)
                     filen = filen.Substring(1)
                 End While
                 filen = filen.Substring(1)
@@ -309,7 +309,7 @@ uzenet:
 
     Private Sub zippel()
         Dim PROCARR(11) As String
-        l = f
+        l = archivum
         ' The archive path must contain a dot and a backslash, or Substring fails on an empty
         ' string. For C:\a\b.zip, l ends as C:\a\ and k as b.
         While l.Substring(Len(l) - 1) <> "."
@@ -332,7 +332,7 @@ uzenet:
         PROCARR(2) = Convert.ToChar(34)
         PROCARR(3) = " x "
         PROCARR(4) = Convert.ToChar(34)
-        PROCARR(5) = f
+        PROCARR(5) = archivum
         PROCARR(6) = Convert.ToChar(34)
         PROCARR(7) = " -o"
         PROCARR(8) = Convert.ToChar(34)
