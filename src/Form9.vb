@@ -106,19 +106,12 @@ Partial Public Class Form9
     ''' NullReferenceException.
     ''' </summary>
     Private Items As System.Collections.ObjectModel.ReadOnlyCollection(Of String)
-    Private masol As String
     Private _currentIndex As Integer
-    Private masol1 As String
     Private balMaradek As String
     Private balMappa As String
     Private jobbMaradek As String
     Private jobbMappa As String
     Private talalte As Boolean
-    ''' <summary>
-    ''' This is a Microsoft.VisualBasic.Collection, which is 1-based, so the first item is segit(1),
-    ''' not segit(0). It is created with the form, before InitializeComponent runs.
-    ''' </summary>
-    Private segit As New Collection
     Private _stateText As String
     Private _stateText1 As String
     Private _sourceSide1 As String
@@ -154,7 +147,7 @@ Partial Public Class Form9
     Private foablak As Form1
 
     ''' <summary>
-    ''' Field initializers such as segit have already run by this point. Controls exist only after
+    ''' Field initializers have already run by this point. Controls exist only after
     ''' InitializeComponent, so any setup code that uses them must come after this call.
     ''' </summary>
     Public Sub New()
