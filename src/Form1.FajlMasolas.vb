@@ -477,13 +477,13 @@ Partial Public Class Form1
         End If
         Dim i As Integer
         For i = 1 To _fileList.Count
-            RetryText = _fileList(i)
+            ForrasFajl = _fileList(i)
             ' The relative part keeps its leading backslash. mit "C:\src\docs" with file
             ' "C:\src\docs\a\b.txt" and hova "D:\bak" gives "D:\bak\docs\a\b.txt".
-            TempText = hova & Elvalaszto & newfile & _fileList(i).ToString.Substring(Len(mit))
-            mappa(TempText)
+            CelFajl = hova & Elvalaszto & newfile & _fileList(i).ToString.Substring(Len(mit))
+            mappa(CelFajl)
             ' The target is passed first and the source second.
-            SyncFileTwoWay(TempText, RetryText)
+            SyncFileTwoWay(CelFajl, ForrasFajl)
         Next i
     End Sub
     ''' <summary>
@@ -504,10 +504,10 @@ Partial Public Class Form1
         End If
         Dim i As Integer
         For i = 1 To _fileList.Count
-            RetryText = _fileList(i)
-            TempText = hova & Elvalaszto & newfile & _fileList(i).ToString.Substring(Len(mit))
-            mappa(TempText)
-            SyncFileOneWay(TempText, RetryText)
+            ForrasFajl = _fileList(i)
+            CelFajl = hova & Elvalaszto & newfile & _fileList(i).ToString.Substring(Len(mit))
+            mappa(CelFajl)
+            SyncFileOneWay(CelFajl, ForrasFajl)
         Next i
     End Sub
     ''' <summary>
@@ -527,10 +527,10 @@ Partial Public Class Form1
         End If
         Dim i As Integer
         For i = 1 To _fileList.Count
-            RetryText = _fileList(i)
-            TempText = hova & Elvalaszto & newfile & _fileList(i).ToString.Substring(Len(mit))
-            mappa(TempText)
-            SyncFileOneWay(TempText, RetryText)
+            ForrasFajl = _fileList(i)
+            CelFajl = hova & Elvalaszto & newfile & _fileList(i).ToString.Substring(Len(mit))
+            mappa(CelFajl)
+            SyncFileOneWay(CelFajl, ForrasFajl)
         Next i
     End Sub
     ''' <summary>
@@ -551,10 +551,10 @@ Partial Public Class Form1
         End If
         Dim i As Integer
         For i = 1 To _fileList.Count
-            RetryText = _fileList(i)
-            TempText = hova & Elvalaszto & newfile & _fileList(i).ToString.Substring(Len(mit))
-            mappa(TempText)
-            SyncFilePair(TempText, RetryText)
+            ForrasFajl = _fileList(i)
+            CelFajl = hova & Elvalaszto & newfile & _fileList(i).ToString.Substring(Len(mit))
+            mappa(CelFajl)
+            SyncFilePair(CelFajl, ForrasFajl)
         Next i
     End Sub
 End Class

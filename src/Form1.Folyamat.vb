@@ -146,18 +146,18 @@ Partial Public Class Form1
         Dim k As Integer
         Dim torolt As Integer = 0
         For k = 1 To ReceivedCount
-            If KeepFlags(k) = True Then
-                KeepFolder = KeepFolder & kapfile.filek1(k) & ", "
+            If Letoltott(k) = True Then
+                LetoltottNevek = LetoltottNevek & kapfile.filek1(k) & ", "
             End If
         Next k
-        If KeepFolder <> "" Then
-            KeepFolder = KeepFolder.Substring(0, Len(KeepFolder) - 2)
+        If LetoltottNevek <> "" Then
+            LetoltottNevek = LetoltottNevek.Substring(0, Len(LetoltottNevek) - 2)
         End If
-        If KeepFolder <> "" And jelez < 3 Then
-            lfmutat("A szinkronizálás a következő fájlokat töltötte le: " & KeepFolder)
+        If LetoltottNevek <> "" And jelez < 3 Then
+            lfmutat("A szinkronizálás a következő fájlokat töltötte le: " & LetoltottNevek)
         End If
         For k = 1 To ReceivedCount
-            If KeepFlags(k) = True Then
+            If Letoltott(k) = True Then
                 kapfile.filek1.Remove(k - torolt)
                 torolt = torolt + 1
             End If

@@ -27,7 +27,7 @@ Partial Public Class Form1
     Public autle(1000) As String
     Public autlehely(1000) As String
     Public autlech(1000) As Boolean
-    Dim KeepFlags(1000) As Boolean
+    Dim Letoltott(1000) As Boolean
 
     Dim FolderListOne As New Collection
     Dim FolderListTwo As New Collection

@@ -23,12 +23,12 @@ Partial Public Class Form1
             MkDir(hova & Elvalaszto & mymag)
         End If
         For sd1 As Integer = 1 To _fileList.Count
-            RetryText = _fileList(sd1)
+            ForrasFajl = _fileList(sd1)
             ' With mit = C:\data\photos and hova = D:\backup, C:\data\photos\2\a.jpg maps to
             ' D:\backup\photos\2\a.jpg. Substring(Len(mit)) keeps the leading backslash.
-            TempText = hova & Elvalaszto & mymag & _fileList(sd1).ToString.Substring(Len(mit))
-            mappa(TempText)
-            SyncFilePairReversed(TempText, RetryText)
+            CelFajl = hova & Elvalaszto & mymag & _fileList(sd1).ToString.Substring(Len(mit))
+            mappa(CelFajl)
+            SyncFilePairReversed(CelFajl, ForrasFajl)
         Next
     End Sub
     Private Sub mappamasolf(ByVal mit As String)
@@ -47,11 +47,11 @@ Partial Public Class Form1
             mappasitf(almappa & "/" & mymag & "/" & almappa1.Substring(Len(mit) + 1))
         Next
         For sd1 As Integer = 1 To _fileList.Count
-            RetryText = _fileList(sd1)
+            ForrasFajl = _fileList(sd1)
             ' The +1 drops the leading backslash, so the path is mymag plus the part below mit,
             ' e.g. dir/2\a.jpg.
-            TempText = mymag & "/" & _fileList(sd1).ToString.Substring(Len(mit) + 1)
-            UploadFileFtp(TempText, RetryText)
+            CelFajl = mymag & "/" & _fileList(sd1).ToString.Substring(Len(mit) + 1)
+            UploadFileFtp(CelFajl, ForrasFajl)
             ' Stops at the first file after which hiba is True, so later files are not sent.
             If hiba = True Then
                 Exit Sub
@@ -75,9 +75,9 @@ Partial Public Class Form1
             smappasit(almappa & "/" & mymag & "/" & almappa1.Substring(Len(mit) + 1).Replace(Elvalaszto, "/"), sftp)
         Next
         For sd1 As Integer = 1 To _fileList.Count
-            RetryText = _fileList(sd1)
-            TempText = _fileList(sd1).ToString.Substring(Len(mit) + 1).Replace(Elvalaszto, "/")
-            UploadFileSftp(TempText, RetryText, mymag, sftp)
+            ForrasFajl = _fileList(sd1)
+            CelFajl = _fileList(sd1).ToString.Substring(Len(mit) + 1).Replace(Elvalaszto, "/")
+            UploadFileSftp(CelFajl, ForrasFajl, mymag, sftp)
             If hiba = True Then
                 Exit Sub
             End If

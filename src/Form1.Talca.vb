@@ -417,7 +417,7 @@ hibs:
     ''' </summary>
     Private Sub letoltfileellenoriz()
         If BWale.IsBusy = False And kapfile.Visible = False Then
-            KeepFolder = ""
+            LetoltottNevek = ""
             ProgressTimer.Enabled = True
             BWale.RunWorkerAsync(kapfile)
         End If
@@ -428,7 +428,7 @@ hibs:
     ''' of "date|path|path|...|&lt;&gt;" records written by TransferFiles, is fetched and left there
     ''' empty. Its paths go into filek1 of the kapfile in e.Argument (the main thread's). A path
     ''' with a ticked entry on the auto-download list is downloaded to its place at once and
-    ''' flagged in KeepFlags. Ends with mithajt(42) = "VVV" whatever happened.
+    ''' flagged in Letoltott. Ends with mithajt(42) = "VVV" whatever happened.
     ''' </summary>
     Private Sub BWale_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BWale.DoWork
         Dim kf As kapfile = e.Argument
@@ -473,14 +473,14 @@ hibs:
         Next
         ReceivedCount = kf.filek1.Count
         For i = 1 To ReceivedCount
-            KeepFlags(i) = False
+            Letoltott(i) = False
         Next
         For i = 1 To ReceivedCount
             f = 1
-            Do While autle(f) <> "" And KeepFlags(i) = False
+            Do While autle(f) <> "" And Letoltott(i) = False
                 If autle(f) = kf.filek1(i) And autlech(f) = True Then
                     kapottletolt(kf.filek1(i), autlehely(f), FirstIndex = 1)
-                    KeepFlags(i) = True
+                    Letoltott(i) = True
                 End If
                 f = f + 1
             Loop

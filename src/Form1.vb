@@ -150,8 +150,8 @@ Partial Public Class Form1
     Public IsManual As Boolean
     Private mostigennem As Boolean
     Private ElementIndex As Double
-    Private RetryText As String
-    Private TempText As String
+    Private ForrasFajl As String
+    Private CelFajl As String
     Private filenum As Double
     Private mindene As Boolean
     Private buffer1 As String
@@ -216,7 +216,7 @@ Partial Public Class Form1
     Public merre As Integer
     Public jelez As Integer
     Private ReceivedCount As Double
-    Private KeepFolder As String
+    Private LetoltottNevek As String
     Private FirstIndex As Integer
     Private ContentBuffer As String
     Private EnteredUserName As String
